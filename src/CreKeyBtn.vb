@@ -1,0 +1,273 @@
+Public Class CreKeyBtn
+
+    Private start_x As Integer = 2
+    Private start_y As Integer = 0
+    Private TarPanel
+    Private TarForm
+    Private CreateMode
+    Private KeyInfo As New Dictionary(Of String, String)
+
+    Private Mode_info As New Dictionary(Of String, Object)
+
+    Private Tar_Mode_info
+    Private Basic_Key_Set As New Dictionary(Of String, Object)
+
+
+    Public Sub New(ByVal Form_Obj, ByVal Panel_obj, ByVal mode)
+        ' 建立按鍵
+        Dim main_dic As New Dictionary(Of String, Object)
+        Dim new_key_info As New Dictionary(Of String, String)
+
+
+        TarPanel = Panel_obj
+        TarForm = Form_Obj
+        CreateMode = mode
+
+        '取得基本功能按鍵
+        Dim KeySet_obj
+        KeySet_obj = New GetPosKeyInfo
+        Basic_Key_Set = KeySet_obj.RS()
+
+        ' 建立基本功能按鍵與Mode模組
+        main_dic.Add("CHK", 35)
+        main_dic.Add("DATA", New Dictionary(Of String, Object))
+        Mode_info.Add("MAIN", main_dic)
+        ' MAIN, NUM and SUB2 all point to the same dictionary, so rows from every class go into
+        ' one shared DATA table. A ki_rank repeated across classes therefore fails on Add.
+        Mode_info.Add("NUM", main_dic)
+        Mode_info.Add("SUB2", main_dic)
+
+
+        Dim s
+        Dim rs
+        Dim tmp_obj
+
+
+        s = "SELECT * FROM pos_key_info ORDER BY ki_class,ki_rank"
+        rs = objMysql.query_mysql(s, "all", MsgBoxResult.No)
+
+
+        For Each res As Object In rs
+            If Not (res.value("ki_str") = "") Then
+                main_dic = New Dictionary(Of String, Object)
+                tmp_obj = res.value("ki_str")
+                Try
+                    main_dic.Add("FUNC", tmp_obj)
+                    tmp_obj = Basic_Key_Set(main_dic("FUNC"))
+                    main_dic.Add("STR", tmp_obj)
+                    ' An unknown ki_class, an unknown ki_str or a duplicate rank throws here. The
+                    ' row is then skipped after the message box.
+                    Mode_info(res.value("ki_class"))("DATA").Add(res.value("ki_rank"), main_dic)
+                Catch ex As Exception
+                    MsgBox(tmp_obj)
+                End Try
+            End If
+        Next
+
+        main_dic = New Dictionary(Of String, Object)
+
+        ' 取得並增加刪除與離開按鈕
+        main_dic = New Dictionary(Of String, Object)
+        main_dic("FUNC") = "DEL"
+        main_dic("STR") = Basic_Key_Set(main_dic("FUNC"))
+        ' Assigning by key replaces any stored row. Rank "17" is read by button 18 and rank "26"
+        ' by button 27, which are the last column of rows 2 and 3.
+        Mode_info("MAIN")("DATA")("17") = main_dic
+
+        main_dic = New Dictionary(Of String, Object)
+        main_dic("FUNC") = "EXITPOS"
+        main_dic("STR") = Basic_Key_Set(main_dic("FUNC"))
+        Mode_info("MAIN")("DATA")("26") = main_dic
+
+        ' 定位要描繪的MODE
+        Tar_Mode_info = Mode_info(CreateMode)
+        ' 開始描繪
+        init()
+    End Sub
+    Private Function init()
+        Dim KeyBtn As New Button
+        Dim GpWidth
+        Dim GpHeight
+
+        ' GPWidth、GPHeight為 n x n 時, 最右側那一行/最下面那一行與外側的空白(邊緣效果)
+        GpWidth = 9
+        Dim new_key_set
+
+        Dim KeySize
+        Dim KeyHeight
+        Dim tmp_size
+        Dim tmp_Font
+        Dim num_Font
+        Dim W_count
+        Dim tmp_x As Object = start_x
+        Dim tmp_y As Object = start_y
+
+        GpHeight = 4
+        tmp_size = 2
+
+
+        ' Key_info : FUNC + STR
+        Dim Key_info
+        Dim tmp_point1
+        Dim tmp_point
+
+        Dim i, j, key_chk
+
+        ' For a panel 900 wide: Int((900 - 2*9) / 9) = 98 per key, plus a 2-pixel gap.
+        KeySize = Int((TarPanel.Width - tmp_size * GpWidth) / GpWidth)
+        KeyHeight = Int((TarPanel.Height - tmp_size * GpHeight) / GpHeight)
+
+        ' 取得模板資訊
+        key_chk = Tar_Mode_info("CHK")
+        Key_info = Tar_Mode_info("DATA")
+
+        ' 初始化
+        W_count = 0
+        tmp_point1 = 1
+        num_Font = New Font("Arial Black", 18)
+
+        If (_MyConfig.get_config("LANG", "") = 2) Then
+            tmp_Font = New Font("", 8, FontStyle.Bold)
+        Else
+            tmp_Font = New Font("", 12, FontStyle.Bold)
+        End If
+
+
+        For i = 1 To GpHeight
+            For j = 1 To GpWidth
+                tmp_point = (i - 1) * GpWidth
+                W_count = j + tmp_point
+                KeyBtn = New Button
+                KeyBtn.Font = tmp_Font
+                KeyBtn.Name = "KeyBtn" & W_count
+                KeyBtn.Location = New Point(tmp_x, tmp_y)
+                KeyBtn.Height = KeyHeight
+                KeyBtn.AutoEllipsis = True
+                KeyBtn.AutoSize = False
+                ' Columns 5 to 7 of every row form the number pad. tmp_point1 runs 1 to 12, giving
+                ' 1-9 on rows 1 to 3 and then 0, 00 and "." on row 4.
+                If W_count >= 5 + tmp_point And W_count <= 7 + tmp_point Then
+                    KeyBtn.Font = num_Font
+                    Select Case tmp_point1
+                        Case 10
+                            KeyBtn.Text = "0"
+                        Case 11
+                            KeyBtn.Text = "00"
+                        Case 12
+                            KeyBtn.Text = "."
+                        Case Else
+                            KeyBtn.Text = tmp_point1
+                    End Select
+                    AddHandler KeyBtn.Click, AddressOf MyKbFunc
+                    tmp_point1 = tmp_point1 + 1
+                Else
+                    Try
+                        ' Entries are looked up by W_count - 1, so button n shows the row ranked n
+                        ' - 1. A missing entry throws, and the button is left blank with no click
+                        ' handler.
+                        new_key_set = Key_info(W_count - 1)
+                        KeyBtn.Text = new_key_set("STR")
+                        KeyBtn.Tag = new_key_set("FUNC")
+                        AddHandler KeyBtn.Click, AddressOf MyKbFunc
+                    Catch eq As Exception
+                        KeyBtn.Text = ""
+                    End Try
+                End If
+
+                ' 處理大按鈕
+                If W_count = key_chk Then
+                    KeyBtn.Width = KeySize * 2 + tmp_size
+                    j = j + 1
+                Else
+                    KeyBtn.Width = KeySize
+                End If
+
+                tmp_x = tmp_x + (KeySize + tmp_size)
+                TarPanel.Controls.Add(KeyBtn)
+            Next
+            tmp_x = start_x
+            tmp_y = tmp_y + (KeyHeight + tmp_size)
+        Next
+        Return ""
+    End Function
+    Sub MyKbFunc(ByVal sender As Object, ByVal e As EventArgs)
+        Dim kb_str = Trim(sender.text)
+        Dim kb_tag = Trim(sender.tag)
+        Dim Kb_Set
+        ' "00" is numeric, so it is sent as two "0" keystrokes.
+        If (IsNumeric(kb_str) = True) Or (kb_str = ".") Then
+            MySendKey(kb_str)
+        Else
+            Kb_Set = kb_str
+            Select Case Kb_Set
+                ' Keys are matched by their label text, not by FUNC. If two functions share a
+                ' label, the first case wins.
+                Case Basic_Key_Set("DEL_DOCKET")
+                    PlayKeySound()
+                    TarForm.setShoping("CLEAN", "")
+                Case Basic_Key_Set("DEL")
+                    TarForm.setShoping("DEL", "")
+                Case Basic_Key_Set("CLEAN")
+                    Call MySendKey("ESC")
+                Case Basic_Key_Set("BACKSPACE")
+                    Call MySendKey("BACKSPACE")
+                Case Basic_Key_Set("SHOPING_DISCOUNT")
+                    PlayKeySound()
+                    TarForm.setShoping("SHOPING_DISCOUNT", "")
+                Case Basic_Key_Set("DISCOUNT_INPUT")
+                    PlayKeySound()
+                    TarForm.setShoping("DISCOUNT_INPUT", "")
+                Case Basic_Key_Set("MONEYCHECKOUT")
+                    PlayKeySound()
+                    TarForm.setShoping("MONEYCHECKOUT", "")
+                Case Basic_Key_Set("RETURN_GOODS")
+                    PlayKeySound()
+                    TarForm.setShoping("RETURN_GOODS", "")
+                Case Else
+                    ' 預設按下鍵盤按鈕後自動對應鍵盤聲音
+                    PlayKeySound()
+                    ' Only keys without a special label reach here, and they run by their FUNC
+                    ' tag.
+                    TarForm.RunPosKeyFunc(kb_tag)
+            End Select
+        End If
+        ' 回到主群
+        TarForm.RunPosKeyFunc("ChgFocus")
+
+    End Sub
+
+    Function MySendKey(ByVal KeyStr) As Object
+        Dim i, tmp_key
+        Dim Kb_Set
+
+        Kb_Set = Trim(KeyStr)
+
+        Dim user_keyin_len = Len(Kb_Set)
+        Select Case Kb_Set
+            Case "."
+                ' VK_DECIMAL is used because Asc(".") is 46, which is the virtual key for Delete.
+                tmp_key = 110
+                keybd_event(tmp_key, &H2 Or &H0, 0, 0)
+                ' The second call, with flag 2, releases the key pressed just above.
+                keybd_event(tmp_key, 0, &H2, 0)
+            Case "ESC"
+                tmp_key = 27
+                keybd_event(tmp_key, &H2 Or &H0, 0, 0)
+                keybd_event(tmp_key, 0, &H2, 0)
+            Case "BACKSPACE"
+                tmp_key = 8
+                keybd_event(tmp_key, &H2 Or &H0, 0, 0)
+                keybd_event(tmp_key, 0, &H2, 0)
+
+            Case Else
+                For i = 1 To user_keyin_len
+                    tmp_key = Asc(Mid(Kb_Set, i, 1))
+                    keybd_event(tmp_key, &H2 Or &H0, 0, 0)
+                    keybd_event(tmp_key, 0, &H2, 0)
+                Next
+        End Select
+
+        Return ""
+    End Function
+
+End Class

@@ -1,0 +1,108 @@
+Public Class Form_QryPrice
+    Public MainInputVar
+    Private Sub Form_QryPrice_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+        ' Refocuses the entry each time the window is activated, so scanned input lands in the
+        ' box.
+        TextBox_inp.Focus()
+    End Sub
+
+    Private Sub Form_QryPrice_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Centres over Form_pos. For example, (1024 - 354) / 2 gives x = 335.
+        Me.Location = New Point((Form_pos.Width - Me.Size.Width) / 2, (Form_pos.Height - Me.Size.Height) / 2)
+        Me.Tag = 0
+        ' Lets this form's KeyPress see every key first, even while Button1 has focus.
+        Me.KeyPreview = True
+        MainInputVar = TextBox_inp
+
+        Me.Text = _LANGDATA("CHECK_PRICE") & _LANGDATA("WINDOWS")
+        Label_inp.Text = _LANGDATA("INPUT")
+        Label2.Text = _LANGDATA("NAME1")
+        Label1.Text = _LANGDATA("PRICE")
+        Button1.Text = _LANGDATA("CLOSE")
+    End Sub
+
+    Private Sub Form_QryPrice_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
+        Dim KeySym
+        Dim Keycount = Asc(e.KeyChar)
+        Dim KeyCancel = False
+
+        Dim lp As Object = MainInputVar, lp_cnt
+
+        lp_cnt = Len(Trim(lp.Text))
+        PlayKeySound()
+        Select Case Keycount
+            Case 13
+                If lp.Text <> "" Then
+                    Dim ary As Object = SchGoods(lp.Text, "")
+                    Try
+                        Label_name.Text = ary("gs_name")
+                        Label_price.Text = ary("gs_price0")
+                    Catch ex As Exception
+                        Label_price.Text = "--"
+                        Label_name.Text = "--"
+                    End Try
+                    ' Clears the entry after each lookup so the next scan starts empty. The labels
+                    ' keep the last result.
+                    lp.Text = ""
+                End If
+                KeyCancel = True
+            Case 27
+                lp.Text = ""
+                KeyCancel = True
+            ' Apostrophe and backslash are always dropped, even when the text box has focus.
+            Case 39
+                KeyCancel = True
+            Case 92
+                KeyCancel = True
+            Case Else
+                ' When the text box has focus it types the key itself, so the key is passed
+                ' through here. Appending it manually as well would double every character.
+                If MainInputVar.Focused = False Then
+                    Dim Isalpha = (Keycount >= 65 And Keycount <= 90) Or (Keycount >= 97 And Keycount <= 122)
+                    If Not Isalpha And Not IsNumeric(e.KeyChar) And Keycount <> 46 And Keycount <> 8 And Keycount <> 45 Then
+                        KeyCancel = True
+                        Exit Select
+                    Else
+                        Select Case Keycount
+                            Case 46
+                                ' A decimal point is accepted only after some text and only once.
+                                KeySym = InStr(lp.Text, ".")
+                                If lp_cnt = 0 Then
+                                    KeyCancel = True
+                                Else
+                                    If KeySym = 0 Then
+                                        lp.Text = lp.Text & e.KeyChar
+                                        KeyCancel = False
+                                    Else
+                                        KeyCancel = True
+                                    End If
+                                End If
+                            ' A minus sign is accepted only as the first character.
+                            Case 45
+                                If lp_cnt = 0 Then
+                                    lp.Text = lp.Text & e.KeyChar
+                                    KeyCancel = False
+                                Else
+                                    KeyCancel = True
+                                End If
+                            Case 8
+                                If lp_cnt > 0 Then
+                                    lp.Text = Mid(lp.Text, 1, lp_cnt - 1)
+                                End If
+                                KeyCancel = True
+                            Case Else
+                                lp.Text = lp.Text & e.KeyChar
+                                KeyCancel = False
+                        End Select
+                    End If
+                Else
+                    KeyCancel = False
+                End If
+        End Select
+        e.Handled = KeyCancel
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Me.Close()
+    End Sub
+End Class
