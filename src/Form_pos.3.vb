@@ -95,7 +95,7 @@ Partial Public Class Form_pos
 
             Case "ALL_DISCOUNT"
                 '全場打折
-                setShoping("ALL_DISCOUNT")
+                setShoping("ALL_DISCOUNT", "")
 
             Case Else
                 MsgBox("執行< " & FuncKey & " >的相關處理")

@@ -148,6 +148,9 @@ Public Class main_win
         ' All menus stay disabled until the login form grants rights.
         upd_menu(0)
 
+        ' The parent is set before Show: Mono recreates a shown child's window when its own Load
+        ' sets it, and Load then runs twice.
+        Form_login.MdiParent = Me
         Form_login.Show()
         Form_login.Focus()
 
@@ -246,6 +249,7 @@ Public Class main_win
     End Sub
     '
     Private Function OpenMyChildren(ByVal FromObj)
+        FromObj.MdiParent = Me
         FromObj.Show()
         FromObj.Focus()
 

@@ -1,0 +1,65 @@
+# Shared by start.sh and test.sh (sourced): installs from Debian's packages what this machine
+# lacks, builds the program with its stand-ins, and brings up MariaDB, CUPS and a display.
+ROOT=$(cd "$(dirname "${BASH_SOURCE[0]}")/.." && pwd)
+OUT=$ROOT/src/bin/Debug
+DATA=$ROOT/data
+SOCK=$DATA/mysqld.sock
+export FONTCONFIG_FILE=$ROOT/scripts/fonts.conf
+SUDO=; [ "$(id -u)" = 0 ] || SUDO=sudo
+
+PACKAGES="mono-runtime libmono-system-windows-forms4.0-cil libmono-system-data4.0-cil
+  libmono-system-drawing4.0-cil libmono-system-management4.0-cil
+  libmono-system-configuration-install4.0-cil libmono-system-transactions4.0-cil
+  mariadb-server xvfb openbox xdotool imagemagick fonts-arphic-uming gcc libc6-dev libxtst-dev
+  cups printer-driver-cups-pdf"
+
+install_missing() {
+    local missing=
+    for p in $PACKAGES; do dpkg -s "$p" >/dev/null 2>&1 || missing="$missing $p"; done
+    if [ -n "$missing" ]; then
+        $SUDO apt-get update -q
+        $SUDO env DEBIAN_FRONTEND=noninteractive apt-get install -y -q --no-install-recommends $missing
+    fi
+}
+
+# Builds $1 (a .vbproj), then the C stand-ins for the Windows DLLs into each output folder given.
+build() {
+    dotnet build "$1" -v q -nologo
+    shift
+    for out in "$@"; do
+        for n in kernel32 winmm tsclib; do gcc -shared -fPIC -O2 -o "$out/lib$n.so" "$ROOT/stubs/$n.c"; done
+        gcc -shared -fPIC -O2 -o "$out/libuser32.so" "$ROOT/stubs/user32.c" -lX11 -lXtst
+    done
+}
+
+sql() { mariadb --no-defaults --socket="$SOCK" -uroot "$@"; }
+
+# MariaDB in the project's data folder on 127.0.0.1:3306; database, user and tables on first start.
+start_db() {
+    mkdir -p "$DATA"
+    if ! mariadb-admin --no-defaults --socket="$SOCK" -uroot ping >/dev/null 2>&1; then
+        [ -d "$DATA/db/mysql" ] || mariadb-install-db --no-defaults --datadir="$DATA/db" --user="$(id -un)" \
+            --auth-root-authentication-method=normal >/dev/null
+        mariadbd --no-defaults --datadir="$DATA/db" --socket="$SOCK" --pid-file="$DATA/mariadbd.pid" \
+            --log-error="$DATA/mariadbd.log" --bind-address=127.0.0.1 --port=3306 --user="$(id -un)" \
+            --lower-case-table-names=1 --sql-mode='' --character-set-server=utf8mb4 &
+        for _ in $(seq 60); do mariadb-admin --no-defaults --socket="$SOCK" -uroot ping >/dev/null 2>&1 && break; sleep 1; done
+    fi
+    sql -e "CREATE DATABASE IF NOT EXISTS pos CHARACTER SET utf8mb4;
+        CREATE USER IF NOT EXISTS 'pos'@'localhost' IDENTIFIED BY 'pos';
+        CREATE USER IF NOT EXISTS 'pos'@'127.0.0.1' IDENTIFIED BY 'pos';
+        GRANT ALL ON pos.* TO 'pos'@'localhost'; GRANT ALL ON pos.* TO 'pos'@'127.0.0.1';"
+    [ -n "$(sql -N -e "SHOW TABLES FROM pos LIKE 'pos_user'")" ] || sql pos < "$ROOT/src/seltavel.sql"
+}
+
+# Xvfb with openbox (Mono can't maximize a window without a window manager) where there is no DISPLAY.
+start_display() {
+    [ -n "${DISPLAY:-}" ] && return
+    export DISPLAY=:99
+    if [ ! -e /tmp/.X11-unix/X99 ]; then
+        Xvfb :99 -screen 0 1280x1024x24 -nolisten tcp >/dev/null 2>&1 &
+        for _ in $(seq 30); do [ -e /tmp/.X11-unix/X99 ] && break; sleep 0.5; done
+        openbox >/dev/null 2>&1 &
+        sleep 1
+    fi
+}
