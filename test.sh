@@ -11,4 +11,4 @@ start_db
 start_display
 RUNNER=$(dotnet nuget locals global-packages --list | sed 's/^global-packages: *//')xunit.runner.console/2.9.3/tools/net48/xunit.console.exe
 cd "$TESTS"
-MONO_IOMAP=all mono "$RUNNER" seltavel.Tests.dll -noshadow "$@"
+MONO_IOMAP=all mono "$RUNNER" seltavel.Tests.dll -noshadow -noappdomain "$@"

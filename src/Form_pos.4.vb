@@ -137,7 +137,7 @@ Partial Public Class Form_pos
                 ' the panel in the same position.
                 Name4Publish = "btn" & NewFocus3
                 If NowPageNo > 0 Then
-                    OutSize.Controls(Name4Publish).Dispose()
+                    OutSize.Controls.Item(Name4Publish).Dispose()
                 End If
 
                 newpanel = New Panel

@@ -48,7 +48,7 @@ Partial Public Class Form_pos
                 objPanel.ColumnStyles.Add(New ColumnStyle(SizeType.Absolute, OneRborder))
                 scrollHpos += OneRborder + objPanel.CellBorderStyle
             Next
-            Dim ckSsql = "SELECT count(*) FROM " & tableName & wherecse
+            Dim ckSsql = "SELECT count(*) FROM (SELECT a.ca_sn FROM " & tableName & wherecse & ") AS t"
             countData = objMysql.query_mysql(ckSsql, "one", MsgBoxResult.No)
             ' Twelve categories per page. For example, 25 categories give Ceiling(25 / 12) = 3
             ' pages, and no rows still give one page.
@@ -100,7 +100,7 @@ Partial Public Class Form_pos
                 ' and disposed before its replacement is added. The naming must stay one name per
                 ' cell.
                 If pageSize > 0 Then
-                    objPanel.Controls(ColElementName).Dispose()
+                    objPanel.Controls.Item(ColElementName).Dispose()
                 End If
 
                 btn = New Button
@@ -163,7 +163,7 @@ Partial Public Class Form_pos
             End If
         End If
         pageSize = pageSize + 1
-        GS_SetData("Page") = CurPage
+        GC_SetData("Page") = CurPage
         RunPosKeyFunc("ChgFocus")
         Return ""
     End Function

@@ -80,7 +80,7 @@ Partial Public Class Form_pos
             rs = ListView_buy.FocusedItem.SubItems(2)
             If Not rs.text = U Then
                 Dim i = Val(ListView_buy.FocusedItem.SubItems(3).Text)
-                Dim sumItem = ListView_buy.FocusedItem.SubItems(4)
+                Dim sumItem = ListView_buy.FocusedItem.SubItems(5)
                 rs.text = U
                 ' The line total is column 3 times the new value, e.g. 12.5 × 4 = 50.
                 sumItem.text = i * U

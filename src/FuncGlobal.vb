@@ -70,11 +70,11 @@ Public Class TshopCar
 
                 Dim objPanel = TarPanelObj.FocusedItem
                 ' This flips the sign of column 3 and writes its product with column 2 into column
-                ' 4. For example, 50 and 2 become -50 and -100. Calling it again flips the sign
+                ' 5. For example, 50 and 2 become -50 and -100. Calling it again flips the sign
                 ' back.
                 Dim tmpint = Val(objPanel.SubItems.Item(3).Text) * -1
                 objPanel.SubItems.Item(3).Text = tmpint
-                objPanel.SubItems.Item(4).Text = tmpint * Val(objPanel.SubItems.Item(2).Text)
+                objPanel.SubItems.Item(5).Text = tmpint * Val(objPanel.SubItems.Item(2).Text)
 
             Else
                 MsgBox(msg)

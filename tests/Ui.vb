@@ -17,7 +17,10 @@ Public Module Ui
     Private Started As Boolean
     Private WithEvents Watch As System.Windows.Forms.Timer
     Private ReadOnly Handled As New HashSet(Of Form)
+    Private ReadOnly Seen As New List(Of Form)
+    Private ReadOnly Waiting As New Dictionary(Of Form, DateTime)
     Private ReadOnly Answers As New Queue(Of KeyValuePair(Of Type, Action(Of Form)))
+    Private HandlerFailure As Exception
     ''' <summary>Texts of the message boxes shown since Begin.</summary>
     Public ReadOnly Messages As New List(Of String)
     ''' <summary>Modal forms that no handler was queued for; they were closed.</summary>
@@ -49,9 +52,17 @@ Public Module Ui
                      Catch ex As Exception
                          failure = ex
                      End Try
+                     ' Closed dialogs are disposed here, where GDI+ still works; Mono's finalizers
+                     ' would dispose them at exit, after it is gone, and crash.
+                     For Each f In Seen.Where(Function(x) Not x.Visible).ToList()
+                         f.Dispose()
+                         Seen.Remove(f)
+                     Next
                      done.Set()
                  End Sub)
         done.Wait()
+        If failure Is Nothing Then failure = HandlerFailure
+        HandlerFailure = Nothing
         If failure IsNot Nothing Then ExceptionDispatchInfo.Capture(failure).Throw()
     End Sub
 
@@ -87,9 +98,34 @@ Public Module Ui
         f.Button1.PerformClick()
     End Sub
 
-    ''' <summary>The next modal form, which must be a T, is handed to handler once it shows.</summary>
+    ''' <summary>
+    ''' The next modal form, which must be a T, is handed to handler once it shows; a failure in the
+    ''' handler closes the form and fails the test.
+    ''' </summary>
     Public Sub OnDialog(Of T As Form)(ByVal handler As Action(Of T))
-        Answers.Enqueue(New KeyValuePair(Of Type, Action(Of Form))(GetType(T), Sub(f) handler(DirectCast(f, T))))
+        Answers.Enqueue(New KeyValuePair(Of Type, Action(Of Form))(GetType(T),
+            Sub(f)
+                Try
+                    handler(DirectCast(f, T))
+                Catch ex As Exception
+                    If HandlerFailure Is Nothing Then HandlerFailure = ex
+                    f.Close()
+                End Try
+            End Sub))
+    End Sub
+
+    ''' <summary>Pumps the UI until condition holds, for at most five seconds.</summary>
+    Public Sub WaitFor(ByVal condition As Func(Of Boolean))
+        Dim limit = DateTime.Now.AddSeconds(5)
+        Do Until condition() OrElse DateTime.Now > limit
+            Application.DoEvents()
+            Thread.Sleep(10)
+        Loop
+    End Sub
+
+    ''' <summary>A click on a control, as the mouse gives it (OnClick).</summary>
+    Public Sub Click(ByVal target As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {EventArgs.Empty})
     End Sub
 
     ''' <summary>Runs a query through the program's own connection; "one", "all" or "" as query_mysql.</summary>
@@ -97,21 +133,51 @@ Public Module Ui
         Return objMysql.query_mysql(text, mode, MsgBoxResult.No)
     End Function
 
+    ''' <summary>A statement with its values as parameters @p0, @p1, …</summary>
+    Public Sub Exec(ByVal text As String, ByVal ParamArray values() As Object)
+        Using cmd As New MySqlCommand(text, objMysql.conn)
+            For i = 0 To values.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, values(i))
+            Next
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    ''' <summary>Runs action from the message loop, after the tick has returned.</summary>
+    Private Sub Later(ByVal action As Action)
+        SynchronizationContext.Current.Post(Sub(state) action(), Nothing)
+    End Sub
+
     Private Sub Watch_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Watch.Tick
+        ' A modal form that is shown again (a default instance) is answered again.
+        Handled.RemoveWhere(Function(f) Not f.Visible)
+        For Each f In Waiting.Keys.Where(Function(x) Not x.Visible).ToList()
+            Waiting.Remove(f)
+        Next
         For Each f In Application.OpenForms.Cast(Of Form).ToList()
-            If Not f.Visible OrElse Not f.Modal OrElse Handled.Contains(f) Then Continue For
-            Handled.Add(f)
+            If Not f.Visible OrElse Not f.Modal OrElse Not f.IsHandleCreated OrElse Handled.Contains(f) Then Continue For
+            If Not Waiting.ContainsKey(f) Then Waiting(f) = DateTime.Now
+            Dim waited = DateTime.Now - Waiting(f)
             Dim shown = f
             If f.GetType().Name = "MessageBoxForm" Then
                 Messages.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
-                f.BeginInvoke(New Action(Sub() shown.DialogResult = DialogResult.Yes))
+                Later(Sub() shown.DialogResult = DialogResult.Yes)
+            ElseIf Form.ActiveForm IsNot f AndAlso waited < TimeSpan.FromSeconds(1) Then
+                ' Mono's Close ignores a modal form while another modal form is the active one.
+                Continue For
             ElseIf Answers.Count > 0 AndAlso Answers.Peek().Key.IsInstanceOfType(f) Then
                 Dim handler = Answers.Dequeue().Value
-                f.BeginInvoke(New Action(Sub() handler(shown)))
+                Later(Sub() handler(shown))
+            ElseIf waited < TimeSpan.FromSeconds(2) Then
+                ' A form may close itself (in its Load); one that stays is closed after a while.
+                Continue For
             Else
                 Unexpected.Add(f.GetType().Name)
-                f.BeginInvoke(New Action(Sub() shown.Close()))
+                Later(Sub() shown.Close())
             End If
+            Waiting.Remove(f)
+            Handled.Add(f)
+            Seen.Add(f)
         Next
     End Sub
 End Module
