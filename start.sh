@@ -6,5 +6,6 @@ install_missing
 build "$ROOT/src/seltavel.vbproj" "$OUT"
 start_db
 start_display
+start_printers
 cd "$OUT"
 MONO_IOMAP=all exec mono seltavel.exe "$@"

@@ -9,6 +9,7 @@ TESTS=$ROOT/tests/bin/Debug
 build "$ROOT/tests/seltavel.Tests.vbproj" "$OUT" "$TESTS"
 start_db
 start_display
+start_printers
 RUNNER=$(dotnet nuget locals global-packages --list | sed 's/^global-packages: *//')xunit.runner.console/2.9.3/tools/net48/xunit.console.exe
 cd "$TESTS"
 MONO_IOMAP=all mono "$RUNNER" seltavel.Tests.dll -noshadow -noappdomain "$@"

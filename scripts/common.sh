@@ -10,7 +10,7 @@ SUDO=; [ "$(id -u)" = 0 ] || SUDO=sudo
 PACKAGES="mono-runtime libmono-system-windows-forms4.0-cil libmono-system-data4.0-cil
   libmono-system-drawing4.0-cil libmono-system-management4.0-cil
   libmono-system-configuration-install4.0-cil libmono-system-transactions4.0-cil
-  mariadb-server xvfb openbox xdotool imagemagick fonts-arphic-uming gcc libc6-dev libxtst-dev
+  mariadb-server xvfb openbox xdotool imagemagick fonts-unifont gcc libc6-dev libxtst-dev
   cups printer-driver-cups-pdf"
 
 install_missing() {
@@ -62,4 +62,15 @@ start_display() {
         openbox >/dev/null 2>&1 &
         sleep 1
     fi
+}
+
+# CUPS with two PDF queues, INVOICE for receipts and LABEL for labels; cups-pdf writes into ~/PDF.
+# INVOICE is the default printer, which the print dialogs start with.
+start_printers() {
+    lpstat -r 2>/dev/null | grep -q "is running" || $SUDO cupsd
+    for _ in $(seq 20); do lpstat -r 2>/dev/null | grep -q "is running" && break; sleep 0.5; done
+    for q in INVOICE LABEL; do
+        lpstat -p "$q" >/dev/null 2>&1 || $SUDO lpadmin -p "$q" -E -v cups-pdf:/ -m lsb/usr/cups-pdf/CUPS-PDF_opt.ppd 2>/dev/null
+    done
+    lpstat -d 2>/dev/null | grep -q "system default" || $SUDO lpadmin -d INVOICE
 }

@@ -137,9 +137,10 @@ Public Class Form_PrintINV
         ' 12 rows: 16*12 + 3*12 + 1 = 229.
         Panel_list.Height = (LH * list_PageRec + LSpc * list_PageRec + Ly)
         ' Load prints at once and then closes, so the buttons only matter if Load never reaches
-        ' this point.
+        ' this point. The close waits until Show has returned: Mono disposes a minimized form
+        ' closed inside its own Show, and Show then fails on it.
         PrintGo()
-        Me.Close()
+        Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
     End Sub
 #End Region
 

@@ -77,7 +77,7 @@ Public Class Form_SELLREPORT_PRINT
         '-----------------------------------------------------
         DataGridView_list.Columns.Item("om_Odiscount").DisplayIndex = 5
         DataGridView_list.Columns.Item("om_Odiscount").Width = 60
-        DataGridView_list.Columns.Item("om_Odiscount").HeaderText = DGVHeaderInfo("om_Odiscount")
+        DataGridView_list.Columns.Item("om_Odiscount").HeaderText = _LANGDATA("SHOPING_DISCOUNT")
         DataGridView_list.Columns.Item("om_Odiscount").HeaderCell.Style.Alignment = MiddleRight
         DataGridView_list.Columns.Item("om_Odiscount").DefaultCellStyle.Alignment = MiddleRight
         '-----------------------------------------------------

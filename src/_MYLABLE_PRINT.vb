@@ -27,7 +27,9 @@ Public Class _MYLABLE_PRINT
     Private Declare Sub printlabel Lib "tsclib.dll" (ByVal NumberOfSet As String, ByVal NumberOfCopy As String)
     Private Declare Sub formfeed Lib "tsclib.dll" ()
     Private Declare Sub nobackfeed Lib "tsclib.dll" ()
-    Private Declare Sub windowsfont Lib "tsclib.dll" (ByVal X As Integer, ByVal Y As Integer, ByVal fontheight As Integer, ByVal rotation As Integer, ByVal fontstyle As Integer, ByVal fontunderline As Integer, ByVal FaceName As String, ByVal TextContent As String)
+    ' Plain LPStr: Mono cuts a VB Declare string copied back after the call at its length in
+    ' characters, which breaks Chinese text.
+    Private Declare Sub windowsfont Lib "tsclib.dll" (ByVal X As Integer, ByVal Y As Integer, ByVal fontheight As Integer, ByVal rotation As Integer, ByVal fontstyle As Integer, ByVal fontunderline As Integer, <Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.LPStr)> ByVal FaceName As String, <Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.LPStr)> ByVal TextContent As String)
 
     '宣告內部變數***************************************************************
     Dim MyDrive

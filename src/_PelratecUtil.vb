@@ -246,13 +246,13 @@ Public Class _PelratecUtil
         If TypeOf obj Is System.Windows.Forms.Panel Then
             pnl1 = obj
             bmp = New Bitmap(pnl1.Width, pnl1.Height)
-            obj.DrawToBitmap(bmp, New System.Drawing.Rectangle(0, 0, pnl1.Width, pnl1.Height))
+            DrawControlTree(obj, bmp, 0, 0)
             ' The control's bounds in its parent are used as page coordinates.
             e.Graphics.DrawImage(bmp, _bounds.left, _bounds.top)
         ElseIf TypeOf obj Is System.Windows.Forms.GroupBox Then
             grL1 = obj
             grbmp = New Bitmap(grL1.Width, grL1.Height)
-            obj.DrawToBitmap(grbmp, New System.Drawing.Rectangle(0, 0, grL1.Width, grL1.Height))
+            DrawControlTree(obj, grbmp, 0, 0)
             e.Graphics.DrawImage(grbmp, _bounds.left, _bounds.top)
         Else
             Dim textdrawFormat As New StringFormat(StringFormatFlags.LineLimit)
@@ -261,6 +261,23 @@ Public Class _PelratecUtil
         End If
         MyDraw = ""
     End Function
+
+    ''' <summary>
+    ''' Mono's Control.DrawToBitmap paints the control but none of its children, so each child is
+    ''' painted too, at its place in the bitmap, the first in z-order last.
+    ''' </summary>
+    Private Sub DrawControlTree(ByVal ctl As Control, ByVal target As Bitmap, ByVal x As Integer, ByVal y As Integer)
+        Using part As New Bitmap(Math.Max(1, ctl.Width), Math.Max(1, ctl.Height))
+            ctl.DrawToBitmap(part, New System.Drawing.Rectangle(0, 0, part.Width, part.Height))
+            Using g = Graphics.FromImage(target)
+                g.DrawImage(part, x, y)
+            End Using
+        End Using
+        For i = ctl.Controls.Count - 1 To 0 Step -1
+            Dim child = ctl.Controls(i)
+            If child.Visible Then DrawControlTree(child, target, x + child.Left, y + child.Top)
+        Next
+    End Sub
 
 
 End Class

@@ -148,9 +148,11 @@ Public Class main_win
         ' All menus stay disabled until the login form grants rights.
         upd_menu(0)
 
-        ' The parent is set before Show: Mono recreates a shown child's window when its own Load
-        ' sets it, and Load then runs twice.
+        ' The parent and the maximized state are set before Show, as in OpenMyChildren: Mono
+        ' recreates a shown child's window when its own Load sets the parent (Load then runs twice)
+        ' and maximizes it only after Load, which lays out for the smaller size.
         Form_login.MdiParent = Me
+        Form_login.WindowState = FormWindowState.Maximized
         Form_login.Show()
         Form_login.Focus()
 
@@ -249,7 +251,9 @@ Public Class main_win
     End Sub
     '
     Private Function OpenMyChildren(ByVal FromObj)
+        ' Set before Show, for Mono (see main_Load).
         FromObj.MdiParent = Me
+        FromObj.WindowState = FormWindowState.Maximized
         FromObj.Show()
         FromObj.Focus()
 
