@@ -468,7 +468,9 @@ Module Module1
                 End If
                 Return True
             Catch ex As Exception
-                SQLHandling(ex, MsgBoxResult.Yes)
+                ' Shown and returned, not counted: SQLHandling would reconnect from here until its
+                ' third error ends the program, and main_Load could never open Form_config.
+                MsgBox(ex.Message)
                 Return False
             End Try
         End Function
@@ -639,8 +641,7 @@ Module Module1
             End Using
 
             SQLAlign += 1
-            ' A failed reconnect inside conn_mysql reports through this same method, which raises
-            ' the counter again.
+            ' A failed reconnect inside conn_mysql shows its error there and returns.
             If conn.State <> ConnectionState.Open OrElse ErrMsg = "Server shutdown in progress" OrElse ErrMsg = "Connection unexpectedly terminated." Then
                 If SQLAlign < 3 Then
                     conn_mysql(0)

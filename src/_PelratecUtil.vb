@@ -151,8 +151,8 @@ Public Class _PelratecUtil
                 str_t = Trim(str)
                 '* 取標記
                 flag = Right(str, 2)
-                ' Replace removes every copy of the flag and of the prefix, not just the ends.
-                str_t = Replace(str_t, flag, "", 1, -1)
+                ' The flag comes off the end and, below, the prefix off the front.
+                str_t = Left(str_t, Len(str_t) - 2)
                 ' The flag is read in base 10 but written in base 16, so the two agree only while
                 ' the prefix is under 10 digits.
                 flag = Convert.ToInt32(CStr(flag), 10)
@@ -161,7 +161,7 @@ Public Class _PelratecUtil
                 '* 保留標記
                 str_l = Convert.ToInt32(CStr(str_b), 16)
                 '* 取實際字串
-                str_t = Replace(str_t, str_b, "", 1, -1)
+                str_t = Mid(str_t, flag + 1)
                 '* string.Length
                 str_p = System.Text.Encoding.GetEncoding(code_type).GetBytes(str_t).length
             Catch ex As Exception
