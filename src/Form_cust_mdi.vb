@@ -50,7 +50,8 @@ Public Class Form_cust_mdi
         End If
     End Sub
 
-    Private Sub ComboBox_a1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox_a1.TextChanged
+    ' SelectedIndexChanged as well: Mono raises no TextChanged when a drop-down list's choice changes.
+    Private Sub ComboBox_a1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox_a1.TextChanged, ComboBox_a1.SelectedIndexChanged
         If ComboBox_a1.Text <> "" Then
             SetPostA2(ComboBox_a2, ComboBox_a1.Text, "")
         End If

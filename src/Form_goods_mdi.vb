@@ -208,7 +208,8 @@ Public Class Form_goods_mdi
         Me.Close()
     End Sub
 
-    Private Sub ComboBox_gcm_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox_gcm.TextChanged
+    ' SelectedIndexChanged as well: Mono raises no TextChanged when a drop-down list's choice changes.
+    Private Sub ComboBox_gcm_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox_gcm.TextChanged, ComboBox_gcm.SelectedIndexChanged
         If ComboBox_gcm.Text <> "" Then
             Dim MyChkbItem_ca_main As MyChkbItem = If(ComboBox_gcm.SelectedIndex = -1, Nothing, TryCast(ComboBox_gcm.Items(ComboBox_gcm.SelectedIndex), MyChkbItem))
             Dim ca_sn

@@ -88,8 +88,36 @@ Public Class _PelratecUtil
         For i = 0 To i_rowcount - 1
             DGVobj.Columns.Item(i).SortMode = _sortMode
         Next
+        ' Mono drops a grid's generated columns, with how they were set up, whenever a page binds a
+        ' new table; each column's setup is kept and given to the column that replaces it.
+        If Not KeptColumns.ContainsKey(DGVobj) Then
+            KeptColumns(DGVobj) = New Dictionary(Of String, DataGridViewColumn)
+            AddHandler DGVobj.ColumnRemoved, AddressOf KeepColumn
+            AddHandler DGVobj.DataBindingComplete, AddressOf RestoreColumns
+        End If
         MyCloseDataGridViewSort = ""
     End Function
+
+    Private KeptColumns As New Dictionary(Of DataGridView, Dictionary(Of String, DataGridViewColumn))
+
+    Private Sub KeepColumn(ByVal sender As Object, ByVal e As DataGridViewColumnEventArgs)
+        KeptColumns(sender)(e.Column.DataPropertyName) = e.Column
+    End Sub
+
+    Private Sub RestoreColumns(ByVal sender As Object, ByVal e As EventArgs)
+        Dim kept = KeptColumns(sender)
+        Dim restored = CType(sender, DataGridView).Columns.Cast(Of DataGridViewColumn)().Where(Function(c) kept.ContainsKey(c.DataPropertyName))
+        For Each col In restored.OrderBy(Function(c) kept(c.DataPropertyName).DisplayIndex).ToList()
+            Dim old = kept(col.DataPropertyName)
+            col.Visible = old.Visible
+            col.HeaderText = old.HeaderText
+            col.Width = old.Width
+            col.SortMode = old.SortMode
+            col.DefaultCellStyle = old.DefaultCellStyle
+            col.HeaderCell.Style = old.HeaderCell.Style
+            col.DisplayIndex = old.DisplayIndex
+        Next
+    End Sub
     Function ChkSpcGoods(ByVal gs_sn, ByVal str)
         Dim _ans
 
