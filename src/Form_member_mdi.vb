@@ -54,6 +54,8 @@ Public Class Form_member_mdi
             'mdi新增模式
             Me.Button_del.Visible = False
             ur_sn = 0
+            ' A new member starts with no rights: Pow_tmp still holds the last member's.
+            upd_power(New String() {})
         End If
     End Sub
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click

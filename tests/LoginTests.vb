@@ -25,4 +25,16 @@ Public Class LoginTests
                    Assert.False(App.main_win.ToolStripMenuItem_POS.Enabled)
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub AnAccountWithoutRightsOrDisabledIsRefused()
+        Ui.Run(Sub()
+                   Ui.Begin()
+                   Ui.Exec("INSERT INTO pos_user (ur_id, ur_name, ur_pwd, ur_power, ur_quit) VALUES ('none', 'None', 'pw', '', 0), ('gone', 'Gone', 'pw', 'pos', 1)")
+                   Ui.Login("none", "pw")
+                   Ui.Login("gone", "pw")
+                   Assert.Equal({_LANGDATA("FORM_LOGIN_MSG_2"), _LANGDATA("FORM_LOGIN_MSG_3")}, Ui.Messages)
+                   Assert.Equal("-1", _MEMBER_INFO("SN"))
+               End Sub)
+    End Sub
 End Class

@@ -26,6 +26,12 @@ Public Class PosTests
         Return pos.Panel_main_kb.Controls.OfType(Of Button)().First(Function(b) CStr(b.Tag) = name OrElse b.Text = name)
     End Function
 
+    ''' <summary>The keypad types through the X server into the focused window: the POS's.</summary>
+    Private Shared Sub Focus(ByVal pos As Form_pos)
+        pos.Activate()
+        Ui.WaitFor(Function() Form.ActiveForm Is pos)
+    End Sub
+
     Private Shared Sub Press(ByVal pos As Form_pos, ByVal ParamArray names() As String)
         For Each n In names
             Key(pos, n).PerformClick()
@@ -43,6 +49,7 @@ Public Class PosTests
                    Shop()
                    AtPos(Sub(pos)
                              Dim input = pos.TextBox_input
+                             Focus(pos)
                              Press(pos, "1", "2", ".", "5", "00")
                              Ui.WaitFor(Function() input.Text = "12.500")
                              Assert.Equal("12.500", input.Text)
@@ -61,6 +68,7 @@ Public Class PosTests
         Ui.Run(Sub()
                    Shop()
                    AtPos(Sub(pos)
+                             Focus(pos)
                              pos.TextBox_input.Text = "4710001"
                              Press(pos, "ENTER")
                              Ui.WaitFor(Function() pos.ListView_buy.Items.Count = 1)

@@ -149,8 +149,6 @@ Public Module Ui
     End Sub
 
     Private Sub Watch_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Watch.Tick
-        ' A modal form that is shown again (a default instance) is answered again.
-        Handled.RemoveWhere(Function(f) Not f.Visible)
         For Each f In Waiting.Keys.Where(Function(x) Not x.Visible).ToList()
             Waiting.Remove(f)
         Next
@@ -177,6 +175,8 @@ Public Module Ui
             End If
             Waiting.Remove(f)
             Handled.Add(f)
+            ' A default instance shown again at once is a new showing to answer.
+            If Not Seen.Contains(f) Then AddHandler f.VisibleChanged, Sub(s, ev) If Not DirectCast(s, Form).Visible Then Handled.Remove(DirectCast(s, Form))
             Seen.Add(f)
         Next
     End Sub
