@@ -40,7 +40,8 @@ Public Class Form_cust_mdi
             TextBox_ct_name.Text = dd_tmp("ct_name")
             TextBox_ct_tel.Text = dd_tmp("ct_tel")
             TextBox_ct_add_str.Text = dd_tmp("ct_add_str")
-            DateTimePicker_bdate.Text = ct_bdate
+            ' Value, not Text: Mono parses Text only in the picker's own format, and not at all when empty.
+            If TypeOf ct_bdate Is Date Then DateTimePicker_bdate.Value = ct_bdate
             SetPostA1(ComboBox_a1, dd_tmp("ct_add_a1"))
             ComboBox_a2.Text = dd_tmp("ct_add_a2")
         Else
