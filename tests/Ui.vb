@@ -61,7 +61,7 @@ Public Module Ui
                      done.Set()
                  End Sub)
         done.Wait()
-        If failure Is Nothing Then failure = HandlerFailure
+        If HandlerFailure IsNot Nothing Then failure = HandlerFailure
         HandlerFailure = Nothing
         If failure IsNot Nothing Then ExceptionDispatchInfo.Capture(failure).Throw()
     End Sub
