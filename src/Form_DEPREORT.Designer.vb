@@ -120,7 +120,6 @@ Partial Class Form_DEPREORT
         Me.Button_dela.TabIndex = 14
         Me.Button_dela.Text = "DEL_AREA"
         Me.Button_dela.UseVisualStyleBackColor = True
-        Me.Button_dela.Visible = False
         '
         'Button_export
         '
@@ -131,7 +130,6 @@ Partial Class Form_DEPREORT
         Me.Button_export.TabIndex = 12
         Me.Button_export.Text = "匯出"
         Me.Button_export.UseVisualStyleBackColor = True
-        Me.Button_export.Visible = False
         '
         'Button_print
         '

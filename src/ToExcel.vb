@@ -53,7 +53,7 @@ Public Class ToExcel
             vXls.Quit()
         End If
         vXls.DisplayAlerts = True
-        System.Runtime.InteropServices.Marshal.ReleaseComObject(vXls)
+        If System.Runtime.InteropServices.Marshal.IsComObject(vXls) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(vXls)
         vXls = Nothing
         Return ""
     End Function

@@ -19,8 +19,9 @@ Public Module Ui
     Private ReadOnly Handled As New HashSet(Of Form)
     Private ReadOnly Seen As New List(Of Form)
     Private ReadOnly Waiting As New Dictionary(Of Form, DateTime)
-    Private ReadOnly Answers As New Queue(Of KeyValuePair(Of Type, Action(Of Form)))
+    Private ReadOnly Answers As New Queue(Of KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form)))
     Private HandlerFailure As Exception
+    Private UiFailure As Exception
     ''' <summary>Texts of the message boxes shown since Begin.</summary>
     Public ReadOnly Messages As New List(Of String)
     ''' <summary>Modal forms that no handler was queued for; they were closed.</summary>
@@ -62,7 +63,9 @@ Public Module Ui
                  End Sub)
         done.Wait()
         If HandlerFailure IsNot Nothing Then failure = HandlerFailure
+        If UiFailure IsNot Nothing Then failure = UiFailure
         HandlerFailure = Nothing
+        UiFailure = Nothing
         If failure IsNot Nothing Then ExceptionDispatchInfo.Capture(failure).Throw()
     End Sub
 
@@ -77,6 +80,8 @@ Public Module Ui
         If Watch Is Nothing Then
             Watch = New System.Windows.Forms.Timer With {.Interval = 50}
             Watch.Start()
+            ' An exception the window system catches in an event (such as Load) fails the test too.
+            AddHandler Application.ThreadException, Sub(s, ev) If UiFailure Is Nothing Then UiFailure = ev.Exception
         End If
         Sql("SELECT 1")
         Dim script As New MySqlScript(objMysql.conn, IO.File.ReadAllText("seltavel.sql"))
@@ -103,10 +108,15 @@ Public Module Ui
     ''' handler closes the form and fails the test.
     ''' </summary>
     Public Sub OnDialog(Of T As Form)(ByVal handler As Action(Of T))
-        Answers.Enqueue(New KeyValuePair(Of Type, Action(Of Form))(GetType(T),
+        OnDialog(Function(f) TypeOf f Is T, Sub(f) handler(DirectCast(f, T)))
+    End Sub
+
+    ''' <summary>The same for a modal form that matches, such as the framework's own file dialog.</summary>
+    Public Sub OnDialog(ByVal matches As Func(Of Form, Boolean), ByVal handler As Action(Of Form))
+        Answers.Enqueue(New KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form))(matches,
             Sub(f)
                 Try
-                    handler(DirectCast(f, T))
+                    handler(f)
                 Catch ex As Exception
                     If HandlerFailure Is Nothing Then HandlerFailure = ex
                     f.Close()
@@ -163,7 +173,7 @@ Public Module Ui
             ElseIf Form.ActiveForm IsNot f AndAlso waited < TimeSpan.FromSeconds(1) Then
                 ' Mono's Close ignores a modal form while another modal form is the active one.
                 Continue For
-            ElseIf Answers.Count > 0 AndAlso Answers.Peek().Key.IsInstanceOfType(f) Then
+            ElseIf Answers.Count > 0 AndAlso Answers.Peek().Key(f) Then
                 Dim handler = Answers.Dequeue().Value
                 Later(Sub() handler(shown))
             ElseIf waited < TimeSpan.FromSeconds(2) Then
