@@ -7,7 +7,8 @@ PACKAGES="$PACKAGES mono-devel libmono-system-xml-linq4.0-cil"
 install_missing
 TESTS=$ROOT/tests/bin/Debug
 build "$ROOT/tests/seltavel.Tests.vbproj" "$OUT" "$TESTS"
-start_db
+# The tests reload their own database, pos_test, and leave the program's alone.
+start_db pos_test
 start_display
 start_printers
 RUNNER=$(dotnet nuget locals global-packages --list | sed 's/^global-packages: *//')xunit.runner.console/2.9.3/tools/net48/xunit.console.exe

@@ -34,22 +34,26 @@ build() {
 
 sql() { mariadb --no-defaults --socket="$SOCK" -uroot "$@"; }
 
-# MariaDB in the project's data folder on 127.0.0.1:3306; database, user and tables on first start.
+# MariaDB in the project's data folder on 127.0.0.1:3306; database ($1, else pos), user and tables
+# on first start.
 start_db() {
     mkdir -p "$DATA"
     if ! mariadb-admin --no-defaults --socket="$SOCK" -uroot ping >/dev/null 2>&1; then
+        # A MariaDB that Debian's package started holds the port: stop it.
+        (echo >/dev/tcp/127.0.0.1/3306) 2>/dev/null && $SUDO service mariadb stop >/dev/null 2>&1
         [ -d "$DATA/db/mysql" ] || mariadb-install-db --no-defaults --datadir="$DATA/db" --user="$(id -un)" \
             --auth-root-authentication-method=normal >/dev/null
         mariadbd --no-defaults --datadir="$DATA/db" --socket="$SOCK" --pid-file="$DATA/mariadbd.pid" \
             --log-error="$DATA/mariadbd.log" --bind-address=127.0.0.1 --port=3306 --user="$(id -un)" \
-            --lower-case-table-names=1 --sql-mode='' --character-set-server=utf8mb4 &
+            --lower-case-table-names=1 --sql-mode='' --character-set-server=utf8mb4 2>>"$DATA/mariadbd.log" &
         for _ in $(seq 60); do mariadb-admin --no-defaults --socket="$SOCK" -uroot ping >/dev/null 2>&1 && break; sleep 1; done
     fi
-    sql -e "CREATE DATABASE IF NOT EXISTS pos CHARACTER SET utf8mb4;
+    local db=${1:-pos}
+    sql -e "CREATE DATABASE IF NOT EXISTS $db CHARACTER SET utf8mb4;
         CREATE USER IF NOT EXISTS 'pos'@'localhost' IDENTIFIED BY 'pos';
         CREATE USER IF NOT EXISTS 'pos'@'127.0.0.1' IDENTIFIED BY 'pos';
-        GRANT ALL ON pos.* TO 'pos'@'localhost'; GRANT ALL ON pos.* TO 'pos'@'127.0.0.1';"
-    [ -n "$(sql -N -e "SHOW TABLES FROM pos LIKE 'pos_user'")" ] || sql pos < "$ROOT/src/seltavel.sql"
+        GRANT ALL ON $db.* TO 'pos'@'localhost'; GRANT ALL ON $db.* TO 'pos'@'127.0.0.1';"
+    [ -n "$(sql -N -e "SHOW TABLES FROM $db LIKE 'pos_user'")" ] || sql "$db" < "$ROOT/src/seltavel.sql"
 }
 
 # Xvfb with openbox (Mono can't maximize a window without a window manager) where there is no DISPLAY.

@@ -36,6 +36,9 @@ Public Module Ui
 
     Public Sub Run(ByVal body As Action)
         If UiThread Is Nothing Then
+            ' The tests' own database, set in their my.ini before the program's Module1 reads it.
+            Dim ini As New IniClass("my.ini")
+            ini.MdiIniValue("VER", "HD", New _PelratecUtil().my_cod64V3("pos_test", ""))
             UiThread = New Thread(Sub()
                                       For Each a In Work.GetConsumingEnumerable()
                                           a()
