@@ -3,6 +3,8 @@
 ''' stand-in, which writes into a file named after the printer), on the CUPS PDF queues INVOICE and
 ''' LABEL that test.sh makes.
 ''' </summary>
+Imports System.Drawing
+
 Public Class PrintTests
     Private Shared Sub Config(ByVal id As String, ByVal value As String)
         Ui.Exec("REPLACE INTO myconfig (id, cont1) VALUES (@p0, @p1)", id, value)
@@ -99,6 +101,36 @@ Public Class PrintTests
                    Assert.Contains("BARCODE 10,55,""39"",96,1,0,2,4,""4710002""", label)
                    Assert.Contains("""Cola""", label)
                    Assert.DoesNotContain("Tea", label)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ThePrintedSalesReportCarriesItsRows()
+        Ui.Run(Sub()
+                   Ui.Begin()
+                   Ui.Exec("INSERT INTO goods_out_main (om_no, om_bill_sn, om_date, ct_sn, om_money, om_Smoney, om_ur_no) VALUES (1, 'P1', now(), -1, 100, 100, 1)")
+                   Ui.Login("admin", "admin")
+                   App.main_win.ToolStripMenuItem_SELLREPORT.PerformClick()
+                   Dim dark = 0
+                   Ui.OnDialog(Of Form_SELLREPORT_PRINT)(Sub(f)
+                                                             Dim panel = f.Panel_center
+                                                             Using page As New Bitmap(panel.Right + 10, panel.Bottom + 10)
+                                                                 Using g = Graphics.FromImage(page)
+                                                                     g.Clear(Color.White)
+                                                                     PelratecUtil.MyDraw(panel, New Printing.PrintPageEventArgs(g, Rectangle.Empty, Rectangle.Empty, New Printing.PageSettings()))
+                                                                 End Using
+                                                                 ' The grid's rows, where the page shows the docket.
+                                                                 Dim grid = f.DataGridView_list
+                                                                 For x = panel.Left + grid.Left To panel.Left + grid.Right - 1
+                                                                     For y = panel.Top + grid.Top To panel.Top + grid.Top + 3 * grid.RowTemplate.Height
+                                                                         If page.GetPixel(x, y).GetBrightness() < 0.3 Then dark += 1
+                                                                     Next
+                                                                 Next
+                                                             End Using
+                                                             f.Button4.PerformClick()
+                                                         End Sub)
+                   App.Form_SELLREPORT.Button_print.PerformClick()
+                   Assert.True(dark > 100, "the grid is not on the page")
                End Sub)
     End Sub
 End Class
