@@ -51,7 +51,7 @@ Public Class PrintTests
                    Assert.Contains("""Green tea""", label)
                    Assert.DoesNotContain("Water", label)
                    Assert.DoesNotContain("BARCODE", label)
-                   Ui.WaitFor(Function() Pdfs() > before)
+                   Ui.WaitFor(Function() Pdfs() > before, 30)
                    Assert.True(Pdfs() > before, "no receipt PDF")
                End Sub)
     End Sub

@@ -127,9 +127,9 @@ Public Module Ui
             End Sub))
     End Sub
 
-    ''' <summary>Pumps the UI until condition holds, for at most five seconds.</summary>
-    Public Sub WaitFor(ByVal condition As Func(Of Boolean))
-        Dim limit = DateTime.Now.AddSeconds(5)
+    ''' <summary>Pumps the UI until condition holds, for at most the seconds given.</summary>
+    Public Sub WaitFor(ByVal condition As Func(Of Boolean), Optional ByVal seconds As Integer = 5)
+        Dim limit = DateTime.Now.AddSeconds(seconds)
         Do Until condition() OrElse DateTime.Now > limit
             Application.DoEvents()
             Thread.Sleep(10)
