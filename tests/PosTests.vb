@@ -49,16 +49,19 @@ Public Class PosTests
                    Shop()
                    AtPos(Sub(pos)
                              Dim input = pos.TextBox_input
-                             Focus(pos)
-                             Press(pos, "1", "2", ".", "5", "00")
-                             Ui.WaitFor(Function() input.Text = "12.500")
-                             Assert.Equal("12.500", input.Text)
-                             Press(pos, "BACKSPACE")
-                             Ui.WaitFor(Function() input.Text = "12.50")
-                             Assert.Equal("12.50", input.Text)
-                             Press(pos, "CLEAN")
-                             Ui.WaitFor(Function() input.Text = "")
-                             Assert.Equal("", input.Text)
+                             ' A key that the X server handed elsewhere (the focus moving) is pressed once more.
+                             Dim keyIn = Sub(keys As String(), expected As String)
+                                             For attempt = 1 To 2
+                                                 Focus(pos)
+                                                 Press(pos, keys)
+                                                 Ui.WaitFor(Function() input.Text = expected, 3)
+                                                 If input.Text = expected Then Exit For
+                                             Next
+                                             Assert.Equal(expected, input.Text)
+                                         End Sub
+                             keyIn({"1", "2", ".", "5", "00"}, "12.500")
+                             keyIn({"BACKSPACE"}, "12.50")
+                             keyIn({"CLEAN"}, "")
                          End Sub)
                End Sub)
     End Sub
