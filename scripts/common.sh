@@ -56,16 +56,17 @@ start_db() {
     [ -n "$(sql -N -e "SHOW TABLES FROM $db LIKE 'pos_user'")" ] || sql "$db" < "$ROOT/src/seltavel.sql"
 }
 
-# Xvfb with openbox (Mono can't maximize a window without a window manager) where there is no DISPLAY.
+# Xvfb with openbox (Mono can't maximize a window without one) where no display answers; a socket
+# or lock that a gone Xvfb left behind is removed first.
 start_display() {
-    [ -n "${DISPLAY:-}" ] && return
+    xdotool getdisplaygeometry >/dev/null 2>&1 && return
     export DISPLAY=:99
-    if [ ! -e /tmp/.X11-unix/X99 ]; then
-        Xvfb :99 -screen 0 1280x1024x24 -nolisten tcp >/dev/null 2>&1 &
-        for _ in $(seq 30); do [ -e /tmp/.X11-unix/X99 ] && break; sleep 0.5; done
-        openbox >/dev/null 2>&1 &
-        sleep 1
-    fi
+    xdotool getdisplaygeometry >/dev/null 2>&1 && return
+    $SUDO rm -f /tmp/.X11-unix/X99 /tmp/.X99-lock
+    Xvfb :99 -screen 0 1280x1024x24 -nolisten tcp >/dev/null 2>&1 &
+    for _ in $(seq 30); do xdotool getdisplaygeometry >/dev/null 2>&1 && break; sleep 0.5; done
+    openbox >/dev/null 2>&1 &
+    sleep 1
 }
 
 # CUPS with two PDF queues, INVOICE for receipts and LABEL for labels; cups-pdf writes into ~/PDF.
