@@ -93,11 +93,11 @@ Public Class Form_goods
         SetGcmSel(ComboBox_gcm, CaSn, "set_spc")
     End Sub
 
-    ' SelectedIndexChanged as well: Mono raises no TextChanged when a drop-down list's choice changes.
     ''' <summary>
     ''' Empty text means all main categories (CaSn = 0). Text that is not a list item is rejected,
     ''' and the sub-category list is then left unchanged.
     ''' </summary>
+    ' SelectedIndexChanged as well: Mono raises no TextChanged when a drop-down list's choice changes.
     Private Sub ComboBox_gcm_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox_gcm.TextChanged, ComboBox_gcm.SelectedIndexChanged
         Dim cb As Object = ComboBox_gcm
         If cb.Text <> "" Then
@@ -116,10 +116,10 @@ Public Class Form_goods
         SetGcs(ComboBox_gcs, CaSn, C2Sn, "set_spc")
     End Sub
 
-    ' SelectedIndexChanged as well: Mono raises no TextChanged when a drop-down list's choice changes.
     ''' <summary>
     ''' Any change of sub-category reruns the search from page 1.
     ''' </summary>
+    ' SelectedIndexChanged as well: Mono raises no TextChanged when a drop-down list's choice changes.
     Private Sub ComboBox_gcs_TextChanged1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox_gcs.TextChanged, ComboBox_gcs.SelectedIndexChanged
         GoSch()
     End Sub
