@@ -175,6 +175,8 @@ Partial Public Class Form_pos
 
         GS_SetData.Add("TLPobj", TableLayoutPanel_gs)
         GS_SetData("Page") = 1
+        ' No category with goods on sale leaves "SN" unset: category 0, no WHERE.
+        If Not GS_SetData.ContainsKey("SN") Then GS_SetData("SN") = 0
 
 
         SetupPanel_GS(GS_SetData)

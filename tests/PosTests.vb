@@ -44,6 +44,17 @@ Public Class PosTests
     End Function
 
     <Fact>
+    Public Sub OpensOnTheShippedDataWithNoCategories()
+        Ui.Run(Sub()
+                   Ui.Begin()
+                   Ui.Login("admin", "admin")
+                   Dim opened = False
+                   AtPos(Sub(pos) opened = pos.Visible)
+                   Assert.True(opened)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub KeypadTypesIntoTheInput()
         Ui.Run(Sub()
                    Shop()
