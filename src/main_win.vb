@@ -235,6 +235,9 @@ Public Class main_win
         pos = New Form_pos()
 
         pos.ShowDialog()
+        ' Disposed here, not by Mono's finalizer: there its Dispose lets go of the windows it owns
+        ' and lays them out with fonts already finalized, which ends the program.
+        pos.Dispose()
 
 
     End Sub

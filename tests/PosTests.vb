@@ -340,4 +340,32 @@ Public Class PosTests
                    Assert.Equal({_LANGDATA("CLOSEPOSWIN") & vbCrLf & vbCrLf}, Ui.Messages)
                End Sub)
     End Sub
+
+    ''' <summary>
+    ''' The POS left with EXITPOS and the sales report's print window left after a preview, then
+    ''' collected: on Mono a window finalized while it owns dialogs ends the process, and the run.
+    ''' </summary>
+    <Fact>
+    Public Sub ClosedPosAndReportPrintWindowsAreCollectedWithTheProgramAlive()
+        Ui.Run(Sub()
+                   Shop()
+                   Ui.OnDialog(Of Form_pos)(Sub(pos) Press(pos, "EXITPOS"))
+                   App.main_win.ToolStripMenuItem_POS.PerformClick()
+                   App.main_win.ToolStripMenuItem_SELLREPORT.PerformClick()
+                   Dim previewed = False
+                   Ui.OnDialog(Of Form_SELLREPORT_PRINT)(Sub(f)
+                                                             Ui.OnDialog(Of PrintPreviewDialog)(Sub(p)
+                                                                                                    previewed = True
+                                                                                                    p.Close()
+                                                                                                End Sub)
+                                                             f.Button_preview.PerformClick()
+                                                             f.Button4.PerformClick()
+                                                         End Sub)
+                   Ui.Click(App.Form_SELLREPORT.Button_print)
+                   Assert.True(previewed)
+                   Ui.Forget()
+               End Sub)
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
+    End Sub
 End Class

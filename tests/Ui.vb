@@ -127,6 +127,13 @@ Public Module Ui
             End Sub))
     End Sub
 
+    ''' <summary>Lets go of the closed modal forms undisposed, as the program leaves them.</summary>
+    Public Sub Forget()
+        Seen.Clear()
+        Handled.Clear()
+        Waiting.Clear()
+    End Sub
+
     ''' <summary>Pumps the UI until condition holds, for at most the seconds given.</summary>
     Public Sub WaitFor(ByVal condition As Func(Of Boolean), Optional ByVal seconds As Integer = 5)
         Dim limit = DateTime.Now.AddSeconds(seconds)
