@@ -238,6 +238,8 @@ Public Class Form_SELLREPORT_PRINT
         Dim MyDialog As New PrintDialog
         MyDialog.Document = Me.PrintText
         If MyDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            ' Mono's preview leaves its own controller on the document, which then prints nothing.
+            Me.PrintText.PrintController = New System.Drawing.Printing.StandardPrintController
             Me.PrintText.Print()
             ' Printing leaves the grid on the last page, so page 1 is reloaded for the screen and
             ' the next job.

@@ -127,10 +127,22 @@ Public Class PrintTests
                                                                      Next
                                                                  Next
                                                              End Using
+                                                             ' PRINT after a preview, OK in the print dialog.
+                                                             Ui.OnDialog(Of PrintPreviewDialog)(Sub(p)
+                                                                                                    ' Shown long enough to draw its page.
+                                                                                                    Ui.WaitFor(Function() False, 1)
+                                                                                                    p.Close()
+                                                                                                End Sub)
+                                                             f.Button_preview.PerformClick()
+                                                             Ui.OnDialog(Function(d) d.GetType().Name = "DialogForm", Sub(d) d.AcceptButton.PerformClick())
+                                                             f.Button_print.PerformClick()
                                                              f.Button4.PerformClick()
                                                          End Sub)
+                   Dim before = Pdfs()
                    App.Form_SELLREPORT.Button_print.PerformClick()
                    Assert.True(dark > 100, "the grid is not on the page")
+                   Ui.WaitFor(Function() Pdfs() > before, 30)
+                   Assert.True(Pdfs() > before, "no report PDF")
                End Sub)
     End Sub
 End Class
