@@ -27,13 +27,13 @@ Public Class Form_DEPREORT
         ' of these steps matters.
         Me.TempTableObk.TargetSn = tar_sn
         Me.TempTableObk.TargetTable = Me.now_tab
-        ' Every row selected here carries the same literal tar_sn and tar_date, so all rows for
-        ' this form share one tmp_sn that later queries filter on. Money is rounded per department
-        ' after summing.
-        tmpsql = String.Format("SELECT '{0}','{1}',c.ca_name,SUM( od_amt )  as Tamt, ROUND(SUM( od_amt * od_price )) as Smoney ,c.ca_idx", Me.tar_sn, Me.tar_date)
-        tmpsql = tmpsql & " FROM `goods_out_detail` AS a, goods AS b, goods_cat_main as c"
-        tmpsql = tmpsql & " WHERE(a.gs_sn = b.gs_sn And b.ca_sn <> 0 And b.ca_sn = c.ca_sn)"
-        tmpsql = tmpsql & " GROUP BY b.ca_sn"
+        ' Every row selected here carries the same literal tar_sn, so all rows for this form share
+        ' one tmp_sn that later queries filter on, and the day of its sales, which the date range
+        ' filters on. Money is rounded per department and day after summing.
+        tmpsql = String.Format("SELECT '{0}',date_format(d.om_date , '%Y/%m/%d'),c.ca_name,SUM( od_amt )  as Tamt, ROUND(SUM( od_amt * od_price )) as Smoney ,c.ca_idx", Me.tar_sn)
+        tmpsql = tmpsql & " FROM `goods_out_detail` AS a, goods AS b, goods_cat_main as c, goods_out_main as d"
+        tmpsql = tmpsql & " WHERE(a.gs_sn = b.gs_sn And b.ca_sn <> 0 And b.ca_sn = c.ca_sn And a.om_no = d.om_no)"
+        tmpsql = tmpsql & " GROUP BY b.ca_sn, date_format(d.om_date , '%Y/%m/%d')"
 
         Tdebug_show(tmpsql)
 
@@ -139,10 +139,9 @@ Public Class Form_DEPREORT
 
         Dim SWhere = If(Me.MySubWhere = "", Me.now_Where, Me.now_Where & Me.MySubWhere)
 
-        sql = "SELECT c.ca_name,SUM( od_amt )  as Tamt, SUM( od_amt * od_price ) as Smoney "
-        sql = sql & "FROM `goods_out_detail` AS a, goods AS b, goods_cat_main as c"
-        sql = sql & " WHERE(a.gs_sn = b.gs_sn And b.ca_sn <> 0 And b.ca_sn = c.ca_sn)"
-        sql = sql & "GROUP BY c.ca_idx"
+        ' The rows hold no discounts, so those two are 0 and the collected money is the sales.
+        sql = "SELECT SUM( quy_money ) as Som_money, 0 as Som_Odiscount, 0 as Som_Sdiscount, SUM( quy_money ) as Som_Smoney "
+        sql = sql & "FROM " & Me.now_tab & SWhere
 
         data_set = objMysql.query_mysql(sql, "all", MsgBoxResult.No)
         tmp = data_set(0)
@@ -184,8 +183,9 @@ Public Class Form_DEPREORT
         Dim now_record As Integer
         Dim page_count
 
+        Me.Set_SEACH(1)
         Dim SWhere = If(Me.MySubWhere = "", Me.now_Where, Me.now_Where & Me.MySubWhere)
-        sql = "SELECT count(*) FROM " & Me.now_tab & SWhere
+        sql = "SELECT count(DISTINCT quy_name) FROM " & Me.now_tab & SWhere
 
         Me.now_Total_Rec = objMysql.query_mysql(sql, "one", MsgBoxResult.No)
         ' Rounds up: 45 rows / 20 = 2.25 gives 3 pages, and 40 rows gives 2. Zero rows still gives
@@ -214,9 +214,9 @@ Public Class Form_DEPREORT
         Me.Label_page.Text = _LANGDATA("PAGE1") & ": " & now_pageNo & " / " & Me.now_Total_Page
 
 
-        ' ORDER BY idx keeps the page contents stable between LIMIT offsets. MySQL reads LIMIT as
-        ' offset, count.
-        sql = "SELECT *  FROM " & Me.now_tab & SWhere & " ORDER BY idx " & " LIMIT " & now_record & "," & pageRec
+        ' One line per department, summed over the days of the range. ORDER BY idx keeps the page
+        ' contents stable between LIMIT offsets. MySQL reads LIMIT as offset, count.
+        sql = "SELECT tmp_sn, quy_date, quy_name, SUM(quy_amt) as quy_amt, SUM(quy_money) as quy_money, idx  FROM " & Me.now_tab & SWhere & " GROUP BY quy_name ORDER BY idx " & " LIMIT " & now_record & "," & pageRec
         Me.now_Adapter = objMysql.query_mysql(sql, "Adapter", MsgBoxResult.No)
         Me.now_Adapter.Fill(data_set, Me.now_tab)
 
@@ -228,6 +228,7 @@ Public Class Form_DEPREORT
             Me.Button_export.Visible = False
         End If
         Me.my_DataBindingComplete(DataGridView_list)
+        Me.SetPanel_count(Me.PcountInfo)
         Me.Label_Trec.Text = _LANGDATA("REC_COUNT") & ":" & Me.now_Total_Rec
         Return True
     End Function
@@ -254,9 +255,10 @@ Public Class Form_DEPREORT
     End Sub
     Private Function Set_SEACH(ByVal mode)
 
-        Dim ST As String = Me.DateTimePicker_S.Text
-        Dim ET As String = Me.DateTimePicker_E.Text
-        Me.MySubWhere = String.Format(" WHERE (date_format(om_date , '%Y/%m/%d') >= '{0}' and date_format(om_date , '%Y/%m/%d') <= '{1}' ) ", ST, ET)
+        ' The pickers' values in their own format: Mono gives a picker no Text before it is shown.
+        Dim ST As String = Format(Me.DateTimePicker_S.Value, Me.DateTimePicker_S.CustomFormat)
+        Dim ET As String = Format(Me.DateTimePicker_E.Value, Me.DateTimePicker_E.CustomFormat)
+        Me.MySubWhere = String.Format(" AND (quy_date >= '{0}' and quy_date <= '{1}' ) ", ST, ET)
 
         Return ""
     End Function
@@ -298,8 +300,8 @@ Public Class Form_DEPREORT
         If SDialog2.ShowDialog = Windows.Forms.DialogResult.OK Then
             '刪除動作
             Dim SWhere = If(Me.MySubWhere = "", Me.now_Where, Me.now_Where & Me.MySubWhere)
-            ' Uses the same filter as the listing, so only rows with this form's tmp_sn are
-            ' removed from the temporary table.
+            ' Uses the same filter as the listing, so only rows with this form's tmp_sn and a day
+            ' in the range are removed from the temporary table.
             Dim sql As String = "DELETE FROM " & Me.now_tab & SWhere
 
             objMysql.query_mysql(sql, "", MsgBoxResult.No)

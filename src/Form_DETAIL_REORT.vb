@@ -34,10 +34,11 @@ Public Class Form_DETAIL_REORT
         TempTableObk.TargetSn = tar_sn
         TempTableObk.TargetTable = now_tab
         'goods_out_detail
-        SQL = String.Format("SELECT '{0}','{1}',b.gs_name,b.gs_id,b.gs_bcode,SUM( od_amt )  as Tamt, ROUND(SUM( od_amt * od_price )) as Smoney ,c.ca_name", tar_sn, tar_date)
-        SQL &= " FROM `goods_out_detail` AS a, goods AS b, goods_cat_main as c"
-        SQL &= " WHERE(a.gs_sn = b.gs_sn And b.ca_sn <> 0 And b.ca_sn = c.ca_sn)"
-        SQL &= " GROUP BY a.gs_sn"
+        ' One row per goods and day of its sales; the date range filters on the day.
+        SQL = String.Format("SELECT '{0}',date_format(d.om_date , '%Y/%m/%d'),b.gs_name,b.gs_id,b.gs_bcode,SUM( od_amt )  as Tamt, ROUND(SUM( od_amt * od_price )) as Smoney ,c.ca_name", tar_sn)
+        SQL &= " FROM `goods_out_detail` AS a, goods AS b, goods_cat_main as c, goods_out_main as d"
+        SQL &= " WHERE(a.gs_sn = b.gs_sn And b.ca_sn <> 0 And b.ca_sn = c.ca_sn And a.om_no = d.om_no)"
+        SQL &= " GROUP BY a.gs_sn, date_format(d.om_date , '%Y/%m/%d')"
 
         Tdebug_show(SQL)
         ' Tdebug_show above receives only the SELECT part, not this INSERT prefix.
@@ -151,10 +152,9 @@ Public Class Form_DETAIL_REORT
             tmp_where = now_Where & MySubWhere
         End If
 
-        Dim SQL = "SELECT c.ca_name,SUM( od_amt )  as Tamt, SUM( od_amt * od_price ) as Smoney "
-        SQL &= "FROM `goods_out_detail` AS a, goods AS b, goods_cat_main as c"
-        SQL &= " WHERE(a.gs_sn = b.gs_sn And b.ca_sn <> 0 And b.ca_sn = c.ca_sn)"
-        SQL &= "GROUP BY b.ca_sn"
+        ' The rows hold no discounts, so those two are 0 and the collected money is the sales.
+        Dim SQL = "SELECT SUM( quy_money ) as Som_money, 0 as Som_Odiscount, 0 as Som_Sdiscount, SUM( quy_money ) as Som_Smoney "
+        SQL &= "FROM " & now_tab & tmp_where
 
         RecordCount = objMysql.query_mysql(SQL, "all", MsgBoxResult.No)
         Som_rec = RecordCount(0)
@@ -198,13 +198,14 @@ Public Class Form_DETAIL_REORT
         Dim DS As New DataSet
         Dim SQL = ""
         Dim tmp_where
+        Set_SEACH(1)
         If MySubWhere = "" Then
             tmp_where = now_Where
         Else
             tmp_where = now_Where & MySubWhere
         End If
 
-        SQL = "SELECT count(*) FROM " & now_tab & tmp_where
+        SQL = "SELECT count(DISTINCT quy_id) FROM " & now_tab & tmp_where
         now_Total_Rec = objMysql.query_mysql(SQL, "one", MsgBoxResult.No)
         ' Partial pages round up and an empty table still shows one page. For example, 45 rows
         ' give 2.25, so 3 pages; 40 give 2; 0 give 1.
@@ -231,7 +232,8 @@ Public Class Form_DETAIL_REORT
         Label_page.Text = _LANGDATA("PAGE1") & ": " & output_page & " / " & now_Total_Page
 
         '將list資料存入 DS
-        SQL = "SELECT *  FROM " & now_tab & tmp_where & " ORDER BY ca_name,quy_name " & " LIMIT " & tmp & "," & rec_ps
+        ' One line per goods, summed over the days of the range.
+        SQL = "SELECT tmp_sn, quy_date, quy_name, quy_id, quy_bcode, SUM(quy_amt) as quy_amt, SUM(quy_money) as quy_money, ca_name  FROM " & now_tab & tmp_where & " GROUP BY quy_id ORDER BY ca_name,quy_name " & " LIMIT " & tmp & "," & rec_ps
         now_Adapter = objMysql.query_mysql(SQL, "Adapter", MsgBoxResult.No)
         Me.now_Adapter.Fill(DS, now_tab)
         DataGridView_list.DataSource = DS.Tables(now_tab)
@@ -242,6 +244,7 @@ Public Class Form_DETAIL_REORT
 
         ' This runs after binding so the relabeling below sees the rows of the current page.
         my_DataBindingComplete(DataGridView_list)
+        SetPanel_count(PcountInfo)
         Label_Trec.Text = _LANGDATA("REC_COUNT") & ":" & now_Total_Rec
         Return True
     End Function
@@ -266,12 +269,13 @@ Public Class Form_DETAIL_REORT
 
     End Sub
     Private Function Set_SEACH(ByVal mode)
-        Dim S_date = DateTimePicker_S.Text
-        Dim E_date = DateTimePicker_E.Text
+        ' The pickers' values in their own format: Mono gives a picker no Text before it is shown.
+        Dim S_date = Format(DateTimePicker_S.Value, DateTimePicker_S.CustomFormat)
+        Dim E_date = Format(DateTimePicker_E.Value, DateTimePicker_E.CustomFormat)
 
         ' The dates are compared as text, so the picker's configured format must produce the same
-        ' yyyy/mm/dd shape. Otherwise the range does not order correctly.
-        MySubWhere = String.Format(" WHERE (date_format(om_date , '%Y/%m/%d') >= '{0}' and date_format(om_date , '%Y/%m/%d') <= '{1}' ) ", S_date, E_date)
+        ' yyyy/mm/dd shape as quy_date. Otherwise the range does not order correctly.
+        MySubWhere = String.Format(" AND (quy_date >= '{0}' and quy_date <= '{1}' ) ", S_date, E_date)
         Return ""
     End Function
 
@@ -338,7 +342,7 @@ Public Class Form_DETAIL_REORT
             End If
 
             ' Rows are deleted from the temporary table only, limited by the same filter as the
-            ' shown list.
+            ' shown list: this form's tmp_sn and the days of the range.
             SQL = "DELETE FROM " & now_tab & tmp_where
             objMysql.query_mysql(SQL, "", MsgBoxResult.No)
             ' The list is reloaded from page 1 so the page count reflects the remaining rows.

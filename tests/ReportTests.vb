@@ -91,17 +91,31 @@ Public Class ReportTests
     End Sub
 
     <Fact>
-    Public Sub TheDepartmentReportSumsByMainCategoryOnceAndEmptiesItsTableOnClose()
+    Public Sub TheDepartmentReportSumsTheRangeByMainCategoryDeletesItAndEmptiesItsTableOnClose()
         Ui.Run(Sub()
                    Sales()
                    App.main_win.DEPREORTToolStripMenuItem.PerformClick()
                    Dim report = App.Form_DEPREORT
+                   ' Today's sales, then from yesterday on, with the totals of the range.
                    Assert.Equal("Drinks,Snacks", Cells(report.DataGridView_list, "quy_name"))
+                   Assert.Equal("3,1", Cells(report.DataGridView_list, "quy_amt"))
+                   Assert.Equal("100,35", Cells(report.DataGridView_list, "quy_money"))
+                   Assert.Equal("135", report.Label_om_money.Text)
+                   report.DateTimePicker_S.Value = Date.Today.AddDays(-1)
                    Assert.Equal("4,1", Cells(report.DataGridView_list, "quy_amt"))
                    Assert.Equal("125,35", Cells(report.DataGridView_list, "quy_money"))
+                   Assert.Equal("160", report.Label_om_Smoney.Text)
                    ' Load again, as Mono does when a child's parent is set in its own Load.
                    GetType(Form).GetMethod("OnLoad", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(report, {EventArgs.Empty})
-                   Assert.Equal("2", Ui.Sql("SELECT count(*) FROM temp_depreort"))
+                   Assert.Equal("3", Ui.Sql("SELECT count(*) FROM temp_depreort"))
+                   ' DEL_AREA over today leaves yesterday's row.
+                   report.DateTimePicker_S.Value = Date.Today
+                   Ui.OnDialog(Of Dialog2)(Sub(d) d.OK_Button.PerformClick())
+                   report.Button_dela.PerformClick()
+                   Assert.Equal(0, report.DataGridView_list.Rows.Count)
+                   Assert.Equal("0", report.Label_om_money.Text)
+                   report.DateTimePicker_S.Value = Date.Today.AddDays(-1)
+                   Assert.Equal("Drinks 1", Cells(report.DataGridView_list, "quy_name") & " " & Cells(report.DataGridView_list, "quy_amt"))
                    report.Close()
                    Assert.Equal("0", Ui.Sql("SELECT count(*) FROM temp_depreort"))
                End Sub)
@@ -114,10 +128,17 @@ Public Class ReportTests
                    App.main_win.DETAILREORTToolStripMenuItem.PerformClick()
                    Dim report = App.Form_DETAIL_REORT
                    Assert.Equal("Drinks-" & _LANGDATA("MONEYTODEP") & ",Tea,Chips", Cells(report.DataGridView_list, "quy_name"))
+                   Assert.Equal("1,2,1", Cells(report.DataGridView_list, "quy_amt"))
+                   Assert.Equal("135", report.Label_om_money.Text)
+                   report.DateTimePicker_S.Value = Date.Today.AddDays(-1)
                    Assert.Equal("1,3,1", Cells(report.DataGridView_list, "quy_amt"))
+                   ' DEL_AREA over today leaves yesterday's row.
+                   report.DateTimePicker_S.Value = Date.Today
                    Ui.OnDialog(Of Dialog2)(Sub(d) d.OK_Button.PerformClick())
                    report.Button_dela.PerformClick()
                    Assert.Equal(0, report.DataGridView_list.Rows.Count)
+                   report.DateTimePicker_S.Value = Date.Today.AddDays(-1)
+                   Assert.Equal("Tea 1", Cells(report.DataGridView_list, "quy_name") & " " & Cells(report.DataGridView_list, "quy_amt"))
                    Assert.Equal("4", Ui.Sql("SELECT count(*) FROM goods_out_detail"))
                End Sub)
     End Sub
