@@ -220,7 +220,7 @@ Public Class Form_member_mdi
         intI = 1
         For Each itemData In Menu_info
             itmCheckBox = Me.GroupBox1.Controls.Item("CheckBox" & intI)
-            hasPw = Strings.Filter(PwrAry, itemData.key, True, vbTextCompare)
+            hasPw = Array.FindAll(CType(PwrAry, String()), Function(p) StrComp(p, itemData.key, vbTextCompare) = 0)
             If hasPw.Length > 0 Then
                 itmCheckBox.Checked = True
                 Pow_tmp(itemData.key) = True

@@ -61,7 +61,8 @@ Public Class Form_login
         End If
         Dim AUTH As String() = Split(power, ",")
         For Each _MENU In Menu_info
-            AUTH_FOUND = Filter(AUTH, _MENU.key, True, CompareMethod.Text)
+            ' A right counts only where it is the whole key, not a part of another code.
+            AUTH_FOUND = Array.FindAll(AUTH, Function(a) StrComp(a, _MENU.key, CompareMethod.Text) = 0)
             If AUTH_FOUND.Length > 0 Then
                 Power_info(_MENU.key) = True
             Else

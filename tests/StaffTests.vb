@@ -44,6 +44,19 @@ Public Class StaffTests
                    App.main_win.ToolStripMenuItem_logout.PerformClick()
                    Ui.Login("amy", "pw")
                    Assert.Equal({"goods", "pos"}, Menu_info.Where(Function(m) m.Value.Enabled).Select(Function(m) m.Key))
+                   ' A right counts only as a whole code, not inside another one.
+                   Ui.Exec("UPDATE pos_user SET ur_power='possys,goods' WHERE ur_id='amy'")
+                   App.main_win.ToolStripMenuItem_logout.PerformClick()
+                   Ui.Login("amy", "pw")
+                   Assert.Equal({"goods"}, Menu_info.Where(Function(m) m.Value.Enabled).Select(Function(m) m.Key))
+                   App.main_win.ToolStripMenuItem_logout.PerformClick()
+                   Ui.Login("admin", "admin")
+                   App.main_win.ToolStripMenuItem_member.PerformClick()
+                   EditRow(1, Sub(f)
+                                  Assert.Equal({False, False, True, False}, {f.CheckBox1.Checked, f.CheckBox2.Checked, f.CheckBox4.Checked, f.CheckBox5.Checked})
+                                  f.Button2.PerformClick()
+                              End Sub)
+                   Assert.Empty(Ui.Unexpected)
                End Sub)
     End Sub
 
