@@ -107,8 +107,8 @@ Public Class Form_PrintINV
                 OO += 1
             End If
         Next
-        '   税金和总计   '//銷售額+營業稅.5%:
-        Dim tax = Math.Round(Ptot_money * 0.05)
+        '   税金和总计   '//銷售額+營業稅.5%: the total holds the tax, so the tax is total - total / 1.05
+        Dim tax = Math.Round(Ptot_money - Ptot_money / 1.05)
         Dim sdem = "      "
         Dim tmp_list1 As New Dictionary(Of String, Object)
         tmp_list1("Align") = "R"
@@ -310,9 +310,9 @@ Public Class Form_PrintINV
         ' the chosen printer reaches PrintText.
         pdl.Document = PrintText
 
-        ' An empty printer setting or invalid settings make the user pick a printer. Otherwise the
-        ' configured printer is used with no dialog.
-        If INVOICE_PRINT_DRIVE = "" OrElse (pdl.PrinterSettings.IsValid = False) Then
+        ' An empty printer setting, or a configured printer that is not installed, makes the user
+        ' pick a printer. Otherwise the configured printer is used with no dialog.
+        If INVOICE_PRINT_DRIVE = "" OrElse Not New ArrayList(Printing.PrinterSettings.InstalledPrinters).Contains(INVOICE_PRINT_DRIVE) Then
             If pdl.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 PrintText.Print()
                 Chk_ok = 1

@@ -196,6 +196,8 @@ Public Class Form_SELLREPORT_PRINT
         If PageNum >= now_Total_Page Then
             e.HasMorePages = False
             PageNum = 1
+            ' The next job, also one started in the preview window, begins on page 1 again.
+            update_list(1)
         Else
             e.HasMorePages = True
             PageNum += 1
@@ -227,8 +229,8 @@ Public Class Form_SELLREPORT_PRINT
         Try
             MyDialog.Document = Me.PrintText
             MyDialog.ShowDialog()
-            ' Printing leaves the grid on the last page, so page 1 is reloaded for the screen and
-            ' the next job.
+            MyDialog.Dispose()
+            ' The job has already put page 1 back; this reload keeps the screen on it.
             update_list(1)
         Catch ex As Exception
             MessageBox.Show("有錯誤發生!無法預覽!")
@@ -241,8 +243,7 @@ Public Class Form_SELLREPORT_PRINT
             ' Mono's preview leaves its own controller on the document, which then prints nothing.
             Me.PrintText.PrintController = New System.Drawing.Printing.StandardPrintController
             Me.PrintText.Print()
-            ' Printing leaves the grid on the last page, so page 1 is reloaded for the screen and
-            ' the next job.
+            ' The job has already put page 1 back; this reload keeps the screen on it.
             update_list(1)
         End If
     End Sub

@@ -57,6 +57,40 @@ Public Class PrintTests
     End Sub
 
     <Fact>
+    Public Sub AnUninstalledInvoicePrinterIsChosenInTheDialogAndTheTaxIsTheTotalsShare()
+        Ui.Run(Sub()
+                   Ui.Begin()
+                   Ui.Login("admin", "admin")
+                   Ui.Exec("INSERT INTO goods (gs_id, gs_name, gs_price0, ca_sn) VALUES ('201', 'Kettle', 1050, 1)")
+                   For Each c In {"INVOICE_PRINT_YN:1", "INVOICE_PRINT_DRIVE:GONE", "INVOICE_SN:AB00000001"}
+                       Config(c.Split(":"c)(0), c.Split(":"c)(1))
+                   Next
+                   _MyConfig.reget_config("", "")
+                   Dim before = Pdfs()
+                   Dim money As String() = Nothing
+                   Ui.OnDialog(Of Form_pos)(Sub(pos)
+                                                pos.TextBox_input.Text = "201"
+                                                pos.Form_pos_KeyPress(pos.TextBox_input, New KeyPressEventArgs(ChrW(13)))
+                                                Ui.OnDialog(Of Form_checkout)(Sub(f) f.Button_save.PerformClick())
+                                                Ui.OnDialog(Function(d) d.GetType().Name = "DialogForm",
+                                                            Sub(d)
+                                                                Dim inv = Application.OpenForms.OfType(Of Form_PrintINV)().First()
+                                                                money = inv.Panel_list.Controls.OfType(Of Label)().Where(Function(l) l.Name.StartsWith("Label_GP")).Select(Function(l) l.Text.Trim()).ToArray()
+                                                                d.AcceptButton.PerformClick()
+                                                            End Sub)
+                                                pos.setShoping("MONEYCHECKOUT", "")
+                                                pos.Close()
+                                            End Sub)
+                   App.main_win.ToolStripMenuItem_POS.PerformClick()
+                   ' Sales 1000 and 5% tax 50 of the 1050 paid.
+                   Assert.Equal({"1000", "50", "1050"}, money.Skip(1).Take(3))
+                   Assert.Equal("1 AB00000001", Ui.Sql("SELECT concat(om_no,' ',om_invoice_sn) FROM inv_print"))
+                   Ui.WaitFor(Function() Pdfs() > before, 30)
+                   Assert.True(Pdfs() > before, "no receipt PDF")
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub InvoiceNumbersAdvanceAndWarnNearTheEndOfARoll()
         Ui.Run(Sub()
                    Ui.Begin()
@@ -108,7 +142,8 @@ Public Class PrintTests
     Public Sub ThePrintedSalesReportCarriesItsRows()
         Ui.Run(Sub()
                    Ui.Begin()
-                   Ui.Exec("INSERT INTO goods_out_main (om_no, om_bill_sn, om_date, ct_sn, om_money, om_Smoney, om_ur_no) VALUES (1, 'P1', now(), -1, 100, 100, 1)")
+                   ' Two pages of 40.
+                   Ui.Exec("INSERT INTO goods_out_main (om_no, om_bill_sn, om_date, ct_sn, om_money, om_Smoney, om_ur_no) SELECT seq, concat('P', seq), now(), -1, 100, 100, 1 FROM seq_1_to_41")
                    Ui.Login("admin", "admin")
                    App.main_win.ToolStripMenuItem_SELLREPORT.PerformClick()
                    Dim dark = 0
@@ -129,8 +164,9 @@ Public Class PrintTests
                                                              End Using
                                                              ' PRINT after a preview, OK in the print dialog.
                                                              Ui.OnDialog(Of PrintPreviewDialog)(Sub(p)
-                                                                                                    ' Shown long enough to draw its page.
+                                                                                                    ' Shown long enough to draw its pages; its own print starts on page 1.
                                                                                                     Ui.WaitFor(Function() False, 1)
+                                                                                                    Assert.Equal("P1", f.DataGridView_list.Rows(0).Cells("om_bill_sn").Value)
                                                                                                     p.Close()
                                                                                                 End Sub)
                                                              f.Button_preview.PerformClick()
