@@ -124,6 +124,8 @@ Public Class Form_gcm_mdi
 
         ' 1062 is MySQL's duplicate-key error. The follow-up steps run only when the result is 0.
         tmp_obj1 = my_SQLHandling(tmp_obj, 1062, "(" & name_str & ")" & _LANGDATA("HASEXISTED"))
+        ' A refused new row stays new, so the next save inserts it again.
+        If tmp_obj1 <> 0 And Form_goods_cat_main.mdi_mode <> "mdi" Then ca_sn = 0
         If tmp_obj1 = 0 Then
 
             ' The placeholder subcategory is the one with a negative c2_sn. It is created only

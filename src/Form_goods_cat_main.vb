@@ -112,6 +112,7 @@ Public Class Form_goods_cat_main
             NOW_ca_sn = DataGridView_gcm.DataSource.Rows(0)("ca_sn")
             NOW_ca_name = DataGridView_gcm.DataSource.Rows(0)("ca_name")
         End If
+        Call update_gcs_list(1)
         Return True
     End Function
 

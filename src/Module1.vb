@@ -155,6 +155,7 @@ Module Module1
         '--------------------------------------------------- 設定資料清單
         If mode = "set_spc" Then
             A1Obj.Items.Add(New MyChkbItem(0, "")) '清除選項
+            i2 = 1 ' the data items start after the blank one
         End If
         If GcmCount > 0 Then
             Dim j
@@ -216,6 +217,7 @@ Module Module1
         '--------------------------------------------------- 設定資料清單
         If mode = "set_spc" Then
             A1Obj2.Items.Add(New MyChkbItem(0, "")) '清除選項
+            i2 = 1 ' the data items start after the blank one
         End If
         If DataBoxData.count > 0 Then
             Dim j
@@ -307,11 +309,11 @@ Module Module1
         EnNum_KeyPress = True
         IsEn = KeyVal >= 65 AndAlso KeyVal <= 90 OrElse KeyVal >= 97 AndAlso KeyVal <= 122
         IsNum = KeyVal >= 48 AndAlso KeyVal <= 57
-        TextCount = Len(Trim(TarObj.Text))
+        TextCount = Len(TarObj.Text)
         Select Case KeyVal
             Case 8
                 If mode = 1 Then
-                    TarObj.Text = Mid(TarObj.Text, 1, TextCount - 1)
+                    If TextCount > 0 Then TarObj.Text = Mid(TarObj.Text, 1, TextCount - 1)
                     EnNum_KeyPress = True
                 Else
                     EnNum_KeyPress = False

@@ -29,11 +29,21 @@ Public Class GoodsTests
                    AddMain("Fruit", "1")
                    AddMain("Meat", "2")
                    AddMain("Fish", "2", True)
+                   ' A taken name is refused; the corrected one is then added.
+                   Ui.OnDialog(Of Form_gcm_mdi)(Sub(f)
+                                                    f.TextBox_ca_name.Text = "Meat"
+                                                    f.Button1_save.PerformClick()
+                                                    f.TextBox_ca_name.Text = "Fish"
+                                                    f.Button1_save.PerformClick()
+                                                    If f.Visible Then f.Button2.PerformClick()
+                                                End Sub)
+                   App.Form_goods_cat_main.Button_add.PerformClick()
                    Assert.Empty(Ui.Unexpected)
-                   Assert.Equal("1 Fruit 1;2 Meat 2", Ui.Sql("SELECT GROUP_CONCAT(ca_idx,' ',ca_name,' ',ca_id ORDER BY ca_sn SEPARATOR ';') FROM goods_cat_main"))
-                   Assert.Equal("-1 1 DEP;-2 2 DEP", Ui.Sql("SELECT GROUP_CONCAT(c2_sn,' ',ca_sn,' ',c2_name ORDER BY ca_sn SEPARATOR ';') FROM goods_cat_2"))
-                   Assert.Equal("DEP_3 1 -1 MONEYTODEP 0;DEP_4 2 -2 MONEYTODEP 0", Ui.Sql("SELECT GROUP_CONCAT(gs_id,' ',ca_sn,' ',c2_sn,' ',gs_name,' ',gs_show ORDER BY ca_sn SEPARATOR ';') FROM goods WHERE ca_sn>0"))
-                   Assert.Equal(2, App.Form_goods_cat_main.DataGridView_gcm.Rows.Count)
+                   Assert.Equal({"(" & _LANGDATA("NAME0") & ")" & _LANGDATA("HASEXISTED")}, Ui.Messages)
+                   Assert.Equal("1 Fruit 1;2 Meat 2;3 Fish 3", Ui.Sql("SELECT GROUP_CONCAT(ca_idx,' ',ca_name,' ',ca_id ORDER BY ca_sn SEPARATOR ';') FROM goods_cat_main"))
+                   Assert.Equal("-1 1 DEP;-2 2 DEP;-3 3 DEP", Ui.Sql("SELECT GROUP_CONCAT(c2_sn,' ',ca_sn,' ',c2_name ORDER BY ca_sn SEPARATOR ';') FROM goods_cat_2"))
+                   Assert.Equal("DEP_3 1 -1 MONEYTODEP 0;DEP_4 2 -2 MONEYTODEP 0;DEP_5 3 -3 MONEYTODEP 0", Ui.Sql("SELECT GROUP_CONCAT(gs_id,' ',ca_sn,' ',c2_sn,' ',gs_name,' ',gs_show ORDER BY ca_sn SEPARATOR ';') FROM goods WHERE ca_sn>0"))
+                   Assert.Equal(3, App.Form_goods_cat_main.DataGridView_gcm.Rows.Count)
                End Sub)
     End Sub
 
@@ -75,6 +85,22 @@ Public Class GoodsTests
                    Assert.Equal("Fruit", Ui.Sql("SELECT GROUP_CONCAT(ca_name) FROM goods_cat_main"))
                    Assert.Equal("0", Ui.Sql("SELECT count(*) FROM goods WHERE ca_sn=2"))
                    Assert.Empty(Ui.Unexpected)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PagingTheMainCategoriesShowsTheSubCategoriesOfThePagesFirst()
+        Ui.Run(Sub()
+                   Ui.Begin()
+                   Ui.Exec("INSERT INTO goods_cat_main (ca_sn, ca_idx, ca_name, ca_id) SELECT seq, seq, concat('C', seq), seq FROM seq_1_to_23")
+                   Ui.Exec("INSERT INTO goods_cat_2 (ca_sn, c2_idx, c2_name, c2_id) VALUES (1, 1, 'First', 1), (23, 1, 'Last', 1)")
+                   Ui.Login("admin", "admin")
+                   App.main_win.類別管理ToolStripMenuItem.PerformClick()
+                   Dim cats = App.Form_goods_cat_main
+                   Assert.Equal("First", cats.DataGridView_gcs.Rows(0).Cells("c2_name").Value)
+                   cats.Button_np.PerformClick()
+                   Assert.Equal("C23", cats.DataGridView_gcm.Rows(0).Cells("ca_name").Value)
+                   Assert.Equal("Last", cats.DataGridView_gcs.Rows(0).Cells("c2_name").Value)
                End Sub)
     End Sub
 
@@ -132,6 +158,9 @@ Public Class GoodsTests
                    list.TextBox_sch.Text = "tea"
                    list.ButtonSch.PerformClick()
                    Assert.Equal("Green tea", names())
+                   ' Fruit again offers the sub-category chosen before.
+                   list.ComboBox_gcm.SelectedIndex = list.ComboBox_gcm.Items.Cast(Of MyChkbItem)().ToList().FindIndex(Function(i) i.text = "Fruit")
+                   Assert.Equal("Pear", list.ComboBox_gcs.Text)
                End Sub)
     End Sub
 

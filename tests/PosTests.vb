@@ -244,6 +244,8 @@ Public Class PosTests
                                                            Dim keys = kb.Panel_en_kb.Controls.OfType(Of Button)()
                                                            For Each k In {"ESC", "A", "B", "1", "2", "3", "4", "5", "6", "7", "8", "ENTER"}
                                                                keys.First(Function(b) CStr(b.Tag) = k).PerformClick()
+                                                               ' A typed backspace on the emptied input.
+                                                               If k = "ESC" Then GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(kb, {New KeyPressEventArgs(ChrW(8))})
                                                            Next
                                                        End Sub)
                              Press(pos, "SET_INVOICE")
