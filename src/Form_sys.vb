@@ -34,7 +34,7 @@ Public Class Form_sys
         '檢查發票機是否啟動
         If _MyConfig.get_config("INVOICE_PRINT_YN", "cont1") = 1 Then
             ' Setting Checked here raises CheckedChanged, which also records 1 as the temporary
-            ' value. An unchecked box raises nothing, so that value is left as it was.
+            ' value.
             CheckBox_inv.Checked = True
             ComboBox_inv.Enabled = True
             TextBox_CompTitle.Enabled = True
@@ -79,10 +79,8 @@ Public Class Form_sys
         '儲存發票機
         Config_tmp.Clear()
         Config_tmp("id") = "INVOICE_PRINT_YN"
-        ' The saved on/off flag comes from the temporary value that the checkbox handler writes,
-        ' not from the checkbox itself, so if the box never changes while the form is open the
-        ' earlier temporary value is what gets saved.
-        Config_tmp("cont1") = Val(_MyConfig.get_config("INVOICE_PRINT_TMP", ""))
+        ' The saved on/off flag is the one the checkbox shows.
+        Config_tmp("cont1") = If(CheckBox_inv.Checked, 1, 0)
         _MyConfig.replace_config(Config_tmp)
 
         Config_tmp.Clear()
@@ -93,7 +91,7 @@ Public Class Form_sys
         '儲存標籤機
         Config_tmp.Clear()
         Config_tmp("id") = "LABEL_PRINT_YN"
-        Config_tmp("cont1") = Val(_MyConfig.get_config("LABEL_PRINT_TMP", ""))
+        Config_tmp("cont1") = If(CheckBox_LP.Checked, 1, 0)
         _MyConfig.replace_config(Config_tmp)
 
         Config_tmp.Clear()
@@ -178,7 +176,7 @@ Public Class Form_sys
             TextBox_CompInvNo.Enabled = False
             TextBox_mac.Enabled = False
         End If
-        ' The choice is kept as a temporary value until Save copies it to INVOICE_PRINT_YN.
+        ' The choice is also kept as a temporary value; Save stores the checkbox itself.
         _MyConfig.TmpTo_config("INVOICE_PRINT_TMP", barvar)
     End Sub
 
@@ -192,12 +190,13 @@ Public Class Form_sys
             ComboBox_LP.Enabled = False
             TextBox_LB_TIL.Enabled = False
         End If
-        ' The choice is kept as a temporary value until Save copies it to LABEL_PRINT_YN.
+        ' The choice is also kept as a temporary value; Save stores the checkbox itself.
         _MyConfig.TmpTo_config("LABEL_PRINT_TMP", barvar)
     End Sub
 
     Private Sub Button_poskeyset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_poskeyset.Click
         Dim Form_PosKeySet_Class As Form_PosKeySet = New Form_PosKeySet()
         Form_PosKeySet_Class.ShowDialog()
+        Form_PosKeySet_Class.Dispose()
     End Sub
 End Class

@@ -52,6 +52,14 @@ Public Class SettingsTests
         Ui.Run(Sub()
                    Ui.Begin()
                    Ui.Login("admin", "admin")
+                   ' Ticked, left unsaved for another menu, then saved unticked as shown.
+                   App.main_win.ToolStripMenuItem_sys.PerformClick()
+                   App.Form_sys.CheckBox_inv.Checked = True
+                   App.Form_sys.CheckBox_LP.Checked = True
+                   App.main_win.ToolStripMenuItem_member.PerformClick()
+                   SaveSettings(Sub(f) Assert.False(f.CheckBox_inv.Checked Or f.CheckBox_LP.Checked))
+                   Assert.Equal("0 0", _MyConfig.get_config("INVOICE_PRINT_YN", "cont1") & " " & _MyConfig.get_config("LABEL_PRINT_YN", "cont1"))
+                   Ui.Login("admin", "admin")
                    SaveSettings(Sub(f)
                                     f.CheckBox_inv.Checked = True
                                     f.ComboBox_inv.Text = "INVOICE"
