@@ -183,7 +183,7 @@ Public Class CreEnKeyBtn
         Dim NowStrLen, tempVar
         Dim Resault As Object = False
         tempVar = Trim(KeyStr)
-        NowStrLen = Len(Trim(TarForm.MainInputVar.Text))
+        NowStrLen = Len(TarForm.MainInputVar.Text)
         Select Case tempVar
             Case "ESC"
                 TarForm.MainInputVar.text = ""

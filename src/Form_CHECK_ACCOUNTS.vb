@@ -15,8 +15,11 @@ Public Class Form_CHECK_ACCOUNTS
         ' The amount is shown only after the password window. Cancelling it closes this window.
         Dim Form_ChkPwd As New Form_ChkPwd
         If Form_ChkPwd.ShowDialog() = DialogResult.Cancel Then
+            Form_ChkPwd.Dispose()
             Me.Close()
+            Exit Sub
         End If
+        Form_ChkPwd.Dispose()
 
         Label_money.Text = Form_pos.CommPos_CHECK_ACCOUNTS()
 

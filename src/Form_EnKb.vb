@@ -33,6 +33,7 @@ Public Class Form_EnKb
             Tdebug_show(_LANGDATA("INV_MSG3"))
             MsgBox(_LANGDATA("INV_MSG3"))
             Me.Close()
+            Exit Sub
         End If
 
         MainInputVar = TextBox_input

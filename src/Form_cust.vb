@@ -134,6 +134,7 @@ Public Class Form_cust
         Dim nwin_mdi As New Form_cust_mdi()
 
         nwin_mdi.ShowDialog()
+        nwin_mdi.Dispose()
     End Sub
 
     Private Sub Button_mdi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_mdi.Click

@@ -30,6 +30,7 @@ Public Class Form_cust_mdi
             If ct_sn < 0 Then
                 MsgBox(_LANGDATA("DEFAULTDATA0MSG"))
                 Me.Close()
+                Exit Sub
             End If
             If IsDBNull(dd_tmp("ct_bdate")) Then
                 ct_bdate = ""

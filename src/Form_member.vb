@@ -113,6 +113,7 @@ Public Class Form_member
         mdi_mode = "add"
         Dim d As New Form_member_mdi()
         d.ShowDialog()
+        d.Dispose()
     End Sub
 
     Private Sub Button_mdi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_mdi.Click

@@ -246,6 +246,7 @@ Partial Public Class Form_pos
                 If Form2.Tag = 1 Then
                     setShoping("moneycheckout_save", "")
                 End If
+                Form2.Dispose()
 
 
             Case "moneycheckout_save"

@@ -18,17 +18,16 @@ Public Class ListViewItemComparer
         Dim t1, t2
         t1 = CType(x, ListViewItem).SubItems(col).Text
         t2 = CType(y, ListViewItem).SubItems(col).Text
-        ' When the first text is numeric, both are reformatted to at least two digits, e.g. 7
-        ' becomes "07" and sorts before "10".
+        ' When the first text is numeric, both are compared as numbers, e.g. 20 sorts before 100.
         If IsNumeric(t1) Then
-            t1 = Format(Val(t1), "00")
-            t2 = Format(Val(t2), "00")
+            t1 = Val(t1)
+            t2 = Val(t2)
         End If
         ' Mode 0 sorts ascending; any other mode negates the result for descending order.
         If m = 0 Then
-            Return String.Compare(t1, t2)
+            Return Comparer.Default.Compare(t1, t2)
         Else
-            Return -String.Compare(t1, t2)
+            Return -Comparer.Default.Compare(t1, t2)
         End If
     End Function
 End Class
