@@ -30,10 +30,10 @@ Public Class Form_DEPREORT
         ' Every row selected here carries the same literal tar_sn, so all rows for this form share
         ' one tmp_sn that later queries filter on, and the day of its sales, which the date range
         ' filters on. Money is rounded per department and day after summing.
-        tmpsql = String.Format("SELECT '{0}',date_format(d.om_date , '%Y/%m/%d'),c.ca_name,SUM( od_amt )  as Tamt, ROUND(SUM( od_amt * od_price )) as Smoney ,c.ca_idx", Me.tar_sn)
+        tmpsql = String.Format("SELECT '{0}',date_format(d.om_date , '%Y%m%d'),c.ca_name,SUM( od_amt )  as Tamt, ROUND(SUM( od_amt * od_price )) as Smoney ,c.ca_idx", Me.tar_sn)
         tmpsql = tmpsql & " FROM `goods_out_detail` AS a, goods AS b, goods_cat_main as c, goods_out_main as d"
         tmpsql = tmpsql & " WHERE(a.gs_sn = b.gs_sn And b.ca_sn <> 0 And b.ca_sn = c.ca_sn And a.om_no = d.om_no)"
-        tmpsql = tmpsql & " GROUP BY b.ca_sn, date_format(d.om_date , '%Y/%m/%d')"
+        tmpsql = tmpsql & " GROUP BY b.ca_sn, date_format(d.om_date , '%Y%m%d')"
 
         Tdebug_show(tmpsql)
 
@@ -255,9 +255,9 @@ Public Class Form_DEPREORT
     End Sub
     Private Function Set_SEACH(ByVal mode)
 
-        ' The pickers' values in their own format: Mono gives a picker no Text before it is shown.
-        Dim ST As String = Format(Me.DateTimePicker_S.Value, Me.DateTimePicker_S.CustomFormat)
-        Dim ET As String = Format(Me.DateTimePicker_E.Value, Me.DateTimePicker_E.CustomFormat)
+        ' The pickers' days as yyyyMMdd, the form of quy_date, which orders as text.
+        Dim ST As String = Format(Me.DateTimePicker_S.Value, "yyyyMMdd")
+        Dim ET As String = Format(Me.DateTimePicker_E.Value, "yyyyMMdd")
         Me.MySubWhere = String.Format(" AND (quy_date >= '{0}' and quy_date <= '{1}' ) ", ST, ET)
 
         Return ""

@@ -35,10 +35,10 @@ Public Class Form_DETAIL_REORT
         TempTableObk.TargetTable = now_tab
         'goods_out_detail
         ' One row per goods and day of its sales; the date range filters on the day.
-        SQL = String.Format("SELECT '{0}',date_format(d.om_date , '%Y/%m/%d'),b.gs_name,b.gs_id,b.gs_bcode,SUM( od_amt )  as Tamt, ROUND(SUM( od_amt * od_price )) as Smoney ,c.ca_name", tar_sn)
+        SQL = String.Format("SELECT '{0}',date_format(d.om_date , '%Y%m%d'),b.gs_name,b.gs_id,b.gs_bcode,SUM( od_amt )  as Tamt, ROUND(SUM( od_amt * od_price )) as Smoney ,c.ca_name", tar_sn)
         SQL &= " FROM `goods_out_detail` AS a, goods AS b, goods_cat_main as c, goods_out_main as d"
         SQL &= " WHERE(a.gs_sn = b.gs_sn And b.ca_sn <> 0 And b.ca_sn = c.ca_sn And a.om_no = d.om_no)"
-        SQL &= " GROUP BY a.gs_sn, date_format(d.om_date , '%Y/%m/%d')"
+        SQL &= " GROUP BY a.gs_sn, date_format(d.om_date , '%Y%m%d')"
 
         Tdebug_show(SQL)
         ' Tdebug_show above receives only the SELECT part, not this INSERT prefix.
@@ -269,12 +269,10 @@ Public Class Form_DETAIL_REORT
 
     End Sub
     Private Function Set_SEACH(ByVal mode)
-        ' The pickers' values in their own format: Mono gives a picker no Text before it is shown.
-        Dim S_date = Format(DateTimePicker_S.Value, DateTimePicker_S.CustomFormat)
-        Dim E_date = Format(DateTimePicker_E.Value, DateTimePicker_E.CustomFormat)
+        ' The pickers' days as yyyyMMdd, the form of quy_date, which orders as text.
+        Dim S_date = Format(DateTimePicker_S.Value, "yyyyMMdd")
+        Dim E_date = Format(DateTimePicker_E.Value, "yyyyMMdd")
 
-        ' The dates are compared as text, so the picker's configured format must produce the same
-        ' yyyy/mm/dd shape as quy_date. Otherwise the range does not order correctly.
         MySubWhere = String.Format(" AND (quy_date >= '{0}' and quy_date <= '{1}' ) ", S_date, E_date)
         Return ""
     End Function

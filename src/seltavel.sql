@@ -139,7 +139,7 @@ CREATE TABLE pos_key_info (
 DROP TABLE IF EXISTS temp_depreort;
 CREATE TABLE temp_depreort (
   tmp_sn BIGINT NOT NULL,
-  quy_date VARCHAR(10) NOT NULL DEFAULT '',
+  quy_date VARCHAR(8) NOT NULL DEFAULT '',
   quy_name VARCHAR(100) NOT NULL DEFAULT '',
   quy_amt DOUBLE NOT NULL DEFAULT 0,
   quy_money DOUBLE NOT NULL DEFAULT 0,
@@ -150,7 +150,7 @@ CREATE TABLE temp_depreort (
 DROP TABLE IF EXISTS temp_detail_reort;
 CREATE TABLE temp_detail_reort (
   tmp_sn BIGINT NOT NULL,
-  quy_date VARCHAR(10) NOT NULL DEFAULT '',
+  quy_date VARCHAR(8) NOT NULL DEFAULT '',
   quy_name VARCHAR(100) NOT NULL DEFAULT '',
   quy_id VARCHAR(30) NOT NULL DEFAULT '',
   quy_bcode VARCHAR(50) NOT NULL DEFAULT '',
