@@ -183,7 +183,6 @@ Public Class Form_DEPREORT
         Dim now_record As Integer
         Dim page_count
 
-        Me.Set_SEACH(1)
         Dim SWhere = If(Me.MySubWhere = "", Me.now_Where, Me.now_Where & Me.MySubWhere)
         sql = "SELECT count(DISTINCT quy_name) FROM " & Me.now_tab & SWhere
 
@@ -228,7 +227,6 @@ Public Class Form_DEPREORT
             Me.Button_export.Visible = False
         End If
         Me.my_DataBindingComplete(DataGridView_list)
-        Me.SetPanel_count(Me.PcountInfo)
         Me.Label_Trec.Text = _LANGDATA("REC_COUNT") & ":" & Me.now_Total_Rec
         Return True
     End Function
@@ -276,10 +274,12 @@ Public Class Form_DEPREORT
 
     Private Sub DateTimePicker_S_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DateTimePicker_S.ValueChanged
         ' Starts again at page 1, because the record count can change.
+        Me.Set_SEACH(1)
         Me.update_list(1)
     End Sub
 
     Private Sub DateTimePicker_E_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DateTimePicker_E.ValueChanged
+        Me.Set_SEACH(1)
         Me.update_list(1)
     End Sub
 
@@ -289,9 +289,10 @@ Public Class Form_DEPREORT
 
     Private Sub Button_dela_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_dela.Click
         Dim MsgStr = ""
-        Dim startT As String = Me.DateTimePicker_S.Text
-        Dim endT As String = Me.DateTimePicker_E.Text
-        ' The message shows the range taken from the two pickers.
+        Dim startT As String = Format(Me.DateTimePicker_S.Value, Me.DateTimePicker_S.CustomFormat)
+        Dim endT As String = Format(Me.DateTimePicker_E.Value, Me.DateTimePicker_E.CustomFormat)
+        ' The message shows the range taken from the two pickers, the one deleted below; their
+        ' values, as Mono gives a picker that is not shown no Text.
         MsgStr = MsgStr & String.Format("[{0}~{1}]", startT, endT) & "  " & _LANGDATA("THESE_DATA") & vbCrLf & vbCrLf
         MsgStr = MsgStr & " " & _LANGDATA("DELNOTRESTORE") & vbCrLf & vbCrLf
         MsgStr = MsgStr + " " & _LANGDATA("DELSURE")
@@ -299,6 +300,7 @@ Public Class Form_DEPREORT
 
         If SDialog2.ShowDialog = Windows.Forms.DialogResult.OK Then
             '刪除動作
+            Me.Set_SEACH(1)
             Dim SWhere = If(Me.MySubWhere = "", Me.now_Where, Me.now_Where & Me.MySubWhere)
             ' Uses the same filter as the listing, so only rows with this form's tmp_sn and a day
             ' in the range are removed from the temporary table.

@@ -198,7 +198,6 @@ Public Class Form_DETAIL_REORT
         Dim DS As New DataSet
         Dim SQL = ""
         Dim tmp_where
-        Set_SEACH(1)
         If MySubWhere = "" Then
             tmp_where = now_Where
         Else
@@ -244,7 +243,6 @@ Public Class Form_DETAIL_REORT
 
         ' This runs after binding so the relabeling below sees the rows of the current page.
         my_DataBindingComplete(DataGridView_list)
-        SetPanel_count(PcountInfo)
         Label_Trec.Text = _LANGDATA("REC_COUNT") & ":" & now_Total_Rec
         Return True
     End Function
@@ -307,10 +305,12 @@ Public Class Form_DETAIL_REORT
 
     Private Sub DateTimePicker_S_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DateTimePicker_S.ValueChanged
         ' Any date change resets the view to page 1.
+        Set_SEACH(1)
         update_list(1)
     End Sub
 
     Private Sub DateTimePicker_E_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DateTimePicker_E.ValueChanged
+        Set_SEACH(1)
         update_list(1)
     End Sub
 
@@ -322,8 +322,10 @@ Public Class Form_DETAIL_REORT
     Private Sub Button_dela_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_dela.Click
         Dim SQL = ""
         Dim tmp_where
-        Dim tmp_ds = DateTimePicker_S.Text
-        Dim tmp_de = DateTimePicker_E.Text
+        ' The range deleted below, from the pickers' values: Mono gives a picker that is not shown
+        ' no Text.
+        Dim tmp_ds = Format(DateTimePicker_S.Value, DateTimePicker_S.CustomFormat)
+        Dim tmp_de = Format(DateTimePicker_E.Value, DateTimePicker_E.CustomFormat)
 
         ' The SQL variable first holds the confirmation text and is reused for the statement after
         ' OK.
@@ -333,6 +335,7 @@ Public Class Form_DETAIL_REORT
         Dim forms_class As New Dialog2(SQL, 1, 0, 0)
 
         If (forms_class.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
+            Set_SEACH(1)
             If MySubWhere = "" Then
                 tmp_where = now_Where
             Else

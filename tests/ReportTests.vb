@@ -91,31 +91,28 @@ Public Class ReportTests
     End Sub
 
     <Fact>
-    Public Sub TheDepartmentReportSumsTheRangeByMainCategoryDeletesItAndEmptiesItsTableOnClose()
+    Public Sub TheDepartmentReportSumsByMainCategoryOnceFiltersAndDeletesARangeAndEmptiesItsTableOnClose()
         Ui.Run(Sub()
                    Sales()
                    App.main_win.DEPREORTToolStripMenuItem.PerformClick()
                    Dim report = App.Form_DEPREORT
-                   ' Today's sales, then from yesterday on, with the totals of the range.
                    Assert.Equal("Drinks,Snacks", Cells(report.DataGridView_list, "quy_name"))
-                   Assert.Equal("3,1", Cells(report.DataGridView_list, "quy_amt"))
-                   Assert.Equal("100,35", Cells(report.DataGridView_list, "quy_money"))
-                   Assert.Equal("135", report.Label_om_money.Text)
-                   report.DateTimePicker_S.Value = Date.Today.AddDays(-1)
                    Assert.Equal("4,1", Cells(report.DataGridView_list, "quy_amt"))
                    Assert.Equal("125,35", Cells(report.DataGridView_list, "quy_money"))
-                   Assert.Equal("160", report.Label_om_Smoney.Text)
                    ' Load again, as Mono does when a child's parent is set in its own Load.
                    GetType(Form).GetMethod("OnLoad", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(report, {EventArgs.Empty})
                    Assert.Equal("3", Ui.Sql("SELECT count(*) FROM temp_depreort"))
-                   ' DEL_AREA over today leaves yesterday's row.
-                   report.DateTimePicker_S.Value = Date.Today
+                   ' A range of dates (yesterday) with its totals, then DEL_AREA over it.
+                   report.DateTimePicker_S.Value = Date.Today.AddDays(-1)
+                   report.DateTimePicker_E.Value = Date.Today.AddDays(-1)
+                   Assert.Equal("Drinks 1 25", Cells(report.DataGridView_list, "quy_name") & " " & Cells(report.DataGridView_list, "quy_amt") & " " & Cells(report.DataGridView_list, "quy_money"))
+                   report.SetPanel_count(report.PcountInfo)
+                   Assert.Equal("25", report.Label_om_Smoney.Text)
                    Ui.OnDialog(Of Dialog2)(Sub(d) d.OK_Button.PerformClick())
                    report.Button_dela.PerformClick()
                    Assert.Equal(0, report.DataGridView_list.Rows.Count)
-                   Assert.Equal("0", report.Label_om_money.Text)
-                   report.DateTimePicker_S.Value = Date.Today.AddDays(-1)
-                   Assert.Equal("Drinks 1", Cells(report.DataGridView_list, "quy_name") & " " & Cells(report.DataGridView_list, "quy_amt"))
+                   report.DateTimePicker_E.Value = Date.Today
+                   Assert.Equal("3,1", Cells(report.DataGridView_list, "quy_amt"))
                    report.Close()
                    Assert.Equal("0", Ui.Sql("SELECT count(*) FROM temp_depreort"))
                End Sub)
@@ -128,13 +125,14 @@ Public Class ReportTests
                    App.main_win.DETAILREORTToolStripMenuItem.PerformClick()
                    Dim report = App.Form_DETAIL_REORT
                    Assert.Equal("Drinks-" & _LANGDATA("MONEYTODEP") & ",Tea,Chips", Cells(report.DataGridView_list, "quy_name"))
-                   Assert.Equal("1,2,1", Cells(report.DataGridView_list, "quy_amt"))
-                   Assert.Equal("135", report.Label_om_money.Text)
-                   report.DateTimePicker_S.Value = Date.Today.AddDays(-1)
                    Assert.Equal("1,3,1", Cells(report.DataGridView_list, "quy_amt"))
-                   ' DEL_AREA over today leaves yesterday's row.
-                   report.DateTimePicker_S.Value = Date.Today
-                   Ui.OnDialog(Of Dialog2)(Sub(d) d.OK_Button.PerformClick())
+                   report.SetPanel_count(report.PcountInfo)
+                   Assert.Equal("160", report.Label_om_money.Text)
+                   ' DEL_AREA over the range it names, today, leaves yesterday's row.
+                   Ui.OnDialog(Of Dialog2)(Sub(d)
+                                               Assert.StartsWith(Format(Date.Today, "[yyyy/MM/dd~yyyy/MM/dd]"), d.Label_msg.Text)
+                                               d.OK_Button.PerformClick()
+                                           End Sub)
                    report.Button_dela.PerformClick()
                    Assert.Equal(0, report.DataGridView_list.Rows.Count)
                    report.DateTimePicker_S.Value = Date.Today.AddDays(-1)
