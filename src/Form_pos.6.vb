@@ -167,9 +167,9 @@ Partial Public Class Form_pos
                     End If
                     Dim myItems As Object = ObjLV.FocusedItem
                     If myItems Is Nothing Then
-                        ' If the list has a selection but no focused item, the first row is
+                        ' If the list has a selection but no focused item, the selected row is
                         ' discounted.
-                        myItems = ObjLV.Items(0)
+                        myItems = ObjLV.SelectedItems(0)
                     End If
                     shoplist_discount(myItems, stext1)
                     MainInputVar.Text = ""

@@ -46,7 +46,7 @@ Public Class ToExcel
         Dim a2 As Microsoft.Office.Interop.Excel.Range = sheet1.Range(vXls.Cells(1, 1), vXls.Cells(vXlsCnt, vRowCnt))
         a2.Value = vXls.Transpose(DataArray)
         Dim obj As Object = infoObj.FileName
-        book1.SaveAs(obj, 18)
+        book1.SaveAs(obj, 56) ' 56: an Excel 97-2003 workbook, what an .xls file holds
 
         book1.Close()
         If vRet <> 1 Then
