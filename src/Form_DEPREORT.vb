@@ -14,7 +14,6 @@ Public Class Form_DEPREORT
     '設定子視窗 與 模式
     Public tar_sn = String.Format("{0:yyMMddHHmmss}", DateTime.Now)
     Public TempTableObk = New _ChkTempTableCpu
-    Public tar_date = String.Format("{0:yyyyMMdd}", DateTime.Now)
 
     Private Sub Form_DEPREORT_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' Runs when the form closes, after which this form's temporary rows are no longer needed.

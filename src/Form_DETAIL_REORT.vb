@@ -19,7 +19,6 @@ Public Class Form_DETAIL_REORT
     ''' </summary>
     Public tar_sn = String.Format("{0:yyMMddHHmmss}", DateTime.Now)
     Public TempTableObk = New _ChkTempTableCpu
-    Public tar_date = String.Format("{0:yyyyMMdd}", DateTime.Now)
 
     Private Sub Form_DETAIL_REORT_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 
