@@ -1,8 +1,6 @@
 Imports MySql.Data.MySqlClient
 
 Partial Public Class Form_pos
-    Inherits Form
-
     ''' <summary>
     ''' Dispatches a cart command, compared in lower case, so callers may pass "UpdatePayInfo" or
     ''' "updatepayinfo". Every command except "init" builds a new TshopCar over ListView_buy first.

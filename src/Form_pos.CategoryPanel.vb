@@ -2,8 +2,6 @@ Option Strict Off
 Imports MySql.Data.Types
 Imports System.IO.File
 Partial Public Class Form_pos
-    Inherits System.Windows.Forms.Form
-
     Public Function SetupPanel_GC(ByVal VarObj) As Object
         ' These Static values live across calls, so the grid layout and the page count are set up
         ' only on the first call (pageSize = 0). Later calls reuse the first category count.

@@ -2,8 +2,6 @@ Imports MySql.Data.MySqlClient
 
 
 Partial Public Class Form_pos
-    Inherits System.Windows.Forms.Form
-
 #Region "init"
 
 

@@ -9,8 +9,6 @@ Imports Microsoft.VisualBasic
 Imports System.Data.OleDb
 
 Partial Public Class Form_pos
-    Inherits System.Windows.Forms.Form
-
     Private GS_TotalCount As Object
     Private GS_PageMax As Object
 

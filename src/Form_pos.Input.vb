@@ -1,8 +1,6 @@
 Imports System.Runtime.InteropServices
 Imports MySql.Data.MySqlClient
 Partial Public Class Form_pos
-    Inherits System.Windows.Forms.Form
-
     Private stateObject1 As Object
     Private stateObject2 As Object
 

@@ -1,6 +1,4 @@
 Partial Public Class Form_pos
-    Inherits System.Windows.Forms.Form
-
     ''' <summary>
     ''' The pending payment data is cleared so the next session starts with none left over.
     ''' </summary>

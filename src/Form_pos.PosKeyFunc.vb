@@ -3,8 +3,6 @@ Imports System.Data.SqlClient
 Imports MySql.Data.MySqlClient
 
 Partial Public Class Form_pos
-    Inherits System.Windows.Forms.Form
-
     Public MainInputVar As Object
 
     Public Function RunPosKeyFunc(FuncKey) As Object
