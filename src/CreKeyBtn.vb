@@ -245,25 +245,25 @@ Public Class CreKeyBtn
         Dim user_keyin_len = Len(Kb_Set)
         Select Case Kb_Set
             Case "."
-                ' VK_DECIMAL is used because Asc(".") is 46, which is the virtual key for Delete.
-                tmp_key = 110
-                keybd_event(tmp_key, &H2 Or &H0, 0, 0)
-                ' The second call, with flag 2, releases the key pressed just above.
-                keybd_event(tmp_key, 0, &H2, 0)
+                ' Keys.Decimal is used because Asc(".") is 46, which is Keys.Delete.
+                tmp_key = Keys.Decimal
+                keybd_event(tmp_key, 2, 0, 0)
+                ' The second call, with KEYEVENTF_KEYUP, releases the key pressed just above.
+                keybd_event(tmp_key, 0, KEYEVENTF_KEYUP, 0)
             Case "ESC"
-                tmp_key = 27
-                keybd_event(tmp_key, &H2 Or &H0, 0, 0)
-                keybd_event(tmp_key, 0, &H2, 0)
+                tmp_key = Keys.Escape
+                keybd_event(tmp_key, 2, 0, 0)
+                keybd_event(tmp_key, 0, KEYEVENTF_KEYUP, 0)
             Case "BACKSPACE"
-                tmp_key = 8
-                keybd_event(tmp_key, &H2 Or &H0, 0, 0)
-                keybd_event(tmp_key, 0, &H2, 0)
+                tmp_key = Keys.Back
+                keybd_event(tmp_key, 2, 0, 0)
+                keybd_event(tmp_key, 0, KEYEVENTF_KEYUP, 0)
 
             Case Else
                 For i = 1 To user_keyin_len
                     tmp_key = Asc(Mid(Kb_Set, i, 1))
-                    keybd_event(tmp_key, &H2 Or &H0, 0, 0)
-                    keybd_event(tmp_key, 0, &H2, 0)
+                    keybd_event(tmp_key, 2, 0, 0)
+                    keybd_event(tmp_key, 0, KEYEVENTF_KEYUP, 0)
                 Next
         End Select
 

@@ -101,7 +101,7 @@ Public Class Form_cust_mdi
             data_c = Form_cust.now_Page
         End If
         ans = objMysql.query_mysql(exesql, "", MsgBoxResult.Yes)
-        ct_sn0 = my_SQLHandling(ans, 1062, _LANGDATA("ID") & _LANGDATA("HASEXISTED"))
+        ct_sn0 = my_SQLHandling(ans, SQL_DUPLICATE, _LANGDATA("ID") & _LANGDATA("HASEXISTED"))
         If ct_sn0 = 0 Then
             Form_cust.update_list(data_c)
             Me.Close()

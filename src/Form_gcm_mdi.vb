@@ -122,8 +122,8 @@ Public Class Form_gcm_mdi
 
         tmp_obj = objMysql.query_mysql(tmp_str, "", MsgBoxResult.Yes)
 
-        ' 1062 is MySQL's duplicate-key error. The follow-up steps run only when the result is 0.
-        tmp_obj1 = my_SQLHandling(tmp_obj, 1062, "(" & name_str & ")" & _LANGDATA("HASEXISTED"))
+        ' A duplicate key is reported here. The follow-up steps run only when the result is 0.
+        tmp_obj1 = my_SQLHandling(tmp_obj, SQL_DUPLICATE, "(" & name_str & ")" & _LANGDATA("HASEXISTED"))
         ' A refused new row stays new, so the next save inserts it again.
         If tmp_obj1 <> 0 And Form_goods_cat_main.mdi_mode <> "mdi" Then ca_sn = 0
         If tmp_obj1 = 0 Then

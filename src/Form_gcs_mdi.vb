@@ -95,7 +95,7 @@ Public Class Form_gcs_mdi
         End If
 
         Dim tmp_r = objMysql.query_mysql(sql_exe, "", MsgBoxResult.Yes)
-        Dim chk_pk = my_SQLHandling(tmp_r, 1062, name_str & _LANGDATA("HASEXISTED"))
+        Dim chk_pk = my_SQLHandling(tmp_r, SQL_DUPLICATE, name_str & _LANGDATA("HASEXISTED"))
         If chk_pk = 0 Then
             SetGcs("", "", "", "init")
             Form_goods_cat_main.update_gcs_list(now_page2)

@@ -167,9 +167,9 @@ Public Class Form_goods_mdi
         End If
 
         sql_data = objMysql.query_mysql(strSQL, "", MsgBoxResult.Yes)
-        ' MySQL error 1062 is a duplicate key, reported here as an existing ID. A result of 0
+        ' A duplicate key is reported here as an existing ID. A result of 0
         ' means the save succeeded; any other result leaves the dialog open for correction.
-        check_id = my_SQLHandling(sql_data, 1062, lang_id & _LANGDATA("HASEXISTED"))
+        check_id = my_SQLHandling(sql_data, SQL_DUPLICATE, lang_id & _LANGDATA("HASEXISTED"))
 
         If check_id = 0 Then
             Form_goods.update_list(pageSN, Form_goods.MySubWhere)

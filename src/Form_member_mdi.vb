@@ -127,7 +127,7 @@ Public Class Form_member_mdi
             sn = Form_member.now_Page
         End If
         sr = objMysql.query_mysql(strSql, "", MsgBoxResult.Yes)
-        lvDateTest = my_SQLHandling(sr, 1062, _LANGDATA("ACCOUNTID") & _LANGDATA("HASEXISTED"))
+        lvDateTest = my_SQLHandling(sr, SQL_DUPLICATE, _LANGDATA("ACCOUNTID") & _LANGDATA("HASEXISTED"))
         '檢查有沒有sql重複key的狀態
         If lvDateTest = 0 Then
             Form_member.update_list(sn)

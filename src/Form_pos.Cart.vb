@@ -310,8 +310,8 @@ Partial Public Class Form_pos
 
                 For cnt = 0 To newSNIndex - 1 Step 1
                     ' Each row's Tag holds the goods serial number and a label-print flag, joined
-                    ' by "_'*". Index 0 is gs_sn and index 1 is the flag.
-                    myGS_info = Split(newSNList(cnt).Tag, "_'*")
+                    ' by PipeStr. Index 0 is gs_sn and index 1 is the flag.
+                    myGS_info = Split(newSNList(cnt).Tag, PipeStr)
                     autoNum = myGS_info(0)
                     gs_print_flag = myGS_info(1)
                     mySubItems = newSNList(cnt).SubItems

@@ -121,7 +121,7 @@ Partial Public Class Form_pos
                     btn.AutoEllipsis = True
                     btn.Cursor = System.Windows.Forms.Cursors.Hand
                     btn.Text = tmprynk
-                    btn.Tag = tmpryvl & "_'*" & DataCounter - 1
+                    btn.Tag = tmpryvl & PipeStr & DataCounter - 1
                     AddHandler btn.Click, AddressOf ClassKbFunc
                     ' The title is only set while it is empty, so later pages keep the first
                     ' title.

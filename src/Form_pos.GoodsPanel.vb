@@ -62,7 +62,7 @@ Partial Public Class Form_pos
             With OutSize
                 .RowCount = FullRows
                 .ColumnCount = FullCols
-                .CellBorderStyle = 0
+                .CellBorderStyle = TableLayoutPanelCellBorderStyle.None
                 .RowStyles.Clear()
                 .ColumnStyles.Clear()
                 For w = 0 To FullRows - 1
@@ -157,7 +157,7 @@ Partial Public Class Form_pos
                     newpanel.Cursor = Cursors.Hand
                     newpanel.AutoSize = False
                     '-------
-                    newpanel.Tag = GS_SN & "_'*" & GS_Name & "_'*" & GS_Price0 & "_'*" & GS_PLB
+                    newpanel.Tag = GS_SN & PipeStr & GS_Name & PipeStr & GS_Price0 & PipeStr & GS_PLB
                     Dim newLabel As Label = New Label
                     newLabel.Name = Name4Publish & "L1"
                     newLabel.Width = newpanel.Width

@@ -182,9 +182,9 @@ Partial Public Class Form_pos
         Dim TheGoodsData As Dictionary(Of String, Object)
         Dim tmp4 As String()
         ntext = Trim(sender.text)
-        ' The tag must hold category SN and fill mode separated by "_'*". With fewer parts the
+        ' The tag must hold category SN and fill mode separated by PipeStr. With fewer parts the
         ' index below throws.
-        tmp4 = Split(sender.tag, "_'*")
+        tmp4 = Split(sender.tag, PipeStr)
         tmp1 = Trim(tmp4(0))
         tmp2 = Trim(tmp4(1))
 
@@ -250,8 +250,8 @@ Partial Public Class Form_pos
         Dim tmp3 As String()
         MainInputVar.Text = ""
         ntext = Trim(sender.text)
-        ' The tag must hold SN, name, price and label-print flag separated by "_'*".
-        tmp3 = Split(sender.tag, "_'*")
+        ' The tag must hold SN, name, price and label-print flag separated by PipeStr.
+        tmp3 = Split(sender.tag, PipeStr)
         Dim insertItem As Dictionary(Of String, String) = New Dictionary(Of String, String)
         insertItem.Item("SN") = Val(tmp3(0))
         insertItem.Item("NAME") = tmp3(1)

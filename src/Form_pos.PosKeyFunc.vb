@@ -13,11 +13,11 @@ Partial Public Class Form_pos
         Dim bVk, InputValue
         Select Case FuncKey
             Case "ENTER"
-                bVk = 13 '按下 Enter 鍵
-                ' Simulates an Enter press: flag 0 sends key down and flag 2 key up; without the
+                bVk = Keys.Enter '按下 Enter 鍵
+                ' Simulates an Enter press: flag 0 sends key down and KEYEVENTF_KEYUP key up; without the
                 ' second call the key stays held.
                 keybd_event(bVk, 2, 0, 0)
-                keybd_event(bVk, &H0, 2, 0)
+                keybd_event(bVk, &H0, KEYEVENTF_KEYUP, 0)
 
             Case "SET_MEMBER"
                 SetCust(inputText.text)
@@ -26,10 +26,10 @@ Partial Public Class Form_pos
                 inputText.Focus()
 
             Case "ADD_SPC_GOOD_Y"
-                Chk_SPC_GOOD(-1)
+                Chk_SPC_GOOD(SPC_Y_SN)
 
             Case "ADD_SPC_GOOD_N"
-                Chk_SPC_GOOD(-2)
+                Chk_SPC_GOOD(SPC_N_SN)
 
             Case "EXITPOS"
                 Dim msg = _LANGDATA("CLOSEPOSWIN") & vbCrLf & vbCrLf

@@ -15,9 +15,9 @@ Public Class TshopCar
         Dim Litem As New ListViewItem
         '--使用隱藏欄位
         Litem.Text = 0
-        ' The serial and print flag share the tag, split by "_'*"; anything reading the tag must
+        ' The serial and print flag share the tag, split by PipeStr; anything reading the tag must
         ' split on that.
-        Litem.Tag = obj("SN") & "_'*" & obj("LbPrint")
+        Litem.Tag = obj("SN") & PipeStr & obj("LbPrint")
         Litem.SubItems.Add(obj("NAME"))
         ' Each call adds a new row with quantity 1; adding the same item again does not merge
         ' rows.
