@@ -7,7 +7,6 @@ Partial Public Class Form_pos
     ''' </summary>
     Public Sub setShoping(ByVal com, ByVal obj)
         Dim myCar As Object = Nothing
-        Dim ObjCmd As Object = obj
         Dim ObjLV As Object = ListView_buy
         Dim stext As Object = MainInputVar
         If Not com.ToLower = "init" Then
@@ -92,7 +91,7 @@ Partial Public Class Form_pos
                 ObjLV.Columns.Add(myC5)
 
             Case "add"
-                myCar.addItem(ObjCmd)
+                myCar.addItem(obj)
 
             Case "clean"
                 myCar.cleanItem()
@@ -156,10 +155,10 @@ Partial Public Class Form_pos
             Case "shoping_discount"
                 '打折計算'
                 If ObjLV.SelectedIndices.Count > 0 Then
-                    Dim stext1 As Object = stext.text
+                    Dim DiscountText As Object = stext.text
                     ' An empty input is rejected here. Non-numeric text is passed on to
                     ' shoplist_discount unchanged.
-                    If stext1 = "" Then
+                    If DiscountText = "" Then
                         MsgBox(_LANGDATA.Item("PLEASEINPUT") & "[" & _LANGDATA.Item("DISCOUNT_NUM") & "]")
                         Exit Sub
                     End If
@@ -169,7 +168,7 @@ Partial Public Class Form_pos
                         ' discounted.
                         myItems = ObjLV.SelectedItems(0)
                     End If
-                    shoplist_discount(myItems, stext1)
+                    shoplist_discount(myItems, DiscountText)
                     MainInputVar.Text = ""
                     setShoping("UpdatePayInfo", "")
                 End If
@@ -185,35 +184,35 @@ Partial Public Class Form_pos
                     Exit Sub
                 End If
 
-                Dim utmp1 As Object
-                Dim utmp2 As Object
-                Dim utmp3 As Object
-                Dim iii As Object
+                Dim LineSubItems As Object
+                Dim LineDiscount As Object
+                Dim DiscountItem As Object
+                Dim i As Object
 
-                Dim runitem As Object = 0
-                For iii = 0 To myitemNums - 1 Step 1
-                    utmp1 = ObjLV.Items(iii).SubItems
-                    utmp3 = utmp1.item(4)
-                    utmp2 = Val(utmp3.text)
+                Dim Changed As Object = 0
+                For i = 0 To myitemNums - 1 Step 1
+                    LineSubItems = ObjLV.Items(i).SubItems
+                    DiscountItem = LineSubItems.item(4)
+                    LineDiscount = Val(DiscountItem.text)
 
                     ' Only lines whose discount column is 0 get the whole-sale discount. Lines
                     ' that were already discounted keep their own value.
-                    If utmp2 = 0 Then
-                        shoplist_discount(ObjLV.Items(iii), mydiscount)
-                        runitem = 1
+                    If LineDiscount = 0 Then
+                        shoplist_discount(ObjLV.Items(i), mydiscount)
+                        Changed = 1
                     End If
                 Next
 
                 MainInputVar.Text = ""
                 ' Totals are recalculated only when at least one line changed.
-                If runitem = 1 Then
+                If Changed = 1 Then
                     setShoping("UpdatePayInfo", "")
                 End If
 
 
             Case "moneycheckout"
                 '總結帳
-                Dim stext1 As Object
+                Dim PayMoney As Object
                 Dim myItemList As Object = ObjLV.Items
                 Dim myItemNums As Object = myItemList.Count
                 If myItemNums = 0 Then
@@ -222,16 +221,16 @@ Partial Public Class Form_pos
                 End If
 
                 ' A blank or zero cash entry means the customer pays exactly the amount due.
-                stext1 = Val(stext.text)
-                If stext1 = 0 Then
-                    stext1 = Label_paymoney_val.Text
+                PayMoney = Val(stext.text)
+                If PayMoney = 0 Then
+                    PayMoney = Label_paymoney_val.Text
                 End If
                 PayMoneyInfo.Clear()
                 PayMoneyInfo.Add("Smoney", Label_Smoney_val.Text)
                 PayMoneyInfo.Add("Sdiscount", Label_Sdiscount_val.Text)
                 PayMoneyInfo.Add("Odiscount", Label_Odiscount_val.Text)
                 PayMoneyInfo.Add("paymoney", Label_paymoney_val.Text)
-                PayMoneyInfo.Add("PayMoneyTrue", stext1)
+                PayMoneyInfo.Add("PayMoneyTrue", PayMoney)
                 PayMoneyInfo.Item("ct_name") = TextBox_ct_name.Text
                 PayMoneyInfo.Item("UNO") = TextBox_UNO.Text
 
@@ -248,13 +247,13 @@ Partial Public Class Form_pos
 
 
             Case "moneycheckout_save"
-                Dim newoderno As Object
+                Dim newOrderNo As Object
                 Dim newSNList As Object = ObjLV.Items
                 Dim newSNIndex As Object = newSNList.Count
 
                 Dim sql As Object
                 Dim myGS_info As Object
-                Dim autoNum As Object
+                Dim gs_sn As Object
                 Dim gs_count As Object
                 Dim gs_money As Object
                 Dim gs_price_sell As Object
@@ -268,10 +267,10 @@ Partial Public Class Form_pos
                 sql = "SELECT * FROM goods_out_main ORDER BY om_no DESC LIMIT 0,1"
                 ' The new order number is one more than the value returned for the newest row by
                 ' om_no.
-                newoderno = Val(objMysql.query_mysql(sql, "one", MsgBoxResult.No)) + 1
+                newOrderNo = Val(objMysql.query_mysql(sql, "one", MsgBoxResult.No)) + 1
 
                 sql = "insert INTO goods_out_main SET "
-                sql = sql & " om_no =" & newoderno
+                sql = sql & " om_no =" & newOrderNo
                 sql = sql & ",om_bill_sn =trim('" & CreateBill_Sn("P", "goods_out_main", "om_bill_sn") & "')"
                 sql = sql & ",om_invoice_sn =trim('" & MySqlHelper.EscapeString(TextBox_invoice_sn.Text) & "')"
                 sql = sql & ",om_uno =trim('" & MySqlHelper.EscapeString(TextBox_UNO.Text) & "')"
@@ -312,7 +311,7 @@ Partial Public Class Form_pos
                     ' Each row's Tag holds the goods serial number and a label-print flag, joined
                     ' by PipeStr. Index 0 is gs_sn and index 1 is the flag.
                     myGS_info = Split(newSNList(cnt).Tag, PipeStr)
-                    autoNum = myGS_info(0)
+                    gs_sn = myGS_info(0)
                     gs_print_flag = myGS_info(1)
                     mySubItems = newSNList(cnt).SubItems
                     gs_count = mySubItems.Item(2).Text
@@ -325,18 +324,18 @@ Partial Public Class Form_pos
                     '--------------------------------------------------
 
                     sql = "insert INTO goods_out_detail SET "
-                    sql = sql & " om_no =" & newoderno
+                    sql = sql & " om_no =" & newOrderNo
 
-                    sql = sql & ",gs_sn =" & autoNum
+                    sql = sql & ",gs_sn =" & gs_sn
                     sql = sql & ",od_amt =" & gs_count
                     sql = sql & ",od_price =" & gs_price_sell
                     sql = sql & ",od_discount =" & gs_discount
 
                     rtn_val = objMysql.query_mysql(sql, "", MsgBoxResult.Yes)
                     '--------------------------------------------------
-                    Dim objX1 As Object = New _StockInfo(autoNum)
+                    Dim stock As New _StockInfo(gs_sn)
                     ' The sold quantity is applied as a negative change, which lowers stock.
-                    objX1.OIR_Stock(gs_count * -1)
+                    stock.OIR_Stock(gs_count * -1)
                     If gs_print_flag = 1 AndAlso print_flag = 1 Then
                         '打印標籤
                         Dim myDict1 As New Dictionary(Of String, Object)
@@ -351,7 +350,7 @@ Partial Public Class Form_pos
 
                 ' The invoice is printed before "clean", because "clean" empties the list and
                 ' resets all totals.
-                PrintINV(newoderno) '打印發票
+                PrintINV(newOrderNo) '打印發票
                 setShoping("clean", "")
 
         End Select

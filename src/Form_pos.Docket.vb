@@ -71,17 +71,17 @@ Partial Public Class Form_pos
     ''' 這個按鈕永遠都只是修改單重
     ''' </summary>
     Private Sub ListView_buy_Click(sender As System.Object, e As System.EventArgs) Handles ListView_buy.Click
-        Dim U = Val(MainInputVar.Text)
-        Dim rs As System.Windows.Forms.ListViewItem.ListViewSubItem = Nothing
+        Dim Amt = Val(MainInputVar.Text)
+        Dim AmtItem As System.Windows.Forms.ListViewItem.ListViewSubItem = Nothing
         ' Zero, negative or non-numeric input is ignored and leaves the row unchanged.
-        If ListView_buy.SelectedIndices.Count > 0 And U > 0 Then
-            rs = ListView_buy.FocusedItem.SubItems(2)
-            If Not rs.text = U Then
-                Dim i = Val(ListView_buy.FocusedItem.SubItems(3).Text)
-                Dim sumItem = ListView_buy.FocusedItem.SubItems(5)
-                rs.text = U
+        If ListView_buy.SelectedIndices.Count > 0 And Amt > 0 Then
+            AmtItem = ListView_buy.FocusedItem.SubItems(2)
+            If Not AmtItem.text = Amt Then
+                Dim Price = Val(ListView_buy.FocusedItem.SubItems(3).Text)
+                Dim MoneyItem = ListView_buy.FocusedItem.SubItems(5)
+                AmtItem.text = Amt
                 ' The line total is column 3 times the new value, e.g. 12.5 × 4 = 50.
-                sumItem.text = i * U
+                MoneyItem.text = Price * Amt
                 MainInputVar.Text = ""
                 ' Pay info is recalculated only when the value actually changed.
                 setShoping("UpdatePayInfo", "")

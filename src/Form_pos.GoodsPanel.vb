@@ -15,8 +15,8 @@ Partial Public Class Form_pos
     Public Function SetupPanel_GS(ByVal VarObj As Object) As Object
         ' Keeps its value between calls, so the grid is laid out only on the first call and later
         ' calls replace the existing cell panels.
-        Static NowPageNo As Object = 0
-        Dim OutSize As Object = VarObj("TLPobj")
+        Static SetupCount As Object = 0
+        Dim TLPobj As Object = VarObj("TLPobj")
         Dim tableSize As Object = VarObj("tableSize")
         Dim FullRows As Object = VarObj("rows")
         Dim FullCols As Object = VarObj("cols")
@@ -24,24 +24,24 @@ Partial Public Class Form_pos
         Dim NewPage As Object = Val(VarObj("Page"))
         Dim CaSN As Object = Val(VarObj("SN"))
         Dim newpanel As Panel
-        Dim ForeColr, newH, newW As Object
-        Dim MargIn, ButtonFont As Object
-        Dim Name2call_up, Name2call_end, Name2call_np As Object
+        Dim CellColor, newH, newW As Object
+        Dim MargIn, PageRec As Object
+        Dim CellName As Object
         Dim GS_Name, GS_SN, GS_Price0, GS_PLB As Object
-        Dim newFocus2 As Integer
+        Dim RecStart As Integer
         Dim gs_sql As Object
         Dim datasetNew As Object
-        Dim w, c As Integer
+        Dim r, c As Integer
 
-        ForeColr = Nothing
+        CellColor = Nothing
 
         newH = CSng(Math.Floor(tableSize.Height / FullRows))
 
         newW = CSng(Math.Floor(tableSize.Width / FullCols))
 
-        ButtonFont = 32
+        PageRec = 32
 
-        Dim Name4Publish As Object = "goods"
+        Dim TableName As Object = "goods"
         Dim WhereKeyStr As Object = ""
         ' Total size starts at 2 and adds each whole cell, e.g. 4 columns of 151 give a width of
         ' 606.
@@ -49,23 +49,19 @@ Partial Public Class Form_pos
         Dim SumH As Single = 2
         Dim defaultFont As Object = New Font("", 12)
 
-        Name2call_up = Button_gs_up
-        Name2call_np = Button_gs_np
-        Name2call_end = Button_gs_end
-
         MargIn = New Padding(1, 1, 1, 1)
 
         ' Category 0 or below adds no WHERE, so the count and page query cover the whole goods
         ' table.
         If CaSN > 0 Then WhereKeyStr = " WHERE ca_sn=" & CaSN & " and gs_sn>0 and gs_show=1 "
-        If NowPageNo = 0 Then
-            With OutSize
+        If SetupCount = 0 Then
+            With TLPobj
                 .RowCount = FullRows
                 .ColumnCount = FullCols
                 .CellBorderStyle = TableLayoutPanelCellBorderStyle.None
                 .RowStyles.Clear()
                 .ColumnStyles.Clear()
-                For w = 0 To FullRows - 1
+                For r = 0 To FullRows - 1
                     .RowStyles.Add(New RowStyle(SizeType.Absolute, newH))
                     SumH += newH + .CellBorderStyle
                 Next
@@ -79,50 +75,50 @@ Partial Public Class Form_pos
         End If
         '-------------------------------
 
-        gs_sql = "SELECT count(*) FROM " & Name4Publish & WhereKeyStr
+        gs_sql = "SELECT count(*) FROM " & TableName & WhereKeyStr
         GS_TotalCount = objMysql.query_mysql(gs_sql, "one", MsgBoxResult.No)
         ' Page count at 32 goods a page, e.g. 65 goods give Ceiling(2.03) = 3 pages.
-        GS_PageMax = CSng(Math.Ceiling(GS_TotalCount / ButtonFont))
+        GS_PageMax = CSng(Math.Ceiling(GS_TotalCount / PageRec))
         ' An empty result still has one page, so the page buttons keep a valid target.
         If GS_PageMax = 0 Then GS_PageMax = 1
-        Name2call_end.tag = GS_PageMax
+        Button_gs_end.Tag = GS_PageMax
         ' Pages outside 2..GS_PageMax fall back to page 1; page 3 starts at offset 64.
         If NewPage > 1 And NewPage <= GS_PageMax Then
-            newFocus2 = (NewPage - 1) * ButtonFont
+            RecStart = (NewPage - 1) * PageRec
         Else
             NewPage = 1
-            newFocus2 = 0
+            RecStart = 0
         End If
-        gs_sql = "SELECT gs_sn,gs_name,gs_price0,gs_print_lb FROM " & Name4Publish & WhereKeyStr & " ORDER BY gs_id " & " LIMIT " & newFocus2 & "," & ButtonFont
+        gs_sql = "SELECT gs_sn,gs_name,gs_price0,gs_print_lb FROM " & TableName & WhereKeyStr & " ORDER BY gs_id " & " LIMIT " & RecStart & "," & PageRec
         datasetNew = objMysql.query_mysql(gs_sql, "all", MsgBoxResult.No)
 
         '-----------------
         Dim newtag As Object = Val(FillMode)
-        Dim e3 As Object
+        Dim ColorMode As Object
         ' -2 colours each cell by its index, 0 or above uses one colour from MyColorData, and
         ' anything else keeps the default back colour.
         Select Case newtag
             Case -2
-                e3 = 1
+                ColorMode = 1
             Case Is > -1
-                ForeColr = MyColorData(FillMode)
-                e3 = 2
+                CellColor = MyColorData(FillMode)
+                ColorMode = 2
             Case Else
-                e3 = 0
+                ColorMode = 0
         End Select
-        Dim NewFocus3 As Object = 0
+        Dim ItemNo As Object = 0
         ' The name takes the top two thirds and the price starts there, e.g. newH 90 puts the
         ' price label at y 60.
-        Dim temp1 As Object = Int(newH / 3)
-        Dim topC As Object = New Point(1, temp1 * 2)
+        Dim ThirdH As Object = Int(newH / 3)
+        Dim PricePos As Object = New Point(1, ThirdH * 2)
 
-        For w = 0 To FullRows - 1
+        For r = 0 To FullRows - 1
             For c = 0 To FullCols - 1
-                If NewFocus3 < datasetNew.Count Then
-                    GS_Name = datasetNew(NewFocus3)("gs_name")
-                    GS_SN = datasetNew(NewFocus3)("gs_sn")
-                    GS_Price0 = datasetNew(NewFocus3)("gs_price0")
-                    GS_PLB = datasetNew(NewFocus3)("gs_print_lb")
+                If ItemNo < datasetNew.Count Then
+                    GS_Name = datasetNew(ItemNo)("gs_name")
+                    GS_SN = datasetNew(ItemNo)("gs_sn")
+                    GS_Price0 = datasetNew(ItemNo)("gs_price0")
+                    GS_PLB = datasetNew(ItemNo)("gs_print_lb")
                 Else
                     GS_Name = ""
                     GS_SN = 0
@@ -130,25 +126,25 @@ Partial Public Class Form_pos
                     GS_PLB = ""
 
                 End If
-                NewFocus3 = NewFocus3 + 1
+                ItemNo = ItemNo + 1
                 ' Cells are named btn1, btn2… in row order so the next page can find and dispose
                 ' the panel in the same position.
-                Name4Publish = "btn" & NewFocus3
-                If NowPageNo > 0 Then
-                    OutSize.Controls.Item(Name4Publish).Dispose()
+                CellName = "btn" & ItemNo
+                If SetupCount > 0 Then
+                    TLPobj.Controls.Item(CellName).Dispose()
                 End If
 
                 newpanel = New Panel
 
-                newpanel.Name = Name4Publish
+                newpanel.Name = CellName
                 newpanel.Width = newW
                 newpanel.Height = newH
 
                 newpanel.Margin = MargIn
-                If e3 = 2 Then
-                    newpanel.BackColor = ForeColr
-                ElseIf e3 = 1 Then
-                    newpanel.BackColor = MyColorData(NewFocus3 - 1)
+                If ColorMode = 2 Then
+                    newpanel.BackColor = CellColor
+                ElseIf ColorMode = 1 Then
+                    newpanel.BackColor = MyColorData(ItemNo - 1)
                 End If
 
                 ' Cells beyond the page's rows get no labels, tag or click handler.
@@ -159,9 +155,9 @@ Partial Public Class Form_pos
                     '-------
                     newpanel.Tag = GS_SN & PipeStr & GS_Name & PipeStr & GS_Price0 & PipeStr & GS_PLB
                     Dim newLabel As Label = New Label
-                    newLabel.Name = Name4Publish & "L1"
+                    newLabel.Name = CellName & "L1"
                     newLabel.Width = newpanel.Width
-                    newLabel.Height = temp1 * 2
+                    newLabel.Height = ThirdH * 2
                     newLabel.AutoSize = False
                     newLabel.AutoEllipsis = True
                     newLabel.Text = GS_Name
@@ -173,8 +169,8 @@ Partial Public Class Form_pos
 
                     ''price
                     newLabel = New Label
-                    newLabel.Location = topC
-                    newLabel.Name = Name4Publish & "L2"
+                    newLabel.Location = PricePos
+                    newLabel.Name = CellName & "L2"
                     newLabel.Width = newpanel.Width
                     newLabel.Text = "$ " & GS_Price0
                     newLabel.Tag = newpanel.Tag
@@ -182,41 +178,41 @@ Partial Public Class Form_pos
                     newpanel.Controls.Add(newLabel)
                 End If
 
-                OutSize.Controls.Add(newpanel, c, w)
+                TLPobj.Controls.Add(newpanel, c, r)
             Next
         Next
 
 
-        If NowPageNo = 0 Then
-            OutSize.Size = New Size(SumW, SumH)
+        If SetupCount = 0 Then
+            TLPobj.Size = New Size(SumW, SumH)
 
         End If
 
         If NewPage = 1 And NewPage = GS_PageMax Then
-            Name2call_up.Tag = 0
-            Name2call_np.Tag = 0
-            Name2call_up.Enabled = False
-            Name2call_np.Enabled = False
+            Button_gs_up.Tag = 0
+            Button_gs_np.Tag = 0
+            Button_gs_up.Enabled = False
+            Button_gs_np.Enabled = False
         ElseIf NewPage = 1 Then
             ' On page 1 previous is disabled but tagged with the last page.
-            Name2call_up.Tag = GS_PageMax
-            Name2call_up.Enabled = False
-            Name2call_np.Tag = NewPage + 1
-            Name2call_np.Enabled = True
+            Button_gs_up.Tag = GS_PageMax
+            Button_gs_up.Enabled = False
+            Button_gs_np.Tag = NewPage + 1
+            Button_gs_np.Enabled = True
         Else
-            Name2call_up.Tag = NewPage - 1
-            Name2call_up.Enabled = True
+            Button_gs_up.Tag = NewPage - 1
+            Button_gs_up.Enabled = True
 
             If NewPage = GS_PageMax Then
                 ' On the last page next is disabled and tagged with page 1.
-                Name2call_np.Tag = 1
-                Name2call_np.Enabled = False
+                Button_gs_np.Tag = 1
+                Button_gs_np.Enabled = False
             Else
-                Name2call_np.Tag = NewPage + 1
-                Name2call_np.Enabled = True
+                Button_gs_np.Tag = NewPage + 1
+                Button_gs_np.Enabled = True
             End If
         End If
-        NowPageNo = NowPageNo + 1
+        SetupCount = SetupCount + 1
         GS_SetData("Page") = NewPage
         RunPosKeyFunc("ChgFocus")
         Return ""

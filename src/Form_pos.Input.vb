@@ -1,36 +1,33 @@
 Imports System.Runtime.InteropServices
 Imports MySql.Data.MySqlClient
 Partial Public Class Form_pos
-    Private stateObject1 As Object
-    Private stateObject2 As Object
-
     ''' <summary>
     ''' Sets the discount text and recomputes the line total from sub-items 2 and 3. Returns False
     ''' when the discount text is blank, and "" once the row has been updated.
     ''' </summary>
-    Private Function shoplist_discount(TlvObj, Pa)
-        Dim Pb As Object
-        Dim pc, pd, pe, Item As Object
+    Private Function shoplist_discount(LineItem, DiscountText)
+        Dim Discount As Object
+        Dim Amt, Price, MoneyItem, DiscountItem As Object
 
-        Item = TlvObj.SubItems.Item(4)
-        If Trim(Pa) = "" Then
+        DiscountItem = LineItem.SubItems.Item(4)
+        If Trim(DiscountText) = "" Then
             Return False
         End If
-        Pb = Val(Pa)
+        Discount = Val(DiscountText)
 
-        pc = Val(TlvObj.SubItems.Item(2).text)
-        pd = Val(TlvObj.SubItems.Item(3).text)
-        pe = TlvObj.SubItems.Item(5)
+        Amt = Val(LineItem.SubItems.Item(2).text)
+        Price = Val(LineItem.SubItems.Item(3).text)
+        MoneyItem = LineItem.SubItems.Item(5)
 
 
         ' Example: 3 × 50 at 80 gives 3 × 50 × 0.8 = 120. Math.Round rounds halves to even, so 2.5
         ' becomes 2.
-        If Pb > 0 Then
-            Item.text = Pb & "%"
-            pe.text = Math.Round(pc * pd * (Pb * 0.01))
+        If Discount > 0 Then
+            DiscountItem.text = Discount & "%"
+            MoneyItem.text = Math.Round(Amt * Price * (Discount * 0.01))
         Else
-            Item.text = ""
-            pe.text = Math.Round(pc * pd)
+            DiscountItem.text = ""
+            MoneyItem.text = Math.Round(Amt * Price)
         End If
         Return ""
     End Function
@@ -51,26 +48,26 @@ Partial Public Class Form_pos
 
     End Sub
     Friend Sub Form_pos_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles Me.KeyPress
-        Dim ScanGunChar, tmp2, tmp3, Focus_Status As Object, NotOK, tmp4
-        Dim thiskey As Object
+        Dim ScanGunChar, InputObj, TextCount, Focus_Status As Object, NotOK, PointPos
+        Dim KeyVal As Object
         Dim IsLetter As Boolean
         ' Full-width characters are narrowed first, so digits typed through an IME map to their
         ' ASCII codes.
         ScanGunChar = StrConv(e.KeyChar, vbNarrow)
-        thiskey = Asc(ScanGunChar)
+        KeyVal = Asc(ScanGunChar)
         NotOK = False
 
-        tmp2 = MainInputVar
-        tmp3 = Len(Trim(tmp2.Text))
+        InputObj = MainInputVar
+        TextCount = Len(Trim(InputObj.Text))
         Call PlayKeySound()
-        Select Case thiskey
+        Select Case KeyVal
             Case 13
-                If tmp2.Text <> "" Then
+                If InputObj.Text <> "" Then
                     Dim theItem As Object
 
                     ' A failed lookup or a missing key is swallowed by the empty Catch. The input
                     ' is cleared anyway, so an unknown code vanishes silently.
-                    theItem = SchGoods(tmp2.Text, "")
+                    theItem = SchGoods(InputObj.Text, "")
                     Dim insertItem As Dictionary(Of String, String) = New Dictionary(Of String, String)
                     Try
                         insertItem.Item("SN") = theItem("gs_sn")
@@ -81,11 +78,11 @@ Partial Public Class Form_pos
                         Call setShoping("add", insertItem)
                     Catch ex As Exception
                     End Try
-                    tmp2.Text = ""
+                    InputObj.Text = ""
                 End If
                 NotOK = True
             Case 27
-                tmp2.Text = ""
+                InputObj.Text = ""
 
                 NotOK = True
             ' Apostrophe and backslash are always suppressed.
@@ -98,29 +95,26 @@ Partial Public Class Form_pos
 
                 ' When the box lacks focus, accepted characters are appended here by hand. When it
                 ' has focus, the box inserts them itself.
-                If tmp2.Focused = False Then
+                If InputObj.Focused = False Then
                     Focus_Status = 1
                 Else
                     Focus_Status = 0
-                    tmp2.ImeMode = ImeMode.Disable
+                    InputObj.ImeMode = ImeMode.Disable
                 End If
 
-                IsLetter = (thiskey >= 65 AndAlso thiskey <= 90) OrElse (thiskey >= 97 AndAlso thiskey <= 122)
+                IsLetter = (KeyVal >= 65 AndAlso KeyVal <= 90) OrElse (KeyVal >= 97 AndAlso KeyVal <= 122)
 
-                If Not IsLetter And Not IsNumeric(ScanGunChar) And thiskey <> 46 And thiskey <> 8 And thiskey <> 45 Then
+                If Not IsLetter And Not IsNumeric(ScanGunChar) And KeyVal <> 46 And KeyVal <> 8 And KeyVal <> 45 Then
                     NotOK = True
                 Else
-                    Dim tmp5 As Object
-
                     ' A dot is allowed only after at least one character and only once.
-                    If thiskey = 46 Then
-                        tmp4 = InStr(tmp2.Text, ".")
-                        If tmp3 = 0 Then
+                    If KeyVal = 46 Then
+                        PointPos = InStr(InputObj.Text, ".")
+                        If TextCount = 0 Then
                             NotOK = True
-                        ElseIf tmp4 = 0 Then
+                        ElseIf PointPos = 0 Then
                             If Focus_Status = 1 Then
-                                tmp5 = tmp2
-                                tmp5.Text = tmp5.Text & ScanGunChar
+                                InputObj.Text = InputObj.Text & ScanGunChar
                             End If
 
                             NotOK = False
@@ -129,14 +123,13 @@ Partial Public Class Form_pos
                         End If
 
 
-                    ElseIf thiskey = 45 Then
+                    ElseIf KeyVal = 45 Then
 
 
                         ' A minus sign is allowed only as the first character.
-                        If tmp3 = 0 Then
+                        If TextCount = 0 Then
                             If Focus_Status = 1 Then
-                                tmp5 = tmp2
-                                tmp5.Text = tmp5.Text & ScanGunChar
+                                InputObj.Text = InputObj.Text & ScanGunChar
                             End If
                             NotOK = False
                         Else
@@ -144,12 +137,12 @@ Partial Public Class Form_pos
 
                         End If
 
-                    ElseIf thiskey = 8 Then
+                    ElseIf KeyVal = 8 Then
                         ' Without focus, the last character is removed here and the key is
                         ' swallowed. With focus, the box handles Backspace.
-                        If tmp3 > 0 Then
+                        If TextCount > 0 Then
                             If Focus_Status = 1 Then
-                                tmp2.Text = Mid(tmp2.Text, 1, tmp3 - 1)
+                                InputObj.Text = Mid(InputObj.Text, 1, TextCount - 1)
                                 NotOK = True
                             Else
                                 NotOK = False
@@ -161,8 +154,7 @@ Partial Public Class Form_pos
 
                     Else
                         If Focus_Status = 1 Then
-                            tmp5 = tmp2
-                            tmp5.Text = tmp5.Text & ScanGunChar
+                            InputObj.Text = InputObj.Text & ScanGunChar
                         End If
                         NotOK = False
                     End If
@@ -177,46 +169,45 @@ Partial Public Class Form_pos
     End Sub
 
     Public Sub ClassKbFunc(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim ntext, tmp1, tmp2, shoplObj, tmp3
-        Dim tmp5, StockP, StockStatus
+        Dim CaName, CaSn, FillMode, rs
+        Dim sql, OpenPrice, HasGoods
         Dim TheGoodsData As Dictionary(Of String, Object)
-        Dim tmp4 As String()
-        ntext = Trim(sender.text)
+        Dim TagParts As String()
+        CaName = Trim(sender.text)
         ' The tag must hold category SN and fill mode separated by PipeStr. With fewer parts the
         ' index below throws.
-        tmp4 = Split(sender.tag, PipeStr)
-        tmp1 = Trim(tmp4(0))
-        tmp2 = Trim(tmp4(1))
+        TagParts = Split(sender.tag, PipeStr)
+        CaSn = Trim(TagParts(0))
+        FillMode = Trim(TagParts(1))
 
         ' A nonzero amount in the input adds an open-price item for the category.
-        StockP = Val(MainInputVar.text)
-        shoplObj = 0
-        StockStatus = 0
+        OpenPrice = Val(MainInputVar.text)
+        HasGoods = 0
         TheGoodsData = New Dictionary(Of String, Object)
-        If StockP <> 0 Then
+        If OpenPrice <> 0 Then
             Try
                 ' On a cache miss, the first goods row with gs_sn < 0 for the category is loaded
                 ' and cached. If no row is found, nothing is cached and the query repeats next
                 ' time.
-                TheGoodsData = DepData.Item(tmp1)
-                StockStatus = 1
+                TheGoodsData = DepData.Item(CaSn)
+                HasGoods = 1
             Catch ex As Exception
-                tmp5 = "SELECT a.*,b.ca_name FROM goods as a,goods_cat_main as b  WHERE a.ca_sn= '" & MySqlHelper.EscapeString(tmp1) & "'" & _
+                sql = "SELECT a.*,b.ca_name FROM goods as a,goods_cat_main as b  WHERE a.ca_sn= '" & MySqlHelper.EscapeString(CaSn) & "'" & _
                     " and gs_sn<0 and a.ca_sn=b.ca_sn "
-                Tdebug_show(tmp5)
-                tmp3 = objMysql.query_mysql(tmp5, "all", MsgBoxResult.No)
-                If tmp3.count <> 0 Then
-                    TheGoodsData.Item("SN") = tmp3(0)("gs_sn")
-                    TheGoodsData.Item("NAME") = tmp3(0)("ca_name") & "-" & _LANGDATA(tmp3(0)("gs_name"))
-                    DepData.Item(tmp1) = TheGoodsData
-                    StockStatus = 1
+                Tdebug_show(sql)
+                rs = objMysql.query_mysql(sql, "all", MsgBoxResult.No)
+                If rs.count <> 0 Then
+                    TheGoodsData.Item("SN") = rs(0)("gs_sn")
+                    TheGoodsData.Item("NAME") = rs(0)("ca_name") & "-" & _LANGDATA(rs(0)("gs_name"))
+                    DepData.Item(CaSn) = TheGoodsData
+                    HasGoods = 1
                 End If
             End Try
-            If StockStatus = 1 Then
+            If HasGoods = 1 Then
                 Dim insertItem As Dictionary(Of String, String) = New Dictionary(Of String, String)
                 insertItem.Item("SN") = TheGoodsData.Item("SN")
                 insertItem.Item("NAME") = TheGoodsData.Item("NAME")
-                insertItem.Item("PRICE") = StockP
+                insertItem.Item("PRICE") = OpenPrice
                 insertItem.Item("LbPrint") = 0
                 Call setShoping("add", insertItem)
 
@@ -226,49 +217,45 @@ Partial Public Class Form_pos
         ' The input is cleared and the panel switched even when nothing was added.
         MainInputVar.Text = ""
 
-        TableLayoutPanel_gs.Tag = tmp2
-        GS_SetData("FillMode") = tmp2
-        GS_SetData("SN") = tmp1
-        Label_gc_title.Text = ntext
+        TableLayoutPanel_gs.Tag = FillMode
+        GS_SetData("FillMode") = FillMode
+        GS_SetData("SN") = CaSn
+        Label_gc_title.Text = CaName
         Call SetupPanel_GS(GS_SetData)
     End Sub
     Public Sub ClassKbFunc_Page(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim ntext, tmp1
+        Dim page
         MainInputVar.Text = ""
-        ntext = Trim(sender.text)
-        tmp1 = Val(sender.tag)
+        page = Val(sender.tag)
         ' Tag 0 or non-numeric means no target page, but the input has already been cleared.
-        If (tmp1 = 0) Then
+        If (page = 0) Then
             Exit Sub
         End If
-        GC_SetData("Page") = tmp1
+        GC_SetData("Page") = page
         Call SetupPanel_GC(GC_SetData)
     End Sub
 
     Public Sub GoodsKbFunc(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim ntext
-        Dim tmp3 As String()
+        Dim TagParts As String()
         MainInputVar.Text = ""
-        ntext = Trim(sender.text)
         ' The tag must hold SN, name, price and label-print flag separated by PipeStr.
-        tmp3 = Split(sender.tag, PipeStr)
+        TagParts = Split(sender.tag, PipeStr)
         Dim insertItem As Dictionary(Of String, String) = New Dictionary(Of String, String)
-        insertItem.Item("SN") = Val(tmp3(0))
-        insertItem.Item("NAME") = tmp3(1)
-        insertItem.Item("PRICE") = Val(tmp3(2))
-        insertItem.Item("LbPrint") = Val(tmp3(3))
+        insertItem.Item("SN") = Val(TagParts(0))
+        insertItem.Item("NAME") = TagParts(1)
+        insertItem.Item("PRICE") = Val(TagParts(2))
+        insertItem.Item("LbPrint") = Val(TagParts(3))
         Call setShoping("add", insertItem)
 
     End Sub
     Public Sub GoodsKbFunc_Page(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim ntext, tmp2
+        Dim page
         MainInputVar.Text = ""
-        ntext = Trim(sender.text)
-        tmp2 = Val(sender.tag)
-        If (tmp2 = 0) Then
+        page = Val(sender.tag)
+        If (page = 0) Then
             Exit Sub
         End If
-        GS_SetData("Page") = tmp2
+        GS_SetData("Page") = page
         Call SetupPanel_GS(GS_SetData)
     End Sub
 

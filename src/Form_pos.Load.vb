@@ -44,28 +44,28 @@ Partial Public Class Form_pos
         Panel_main_kb.Height = 220
 
         '----產生鍵盤
-        Dim crebtm As New CreKeyBtn(Me, Panel_main_kb, "MAIN")
+        Dim keyboard As New CreKeyBtn(Me, Panel_main_kb, "MAIN")
         '鍵盤-----crea---
         setGC()
 
-        ' These are declared without a type and are reused. kec_h first sizes the category buttons
+        ' These are declared without a type and are reused. btn_h first sizes the category buttons
         ' and is later replaced by the computed goods button height.
-        Dim kec_w, kec_h
+        Dim btn_w, btn_h
         '核心key height
-        kec_w = 42
-        kec_h = 100
+        btn_w = 42
+        btn_h = 100
         With Button_gc_up
             .Text = _LANGDATA("PREVPAGE")
-            .Height = kec_h
-            .Width = kec_w
+            .Height = btn_h
+            .Width = btn_w
             ' Both category buttons share one handler, so ClassKbFunc_Page has to tell them apart
             ' by the sender.
             AddHandler .Click, AddressOf ClassKbFunc_Page
         End With
         With Button_gc_np
             .Text = _LANGDATA("NEXTPAGE")
-            .Height = kec_h
-            .Width = kec_w
+            .Height = btn_h
+            .Width = btn_w
             AddHandler .Click, AddressOf ClassKbFunc_Page
         End With
 
@@ -73,16 +73,16 @@ Partial Public Class Form_pos
         ' call.
         TableLayoutPanel_gs.Tag = 0
         setGS()
-        Dim gs_lay_bt_x, gs_a_kh
+        Dim gs_btn_w, gs_gap
         '貨物lay bot　和　y軸　btm height
-        gs_lay_bt_x = 42
+        gs_btn_w = 42
         ' Each paging button gets a quarter of the goods table height, less this 4-pixel gap. For
         ' example, a 420-pixel table gives Int(105) - 4 = 101, and four buttons of 101 plus four
         ' gaps of 4 add up to 420 again.
-        gs_a_kh = 4
+        gs_gap = 4
 
         '計算　tablelayout　高
-        kec_h = Int(TableLayoutPanel_gs.Height / 4) - gs_a_kh
+        btn_h = Int(TableLayoutPanel_gs.Height / 4) - gs_gap
         '基本x軸
         Dim gs_x
         ' The goods paging buttons form a column 1 pixel to the right of the goods table, starting
@@ -94,41 +94,41 @@ Partial Public Class Form_pos
         gs_y = TableLayoutPanel_gs.Location.Y
 
         '副控制區　貨架.tilte 
-        Label_gc_title.Width = TableLayoutPanel_gs.Width + gs_lay_bt_x
+        Label_gc_title.Width = TableLayoutPanel_gs.Width + gs_btn_w
 
 
         With Button_gs_top
             .Location = New Point(gs_x, gs_y)
             .Text = _LANGDATA("TOPPAGE")
-            .Height = kec_h
-            .Width = gs_lay_bt_x
+            .Height = btn_h
+            .Width = gs_btn_w
             .Tag = 1
             AddHandler .Click, AddressOf GoodsKbFunc_Page
         End With
         ' Each step moves down by one button height plus the gap, so the four buttons keep the
         ' same spacing.
-        gs_y = gs_y + (kec_h + gs_a_kh)
+        gs_y = gs_y + (btn_h + gs_gap)
         With Button_gs_up
             .Location = New Point(gs_x, gs_y)
             .Text = _LANGDATA("PREVPAGE")
-            .Height = kec_h
-            .Width = gs_lay_bt_x
+            .Height = btn_h
+            .Width = gs_btn_w
             AddHandler .Click, AddressOf GoodsKbFunc_Page
         End With
-        gs_y = gs_y + (kec_h + gs_a_kh)
+        gs_y = gs_y + (btn_h + gs_gap)
         With Button_gs_np
             .Location = New Point(gs_x, gs_y)
             .Text = _LANGDATA("NEXTPAGE")
-            .Height = kec_h
-            .Width = gs_lay_bt_x
+            .Height = btn_h
+            .Width = gs_btn_w
             AddHandler .Click, AddressOf GoodsKbFunc_Page
         End With
-        gs_y = gs_y + (kec_h + gs_a_kh)
+        gs_y = gs_y + (btn_h + gs_gap)
         With Button_gs_end
             .Location = New Point(gs_x, gs_y)
             .Text = _LANGDATA("ENDPAGE")
-            .Height = kec_h
-            .Width = gs_lay_bt_x
+            .Height = btn_h
+            .Width = gs_btn_w
             AddHandler .Click, AddressOf GoodsKbFunc_Page
         End With
 

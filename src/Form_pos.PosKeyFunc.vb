@@ -54,7 +54,7 @@ Partial Public Class Form_pos
                 ' A blank invoice number is still shown but not written to the database.
                 If InputValue <> "" Then
                     '寫入資料庫
-                    Dim InvCpuObj As Object = New InvCPU
+                    Dim InvCpuObj As New InvCPU
                     InvCpuObj.WriteInv(InputValue)
                 End If
 
