@@ -11,7 +11,6 @@ Public Class CreEnKeyBtn
     ''' </summary>
     Sub New(ByVal Form_Obj, ByVal Panel_obj, ByVal mode)
         Dim Main_KeyObj As New Dictionary(Of String, Object)
-        Dim Biz_Key As New Dictionary(Of String, String)
         TarPanel = Panel_obj
         TarForm = Form_Obj
         CreateMode = mode
@@ -46,38 +45,37 @@ Public Class CreEnKeyBtn
         init()
     End Sub
     Private Function init()
-        Dim KeyEnBtn As New Button()
+        Dim KeyEnBtn As Button
         Dim KeyEnInfo, KeyEnFont, Ori_Key_Font
-        Dim Btn_Width, Btn_Height, CreateBtn_Y
+        Dim Btn_Width, Btn_Height, RowStart
         '// 計算面板 Btn Width Height
         Dim MAX_CREATE_X As Object = 10, MAX_CREATE_Y As Object = 4
-        Dim _lp1, _lp2
-        Dim VirtualKey, KeyTag
-        Dim NeedSkip As Object = 2 '間隔 Pixel
+        Dim col, row
+        Dim LetterCode, KeyTag
+        Dim BtnGap As Object = 2 '間隔 Pixel
         Dim temp_next_start_x As Object = start_x, temp_next_start_y As Object = start_y
-        Dim KeySetInfo, KeyFontInfo
+        Dim WideKey, KeyData
         Dim Current_Step
-        Dim Next_Line_Index, TempPanel_Width
+        Dim TempPanel_Width
         ' Ten columns share the width minus one 2-pixel gap each. For example, a 520-pixel panel
         ' gives Int((520 - 20) / 10) = 50.
-        Btn_Width = Int((TarPanel.Width - (NeedSkip * MAX_CREATE_X)) / MAX_CREATE_X)
-        Btn_Height = Int((TarPanel.Height - (NeedSkip * MAX_CREATE_Y)) / MAX_CREATE_Y)
+        Btn_Width = Int((TarPanel.Width - (BtnGap * MAX_CREATE_X)) / MAX_CREATE_X)
+        Btn_Height = Int((TarPanel.Height - (BtnGap * MAX_CREATE_Y)) / MAX_CREATE_Y)
         '//讀取按鍵功能設定
-        KeySetInfo = Tar_Mode_info("CHK")
-        KeyFontInfo = Tar_Mode_info("DATA")
+        WideKey = Tar_Mode_info("CHK")
+        KeyData = Tar_Mode_info("DATA")
         '// 綠色按鍵 ，標準按鈕字形
         KeyTag = 0
         Current_Step = 1
         KeyEnFont = New Font("Arial Black", 18)
         Ori_Key_Font = New Font("", 14, FontStyle.Bold)
-        Next_Line_Index = 0
-        VirtualKey = Asc("A")
+        LetterCode = Asc("A")
 
-        For _lp2 = 1 To MAX_CREATE_Y
-            For _lp1 = 1 To MAX_CREATE_X
+        For row = 1 To MAX_CREATE_Y
+            For col = 1 To MAX_CREATE_X
                 ' //輸出數值
-                CreateBtn_Y = ((_lp2 - 1) * MAX_CREATE_X)
-                KeyTag = _lp1 + CreateBtn_Y
+                RowStart = ((row - 1) * MAX_CREATE_X)
+                KeyTag = col + RowStart
                 KeyEnBtn = New Button
                 KeyEnBtn.Font = KeyEnFont
                 KeyEnBtn.Name = "KeyEnBtn" & KeyTag
@@ -85,7 +83,7 @@ Public Class CreEnKeyBtn
                 KeyEnBtn.Height = Btn_Height
                 ' Columns 8 to 10 of every row form the number pad. This is tested first because
                 ' the letter range below also covers column 8.
-                If KeyTag >= 8 + CreateBtn_Y And KeyTag <= 10 + CreateBtn_Y Then
+                If KeyTag >= 8 + RowStart And KeyTag <= 10 + RowStart Then
                     '// 0~9 數字
                     Select Case Current_Step
                         Case 10
@@ -94,12 +92,12 @@ Public Class CreEnKeyBtn
                         Case 11
                             ' Step 11 falls on KeyTag 39 and reads entry "38" (ESC). Step 12 reads
                             ' entry "39" (ENTER).
-                            KeyEnInfo = KeyFontInfo(KeyTag - 1)
+                            KeyEnInfo = KeyData(KeyTag - 1)
                             KeyEnBtn.Font = Ori_Key_Font
                             KeyEnBtn.Text = KeyEnInfo("STR")
                             KeyEnBtn.Tag = KeyEnInfo("FUNC")
                         Case 12
-                            KeyEnInfo = KeyFontInfo(KeyTag - 1)
+                            KeyEnInfo = KeyData(KeyTag - 1)
                             KeyEnBtn.Font = Ori_Key_Font
                             KeyEnBtn.Text = KeyEnInfo("STR")
                             KeyEnBtn.Tag = KeyEnInfo("FUNC")
@@ -108,24 +106,24 @@ Public Class CreEnKeyBtn
                             KeyEnBtn.Tag = KeyEnBtn.Text
                     End Select
                     Current_Step += 1
-                ElseIf KeyTag >= 0 + CreateBtn_Y And KeyTag <= 8 + CreateBtn_Y Then
+                ElseIf KeyTag >= 0 + RowStart And KeyTag <= 8 + RowStart Then
                     ' 91 is one past Asc("Z"). Twenty-six letters fill all but the last two of the
                     ' 28 letter cells.
-                    If VirtualKey < 91 Then
-                        KeyEnBtn.Text = Chr(VirtualKey)
+                    If LetterCode < 91 Then
+                        KeyEnBtn.Text = Chr(LetterCode)
                         KeyEnBtn.Tag = KeyEnBtn.Text
-                        VirtualKey += 1
+                        LetterCode += 1
                     Else
                         ' The two leftover cells, KeyTag 36 and 37, read entries "35" (EXIT) and
                         ' "36" (BACKSPACE).
-                        KeyEnInfo = KeyFontInfo(KeyTag - 1)
+                        KeyEnInfo = KeyData(KeyTag - 1)
                         KeyEnBtn.Text = KeyEnInfo("STR")
                         KeyEnBtn.Tag = KeyEnInfo("FUNC")
                         KeyEnBtn.Font = Ori_Key_Font
                     End If
                 Else
                     Try
-                        KeyEnInfo = KeyFontInfo(KeyTag - 1)
+                        KeyEnInfo = KeyData(KeyTag - 1)
                         KeyEnBtn.Text = KeyEnInfo("STR")
                         KeyEnBtn.Tag = KeyEnInfo("FUNC")
                     Catch
@@ -136,37 +134,36 @@ Public Class CreEnKeyBtn
                 End If
                 ' A key whose tag equals CHK spans two columns plus the gap, and the next column
                 ' is skipped.
-                If KeyTag = KeySetInfo Then
-                    KeyEnBtn.Width = (Btn_Width * 2) + NeedSkip
-                    _lp1 += 1
+                If KeyTag = WideKey Then
+                    KeyEnBtn.Width = (Btn_Width * 2) + BtnGap
+                    col += 1
                 Else
                     KeyEnBtn.Width = Btn_Width
                 End If
                 AddHandler KeyEnBtn.Click, AddressOf MyEnKbFunc
-                temp_next_start_x += Btn_Width + NeedSkip
+                temp_next_start_x += Btn_Width + BtnGap
                 TarPanel.Controls.Add(KeyEnBtn)
             Next
             ' With start_x 2 and width 50, x ends at 522, so the panel becomes 574.
-            TempPanel_Width = temp_next_start_x + Btn_Width + NeedSkip
+            TempPanel_Width = temp_next_start_x + Btn_Width + BtnGap
             temp_next_start_x = start_x
-            temp_next_start_y += Btn_Height + NeedSkip
+            temp_next_start_y += Btn_Height + BtnGap
         Next
         TarPanel.Width = TempPanel_Width
         Return ""
     End Function
     Sub MyEnKbFunc(ByVal sender As Object, ByVal e As EventArgs)
-        Dim BtnText, BtnTag, NowVarText
-        BtnText = Trim(sender.text)
+        Dim BtnTag, InputObj
         BtnTag = Trim(sender.tag)
-        NowVarText = TarForm.MainInputVar
+        InputObj = TarForm.MainInputVar
         PlayKeySound()
         ' EXIT and ENTER both return the trimmed input through the form's Tag.
         Select Case BtnTag
             Case "EXIT"
-                TarForm.Tag = Trim(NowVarText.text)
+                TarForm.Tag = Trim(InputObj.text)
                 TarForm.Close()
             Case "ENTER"
-                TarForm.Tag = Trim(NowVarText.text)
+                TarForm.Tag = Trim(InputObj.text)
                 TarForm.Close()
             Case Else
                 MyEnSendKey(BtnTag)
@@ -180,25 +177,25 @@ Public Class CreEnKeyBtn
         End Select
     End Sub
     Function MyEnSendKey(ByVal KeyStr) As Object
-        Dim NowStrLen, tempVar
-        Dim Resault As Object = False
-        tempVar = Trim(KeyStr)
-        NowStrLen = Len(TarForm.MainInputVar.Text)
-        Select Case tempVar
+        Dim TextCount, KeyName
+        Dim Result As Object = False
+        KeyName = Trim(KeyStr)
+        TextCount = Len(TarForm.MainInputVar.Text)
+        Select Case KeyName
             Case "ESC"
                 TarForm.MainInputVar.text = ""
             Case "BACKSPACE"
-                If NowStrLen > 0 Then
-                    TarForm.MainInputVar.Text = Mid(TarForm.MainInputVar.Text, 1, NowStrLen - 1)
+                If TextCount > 0 Then
+                    TarForm.MainInputVar.Text = Mid(TarForm.MainInputVar.Text, 1, TextCount - 1)
                 End If
                 ' The result is True only for BACKSPACE.
-                Resault = True
+                Result = True
             Case Else
                 With TarForm.MainInputVar
-                    .Text = .Text & tempVar
+                    .Text = .Text & KeyName
                 End With
-                Resault = False
+                Result = False
         End Select
-        Return Resault
+        Return Result
     End Function
 End Class

@@ -16,7 +16,6 @@ Public Class CreKeyBtn
     Public Sub New(ByVal Form_Obj, ByVal Panel_obj, ByVal mode)
         ' 建立按鍵
         Dim main_dic As New Dictionary(Of String, Object)
-        Dim new_key_info As New Dictionary(Of String, String)
 
 
         TarPanel = Panel_obj
@@ -24,9 +23,7 @@ Public Class CreKeyBtn
         CreateMode = mode
 
         '取得基本功能按鍵
-        Dim KeySet_obj
-        KeySet_obj = New GetPosKeyInfo
-        Basic_Key_Set = KeySet_obj.RS()
+        Basic_Key_Set = New GetPosKeyInfo().RS
 
         ' 建立基本功能按鍵與Mode模組
         main_dic.Add("CHK", 35)
@@ -38,13 +35,13 @@ Public Class CreKeyBtn
         Mode_info.Add("SUB2", main_dic)
 
 
-        Dim s
+        Dim sql
         Dim rs
         Dim tmp_obj
 
 
-        s = "SELECT * FROM pos_key_info ORDER BY ki_class,ki_rank"
-        rs = objMysql.query_mysql(s, "all", MsgBoxResult.No)
+        sql = "SELECT * FROM pos_key_info ORDER BY ki_class,ki_rank"
+        rs = objMysql.query_mysql(sql, "all", MsgBoxResult.No)
 
 
         For Each res As Object In rs
@@ -63,8 +60,6 @@ Public Class CreKeyBtn
                 End Try
             End If
         Next
-
-        main_dic = New Dictionary(Of String, Object)
 
         ' 取得並增加刪除與離開按鈕
         main_dic = New Dictionary(Of String, Object)
@@ -85,7 +80,7 @@ Public Class CreKeyBtn
         init()
     End Sub
     Private Function init()
-        Dim KeyBtn As New Button
+        Dim KeyBtn As Button
         Dim GpWidth
         Dim GpHeight
 
@@ -95,60 +90,60 @@ Public Class CreKeyBtn
 
         Dim KeySize
         Dim KeyHeight
-        Dim tmp_size
-        Dim tmp_Font
+        Dim KeyGap
+        Dim KeyFont
         Dim num_Font
-        Dim W_count
+        Dim KeyNo
         Dim tmp_x As Object = start_x
         Dim tmp_y As Object = start_y
 
         GpHeight = 4
-        tmp_size = 2
+        KeyGap = 2
 
 
-        ' Key_info : FUNC + STR
-        Dim Key_info
-        Dim tmp_point1
-        Dim tmp_point
+        ' KeyData : FUNC + STR
+        Dim KeyData
+        Dim NumStep
+        Dim RowStart
 
-        Dim i, j, key_chk
+        Dim i, j, WideKey
 
         ' For a panel 900 wide: Int((900 - 2*9) / 9) = 98 per key, plus a 2-pixel gap.
-        KeySize = Int((TarPanel.Width - tmp_size * GpWidth) / GpWidth)
-        KeyHeight = Int((TarPanel.Height - tmp_size * GpHeight) / GpHeight)
+        KeySize = Int((TarPanel.Width - KeyGap * GpWidth) / GpWidth)
+        KeyHeight = Int((TarPanel.Height - KeyGap * GpHeight) / GpHeight)
 
         ' 取得模板資訊
-        key_chk = Tar_Mode_info("CHK")
-        Key_info = Tar_Mode_info("DATA")
+        WideKey = Tar_Mode_info("CHK")
+        KeyData = Tar_Mode_info("DATA")
 
         ' 初始化
-        W_count = 0
-        tmp_point1 = 1
+        KeyNo = 0
+        NumStep = 1
         num_Font = New Font("Arial Black", 18)
 
         If (_MyConfig.get_config("LANG", "") = 2) Then
-            tmp_Font = New Font("", 8, FontStyle.Bold)
+            KeyFont = New Font("", 8, FontStyle.Bold)
         Else
-            tmp_Font = New Font("", 12, FontStyle.Bold)
+            KeyFont = New Font("", 12, FontStyle.Bold)
         End If
 
 
         For i = 1 To GpHeight
             For j = 1 To GpWidth
-                tmp_point = (i - 1) * GpWidth
-                W_count = j + tmp_point
+                RowStart = (i - 1) * GpWidth
+                KeyNo = j + RowStart
                 KeyBtn = New Button
-                KeyBtn.Font = tmp_Font
-                KeyBtn.Name = "KeyBtn" & W_count
+                KeyBtn.Font = KeyFont
+                KeyBtn.Name = "KeyBtn" & KeyNo
                 KeyBtn.Location = New Point(tmp_x, tmp_y)
                 KeyBtn.Height = KeyHeight
                 KeyBtn.AutoEllipsis = True
                 KeyBtn.AutoSize = False
-                ' Columns 5 to 7 of every row form the number pad. tmp_point1 runs 1 to 12, giving
+                ' Columns 5 to 7 of every row form the number pad. NumStep runs 1 to 12, giving
                 ' 1-9 on rows 1 to 3 and then 0, 00 and "." on row 4.
-                If W_count >= 5 + tmp_point And W_count <= 7 + tmp_point Then
+                If KeyNo >= 5 + RowStart And KeyNo <= 7 + RowStart Then
                     KeyBtn.Font = num_Font
-                    Select Case tmp_point1
+                    Select Case NumStep
                         Case 10
                             KeyBtn.Text = "0"
                         Case 11
@@ -156,16 +151,16 @@ Public Class CreKeyBtn
                         Case 12
                             KeyBtn.Text = "."
                         Case Else
-                            KeyBtn.Text = tmp_point1
+                            KeyBtn.Text = NumStep
                     End Select
                     AddHandler KeyBtn.Click, AddressOf MyKbFunc
-                    tmp_point1 = tmp_point1 + 1
+                    NumStep = NumStep + 1
                 Else
                     Try
-                        ' Entries are looked up by W_count - 1, so button n shows the row ranked n
+                        ' Entries are looked up by KeyNo - 1, so button n shows the row ranked n
                         ' - 1. A missing entry throws, and the button is left blank with no click
                         ' handler.
-                        new_key_set = Key_info(W_count - 1)
+                        new_key_set = KeyData(KeyNo - 1)
                         KeyBtn.Text = new_key_set("STR")
                         KeyBtn.Tag = new_key_set("FUNC")
                         AddHandler KeyBtn.Click, AddressOf MyKbFunc
@@ -175,31 +170,29 @@ Public Class CreKeyBtn
                 End If
 
                 ' 處理大按鈕
-                If W_count = key_chk Then
-                    KeyBtn.Width = KeySize * 2 + tmp_size
+                If KeyNo = WideKey Then
+                    KeyBtn.Width = KeySize * 2 + KeyGap
                     j = j + 1
                 Else
                     KeyBtn.Width = KeySize
                 End If
 
-                tmp_x = tmp_x + (KeySize + tmp_size)
+                tmp_x = tmp_x + (KeySize + KeyGap)
                 TarPanel.Controls.Add(KeyBtn)
             Next
             tmp_x = start_x
-            tmp_y = tmp_y + (KeyHeight + tmp_size)
+            tmp_y = tmp_y + (KeyHeight + KeyGap)
         Next
         Return ""
     End Function
     Sub MyKbFunc(ByVal sender As Object, ByVal e As EventArgs)
         Dim kb_str = Trim(sender.text)
         Dim kb_tag = Trim(sender.tag)
-        Dim Kb_Set
         ' "00" is numeric, so it is sent as two "0" keystrokes.
         If (IsNumeric(kb_str) = True) Or (kb_str = ".") Then
             MySendKey(kb_str)
         Else
-            Kb_Set = kb_str
-            Select Case Kb_Set
+            Select Case kb_str
                 ' Keys are matched by their label text, not by FUNC. If two functions share a
                 ' label, the first case wins.
                 Case Basic_Key_Set("DEL_DOCKET")
@@ -237,33 +230,33 @@ Public Class CreKeyBtn
     End Sub
 
     Function MySendKey(ByVal KeyStr) As Object
-        Dim i, tmp_key
-        Dim Kb_Set
+        Dim i, VKey
+        Dim KeyName
 
-        Kb_Set = Trim(KeyStr)
+        KeyName = Trim(KeyStr)
 
-        Dim user_keyin_len = Len(Kb_Set)
-        Select Case Kb_Set
+        Dim user_keyin_len = Len(KeyName)
+        Select Case KeyName
             Case "."
                 ' Keys.Decimal is used because Asc(".") is 46, which is Keys.Delete.
-                tmp_key = Keys.Decimal
-                keybd_event(tmp_key, 2, 0, 0)
+                VKey = Keys.Decimal
+                keybd_event(VKey, 2, 0, 0)
                 ' The second call, with KEYEVENTF_KEYUP, releases the key pressed just above.
-                keybd_event(tmp_key, 0, KEYEVENTF_KEYUP, 0)
+                keybd_event(VKey, 0, KEYEVENTF_KEYUP, 0)
             Case "ESC"
-                tmp_key = Keys.Escape
-                keybd_event(tmp_key, 2, 0, 0)
-                keybd_event(tmp_key, 0, KEYEVENTF_KEYUP, 0)
+                VKey = Keys.Escape
+                keybd_event(VKey, 2, 0, 0)
+                keybd_event(VKey, 0, KEYEVENTF_KEYUP, 0)
             Case "BACKSPACE"
-                tmp_key = Keys.Back
-                keybd_event(tmp_key, 2, 0, 0)
-                keybd_event(tmp_key, 0, KEYEVENTF_KEYUP, 0)
+                VKey = Keys.Back
+                keybd_event(VKey, 2, 0, 0)
+                keybd_event(VKey, 0, KEYEVENTF_KEYUP, 0)
 
             Case Else
                 For i = 1 To user_keyin_len
-                    tmp_key = Asc(Mid(Kb_Set, i, 1))
-                    keybd_event(tmp_key, 2, 0, 0)
-                    keybd_event(tmp_key, 0, KEYEVENTF_KEYUP, 0)
+                    VKey = Asc(Mid(KeyName, i, 1))
+                    keybd_event(VKey, 2, 0, 0)
+                    keybd_event(VKey, 0, KEYEVENTF_KEYUP, 0)
                 Next
         End Select
 

@@ -15,7 +15,6 @@ Public Class CreNumKeyBtn
 
     Sub New(ByVal Form_Obj As Object, ByVal Panel_obj As Object, ByVal mode As Object)
         Dim Temp_mode_info As New Dictionary(Of String, Object)
-        Dim Temp_KeyInfo_mode_info As New Dictionary(Of String, String)
 
         TarPanel = Panel_obj
         TarForm = Form_Obj
@@ -34,104 +33,98 @@ Public Class CreNumKeyBtn
         init()
     End Sub
     Private Function init()
-        Dim Tempfont, TempFont_02, PanelHeight, PanelWidth As Object
-        Dim NewBtn As New Button
+        Dim NumFont, BtnWidth, BtnHeight As Object
+        Dim NewBtn As Button
         Dim i As Object
-        Dim NM_row As Object = 3
-        Dim NM_col As Object = 4
+        Dim NM_cols As Object = 3
+        Dim NM_rows As Object = 4
         Dim TempX As Object
         Dim Temp_y As Object
         Dim SpaceX As Object = 2
         Dim TempBtnWidth As Object
-        Dim TempBtnHeight As Object
-        Dim tempBtnCount As Object
-        Dim Temp_sum As Object
-        Dim cc_col As Object
+        Dim RowStart As Object
+        Dim BtnNo As Object
+        Dim RowEnd As Object
+        Dim Digit As Object
         Dim CHK As Object
-        Dim TempData As Object
 
 
         TempX = start_x
         Temp_y = start_y
-        ' PanelHeight holds the button width. For a panel 200 wide: Int((200 - 6) / 3) = 64. The
+        ' Three buttons share the width: for a panel 200 wide, Int((200 - 6) / 3) = 64. The
         ' next line divides the height over four rows the same way.
-        PanelHeight = Int((TarPanel.Width - (SpaceX * NM_row)) / NM_row)
-        PanelWidth = Int((TarPanel.Height - (SpaceX * NM_col)) / NM_col)
+        BtnWidth = Int((TarPanel.Width - (SpaceX * NM_cols)) / NM_cols)
+        BtnHeight = Int((TarPanel.Height - (SpaceX * NM_rows)) / NM_rows)
         CHK = Tar_Mode_info("CHK")
-        TempData = Tar_Mode_info("DATA")
-        tempBtnCount = 0
-        cc_col = 1
-        Tempfont = New Font("Arial Black", 18)
-        TempFont_02 = New Font("", 14, FontStyle.Bold)
-        Temp_sum = 0
-        For tx = 1 To NM_col
-            For ty = 1 To NM_row
-                TempBtnHeight = ((tx - 1) * NM_row)
+        BtnNo = 0
+        Digit = 1
+        NumFont = New Font("Arial Black", 18)
+        RowEnd = 0
+        For row = 1 To NM_rows
+            For col = 1 To NM_cols
+                RowStart = ((row - 1) * NM_cols)
                 ' Buttons are numbered 1 to 12 row by row. Row 3, column 2 gives 2 + 6 = 8.
-                tempBtnCount = ty + TempBtnHeight
+                BtnNo = col + RowStart
                 NewBtn = New Button()
-                NewBtn.Font = Tempfont
-                NewBtn.Name = "KeyEnBtn" & tempBtnCount
+                NewBtn.Font = NumFont
+                NewBtn.Name = "KeyEnBtn" & BtnNo
                 NewBtn.Location = New System.Drawing.Point(TempX, Temp_y)
-                NewBtn.Height = PanelWidth
+                NewBtn.Height = BtnHeight
                 ' The first ten buttons show 1 to 9, then 0. Buttons 11 and 12 stay blank and get
                 ' no click handler.
-                If tempBtnCount <= 10 Then
+                If BtnNo <= 10 Then
 
-                    Select Case cc_col
+                    Select Case Digit
                         Case 10
                             NewBtn.Text = "0"
                             NewBtn.Tag = NewBtn.Text
                         Case Else
-                            NewBtn.Text = cc_col
+                            NewBtn.Text = Digit
                             NewBtn.Tag = NewBtn.Text
                     End Select
-                    cc_col = cc_col + 1
+                    Digit = Digit + 1
 
-                    Dim clickExcoutor As New EventHandler(AddressOf MyEnKbFunc)
-                    AddHandler NewBtn.Click, clickExcoutor
+                    AddHandler NewBtn.Click, AddressOf MyEnKbFunc
                 Else
                     NewBtn.Text = ""
                 End If
-                ' The button whose number equals CHK is double width. Stepping ty makes it take
+                ' The button whose number equals CHK is double width. Stepping col makes it take
                 ' the next slot as well.
-                If tempBtnCount = CHK Then
-                    NewBtn.Width = (PanelHeight * 2) + SpaceX
-                    ty = ty + 1
+                If BtnNo = CHK Then
+                    NewBtn.Width = (BtnWidth * 2) + SpaceX
+                    col = col + 1
                 Else
-                    NewBtn.Width = PanelHeight
+                    NewBtn.Width = BtnWidth
                 End If
 
-                TempX = TempX + (PanelHeight + SpaceX)
+                TempX = TempX + (BtnWidth + SpaceX)
                 TarPanel.Controls.Add(NewBtn)
             Next
             ' Each row leaves start_x plus four steps here, e.g. 2 + 4 * 66 = 266, which becomes
             ' the panel width.
-            Temp_sum = TempX + PanelHeight + SpaceX
+            RowEnd = TempX + BtnWidth + SpaceX
             TempX = start_x
-            Temp_y = Temp_y + (PanelWidth + SpaceX)
+            Temp_y = Temp_y + (BtnHeight + SpaceX)
         Next
-        TarPanel.Width = Temp_sum
+        TarPanel.Width = RowEnd
         Return ""
     End Function
 
     Public Sub MyEnKbFunc(sender As Object, e As EventArgs)
-        Dim tmpText As Object
-        Dim tmpKeycode As Object
+        Dim KeyTag As Object
 
-        tmpText = Trim(sender.text)
-        tmpKeycode = Trim(sender.tag)
-        Dim tmpMainInputVar As Object = TarForm.MainInputVar
+        KeyTag = Trim(sender.tag)
+        Dim InputObj As Object = TarForm.MainInputVar
         PlayKeySound()
-        Select Case tmpKeycode
+        Select Case KeyTag
             Case "EXIT"
                 TarForm.Close()
             Case "ENTER"
                 ' The trimmed input goes back to the caller through the form's Tag.
-                TarForm.Tag = Trim(tmpMainInputVar.text)
+                TarForm.Tag = Trim(InputObj.text)
                 TarForm.Close()
             Case Else
-                MyEnSendKey(tmpKeycode)
+                MyEnSendKey(KeyTag)
                 ' Focus returns to the box with the caret at the end, so new digits follow the
                 ' last one.
                 If TarForm.MainInputVar.Focused = False Then
@@ -145,33 +138,33 @@ Public Class CreNumKeyBtn
     End Sub
 
     Public Function MyEnSendKey(KeyStr As Object) As Object
-        Dim TmpVarLen As Object
-        Dim next_key_arr As Object = False
+        Dim TextCount As Object
+        Dim Result As Object = False
         Dim textBox As Object
-        Dim tmpwords As Object
-        tmpwords = Trim(KeyStr)
+        Dim Key As Object
+        Key = Trim(KeyStr)
         textBox = TarForm.MainInputVar
-        TmpVarLen = Len(Trim(textBox.Text))
+        TextCount = Len(Trim(textBox.Text))
         ' Only BACKSPACE returns True. ESC clears the box, and any other key is appended as is.
-        Select Case tmpwords
+        Select Case Key
             Case "ESC"
                 textBox.text = ""
             Case "BACKSPACE"
                 ' Empty text is left unchanged.
-                If TmpVarLen > 0 Then
-                    textBox.Text = Mid(textBox.Text, 1, TmpVarLen - 1)
+                If TextCount > 0 Then
+                    textBox.Text = Mid(textBox.Text, 1, TextCount - 1)
 
                 End If
-                next_key_arr = True
+                Result = True
             Case Else
                 With textBox
-                    .Text = .Text & tmpwords
+                    .Text = .Text & Key
 
-                    next_key_arr = False
+                    Result = False
                 End With
 
         End Select
-        Return next_key_arr
+        Return Result
     End Function
 
 End Class

@@ -39,23 +39,23 @@ Public Class Form_EnKb
         MainInputVar = TextBox_input
 
         If _MyConfig.get_config("Form_EnKb", "") = 0 Then
-            Dim Lcdv
+            Dim keyboard
             Panel_en_kb.Width = (Me.Width - 14)
             Panel_en_kb.Height = 220
 
 
-            Lcdv = New CreEnKeyBtn(Me, Panel_en_kb, "MAIN")
+            keyboard = New CreEnKeyBtn(Me, Panel_en_kb, "MAIN")
 
             _MyConfig.TmpTo_config("Form_EnKb", 1)
         End If
 
-        Dim Xchk
-        Xchk = Trim(_MyConfig.get_config("INVOICE_SN", "cont1"))
+        Dim InvSn
+        InvSn = Trim(_MyConfig.get_config("INVOICE_SN", "cont1"))
         ' A blank or whitespace-only stored number falls back to the default.
-        If Xchk = "" Then
+        If InvSn = "" Then
             TextBox_input.Text = "TE00000001"
         Else
-            TextBox_input.Text = Xchk
+            TextBox_input.Text = InvSn
         End If
 
         ' Focus is given from the timer so it happens after the form is shown; the tick disables

@@ -22,32 +22,32 @@ Public Class Form_QryPrice
     End Sub
 
     Private Sub Form_QryPrice_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
-        Dim KeySym
-        Dim Keycount = Asc(e.KeyChar)
+        Dim PointPos
+        Dim KeyVal = Asc(e.KeyChar)
         Dim KeyCancel = False
 
-        Dim lp As Object = MainInputVar, lp_cnt
+        Dim InputObj As Object = MainInputVar, TextCount
 
-        lp_cnt = Len(Trim(lp.Text))
+        TextCount = Len(Trim(InputObj.Text))
         PlayKeySound()
-        Select Case Keycount
+        Select Case KeyVal
             Case 13
-                If lp.Text <> "" Then
-                    Dim ary As Object = SchGoods(lp.Text, "")
+                If InputObj.Text <> "" Then
+                    Dim goods As Object = SchGoods(InputObj.Text, "")
                     Try
-                        Label_name.Text = ary("gs_name")
-                        Label_price.Text = ary("gs_price0")
+                        Label_name.Text = goods("gs_name")
+                        Label_price.Text = goods("gs_price0")
                     Catch ex As Exception
                         Label_price.Text = "--"
                         Label_name.Text = "--"
                     End Try
                     ' Clears the entry after each lookup so the next scan starts empty. The labels
                     ' keep the last result.
-                    lp.Text = ""
+                    InputObj.Text = ""
                 End If
                 KeyCancel = True
             Case 27
-                lp.Text = ""
+                InputObj.Text = ""
                 KeyCancel = True
             ' Apostrophe and backslash are always dropped, even when the text box has focus.
             Case 39
@@ -58,20 +58,20 @@ Public Class Form_QryPrice
                 ' When the text box has focus it types the key itself, so the key is passed
                 ' through here. Appending it manually as well would double every character.
                 If MainInputVar.Focused = False Then
-                    Dim Isalpha = (Keycount >= 65 And Keycount <= 90) Or (Keycount >= 97 And Keycount <= 122)
-                    If Not Isalpha And Not IsNumeric(e.KeyChar) And Keycount <> 46 And Keycount <> 8 And Keycount <> 45 Then
+                    Dim Isalpha = (KeyVal >= 65 And KeyVal <= 90) Or (KeyVal >= 97 And KeyVal <= 122)
+                    If Not Isalpha And Not IsNumeric(e.KeyChar) And KeyVal <> 46 And KeyVal <> 8 And KeyVal <> 45 Then
                         KeyCancel = True
                         Exit Select
                     Else
-                        Select Case Keycount
+                        Select Case KeyVal
                             Case 46
                                 ' A decimal point is accepted only after some text and only once.
-                                KeySym = InStr(lp.Text, ".")
-                                If lp_cnt = 0 Then
+                                PointPos = InStr(InputObj.Text, ".")
+                                If TextCount = 0 Then
                                     KeyCancel = True
                                 Else
-                                    If KeySym = 0 Then
-                                        lp.Text = lp.Text & e.KeyChar
+                                    If PointPos = 0 Then
+                                        InputObj.Text = InputObj.Text & e.KeyChar
                                         KeyCancel = False
                                     Else
                                         KeyCancel = True
@@ -79,19 +79,19 @@ Public Class Form_QryPrice
                                 End If
                             ' A minus sign is accepted only as the first character.
                             Case 45
-                                If lp_cnt = 0 Then
-                                    lp.Text = lp.Text & e.KeyChar
+                                If TextCount = 0 Then
+                                    InputObj.Text = InputObj.Text & e.KeyChar
                                     KeyCancel = False
                                 Else
                                     KeyCancel = True
                                 End If
                             Case 8
-                                If lp_cnt > 0 Then
-                                    lp.Text = Mid(lp.Text, 1, lp_cnt - 1)
+                                If TextCount > 0 Then
+                                    InputObj.Text = Mid(InputObj.Text, 1, TextCount - 1)
                                 End If
                                 KeyCancel = True
                             Case Else
-                                lp.Text = lp.Text & e.KeyChar
+                                InputObj.Text = InputObj.Text & e.KeyChar
                                 KeyCancel = False
                         End Select
                     End If
