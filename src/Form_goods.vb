@@ -130,9 +130,9 @@ Public Class Form_goods
     ''' </summary>
     Public Function update_list(ByVal page, ByVal subWhere) As Object
         Dim cur_page As Object
-        Dim tingCount = list_PageRec
+        Dim PageRec = list_PageRec
 
-        Dim xxmds = New DataSet()
+        Dim ds = New DataSet()
 
         Dim MySql As Object = ""
         Dim u_where
@@ -149,11 +149,11 @@ Public Class Form_goods
 
         ' This rounds up, with at least one page. For example, 41 rows give 3 pages, 40 give 2 and
         ' 0 give 1.
-        Dim TX_table = now_Total_Rec / tingCount
-        If Int(TX_table) < TX_table Then
-            now_Total_Page = Int(TX_table) + 1
+        Dim PageCount = now_Total_Rec / PageRec
+        If Int(PageCount) < PageCount Then
+            now_Total_Page = Int(PageCount) + 1
         Else
-            now_Total_Page = TX_table
+            now_Total_Page = PageCount
             If now_Total_Page = 0 Then
                 now_Total_Page = 1
             End If
@@ -162,7 +162,7 @@ Public Class Form_goods
         ' A page past the last one falls back to page 1, not to the last page.
         If Int(page) > 1 And page <= now_Total_Page Then
             cur_page = Int(page)
-            db_StartRec = (cur_page - 1) * tingCount
+            db_StartRec = (cur_page - 1) * PageRec
         Else
             cur_page = 1
             db_StartRec = 0
@@ -172,11 +172,11 @@ Public Class Form_goods
         Label_page.Text = _LANGDATA("PAGE1") & ": " & cur_page & " / " & now_Total_Page
 
         ' Ordering by gs_sn keeps the pages stable. For example, page 3 gives LIMIT 40,20.
-        MySql = "SELECT * FROM " & now_tab & u_where & " ORDER BY gs_sn " & " LIMIT " & db_StartRec & "," & tingCount
+        MySql = "SELECT * FROM " & now_tab & u_where & " ORDER BY gs_sn " & " LIMIT " & db_StartRec & "," & PageRec
         now_Adapter = objMysql.query_mysql(MySql, "Adapter", MsgBoxResult.No)
-        now_Adapter.Fill(xxmds, now_tab)
+        now_Adapter.Fill(ds, now_tab)
 
-        DataGridView_goods.DataSource = xxmds.Tables(now_tab)
+        DataGridView_goods.DataSource = ds.Tables(now_tab)
         ' Edit and stock both read CurrentRow, so they are hidden when there are no rows.
         If now_Total_Rec = 0 Then
             Button_mdi.Visible = False
@@ -196,9 +196,8 @@ Public Class Form_goods
 
     Private Sub Button_add_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_add.Click
         mdi_mode = "add"
-        Dim xx As Form_goods_mdi
-        xx = New Form_goods_mdi
-        xx.ShowDialog()
+        Dim mdi As New Form_goods_mdi
+        mdi.ShowDialog()
     End Sub
 
     Private Sub Button_mdi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_mdi.Click
@@ -264,17 +263,15 @@ Public Class Form_goods
     End Function
 
     Private Sub Button_pnt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_pnt.Click
-        Dim xx As Object = Form_print_select
-        xx = New Form_print_select
-        xx.ShowDialog()
+        Dim labels As New Form_print_select
+        labels.ShowDialog()
     End Sub
 
     Private Sub Button_STOCK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_STOCK.Click
-        Dim xx As Object = Form_stock
-        xx = New Form_stock
+        Dim stock As New Form_stock
         D_index = DataGridView_goods.CurrentRow.Index
         ' The list is reloaded on the current page only when the stock dialog returns OK.
-        If xx.ShowDialog = Windows.Forms.DialogResult.OK Then
+        If stock.ShowDialog = Windows.Forms.DialogResult.OK Then
             update_list(now_Page, MySubWhere)
         End If
     End Sub

@@ -15,86 +15,86 @@ Public Class Form_stock
 		Label_doc.Text = "*" & _LANGDATA("STOCK_ADM_DOC")
 
 		' Needs a selected row in the product list.
-		Dim L1 As Object = Form_goods.DataGridView_goods.CurrentRow.Index
-		Dim L2 As Object = Form_goods.DataGridView_goods.DataSource
+		Dim RowIdx As Object = Form_goods.DataGridView_goods.CurrentRow.Index
+		Dim Table As Object = Form_goods.DataGridView_goods.DataSource
 
-		Dim MyUs = L2.Rows(L1)
-		Label_stock.Text = _LANGDATA("STOCK_NOW") & ": " & Val(MyUs("gs_stock"))
-		Label_name.Text = MyUs("gs_name")
-		gs_sn = MyUs("gs_sn")
+		Dim row = Table.Rows(RowIdx)
+		Label_stock.Text = _LANGDATA("STOCK_NOW") & ": " & Val(row("gs_stock"))
+		Label_name.Text = row("gs_name")
+		gs_sn = row("gs_sn")
 		now_Where = " WHERE a.upd_ur_sn=b.ur_sn and gs_sn =" & gs_sn
 		' This must run before the column setup below, because the grid columns only exist once
 		' the query result is bound.
 		update_list(1, "")
 
-		Dim Ltemp, L4
-		Ltemp = DataGridViewContentAlignment.MiddleRight
+		Dim MiddleRight, col
+		MiddleRight = DataGridViewContentAlignment.MiddleRight
 		DataGridView1.RowHeadersVisible = False
 		DataGridView1.Columns("gs_sn").Visible = False
 		DataGridView1.Columns("upd_ur_sn").Visible = False
 
-		L4 = "upd_time"
-		DataGridView1.Columns.Item(L4).DisplayIndex = 1
-		DataGridView1.Columns.Item(L4).Width = 150
-		DataGridView1.Columns.Item(L4).HeaderText = _LANGDATA("UPD_TIME")
-		L4 = "ur_name"
-		DataGridView1.Columns.Item(L4).Width = 150
-		DataGridView1.Columns.Item(L4).HeaderText = _LANGDATA("UPD_MEMBER")
-		L4 = "old_amt"
-		DataGridView1.Columns.Item(L4).HeaderText = _LANGDATA("STOCK_OLD")
-		DataGridView1.Columns.Item(L4).HeaderCell.Style.Alignment = Ltemp
-		DataGridView1.Columns.Item(L4).DefaultCellStyle.Alignment = Ltemp
-		L4 = "upd_amt"
-		DataGridView1.Columns.Item(L4).HeaderText = _LANGDATA("STOCK_CHGAMT")
-		DataGridView1.Columns.Item(L4).HeaderCell.Style.Alignment = Ltemp
-		DataGridView1.Columns.Item(L4).DefaultCellStyle.Alignment = Ltemp
+		col = "upd_time"
+		DataGridView1.Columns.Item(col).DisplayIndex = 1
+		DataGridView1.Columns.Item(col).Width = 150
+		DataGridView1.Columns.Item(col).HeaderText = _LANGDATA("UPD_TIME")
+		col = "ur_name"
+		DataGridView1.Columns.Item(col).Width = 150
+		DataGridView1.Columns.Item(col).HeaderText = _LANGDATA("UPD_MEMBER")
+		col = "old_amt"
+		DataGridView1.Columns.Item(col).HeaderText = _LANGDATA("STOCK_OLD")
+		DataGridView1.Columns.Item(col).HeaderCell.Style.Alignment = MiddleRight
+		DataGridView1.Columns.Item(col).DefaultCellStyle.Alignment = MiddleRight
+		col = "upd_amt"
+		DataGridView1.Columns.Item(col).HeaderText = _LANGDATA("STOCK_CHGAMT")
+		DataGridView1.Columns.Item(col).HeaderCell.Style.Alignment = MiddleRight
+		DataGridView1.Columns.Item(col).DefaultCellStyle.Alignment = MiddleRight
 		Call PelratecUtil.MyCloseDataGridViewSort(DataGridView1, "")
 	End Sub
 
     Private Function update_list(page, subWhere)
-		Dim My_Sql, L2, L5, L9
-		L9 = list_PageRec
-		Dim L6 As Integer
+		Dim My_Sql, FromJoin, PageCount, CurPage, PageRec
+		PageRec = list_PageRec
+		Dim RecStart As Integer
 		Dim My_Data As New DataSet
 		My_Sql = ""
-		L2 = " as a, pos_user as b "
-		Dim L3
+		FromJoin = " as a, pos_user as b "
+		Dim FromWhere
 		' subWhere is appended straight after the WHERE clause, so it must begin with a connector
 		' such as AND.
 		If (subWhere = "") Then
-			L3 = L2 & now_Where
+			FromWhere = FromJoin & now_Where
 		Else
-            L3 = L2 & now_Where & subWhere
+            FromWhere = FromJoin & now_Where & subWhere
         End If
 		' The count uses the same FROM and WHERE text as the page query, so the page total matches
 		' the rows listed.
-		My_Sql = "SELECT count(*) FROM " & now_tab & L3
+		My_Sql = "SELECT count(*) FROM " & now_tab & FromWhere
 		Call Tdebug_show(My_Sql)
 		now_Total_Rec = objMysql.query_mysql(My_Sql, "one", MsgBoxResult.No)
 
         ' Rounds the page count up, at 7 rows per page: 15 rows gives 2.14, so 3 pages; 14 rows
         ' gives exactly 2 pages; 0 rows still shows 1 page.
-        L2 = now_Total_Rec / L9
-        If Int(L2) < L2 Then
-            now_Total_Page = Int(L2) + 1
+        PageCount = now_Total_Rec / PageRec
+        If Int(PageCount) < PageCount Then
+            now_Total_Page = Int(PageCount) + 1
         Else
-            now_Total_Page = L2
+            now_Total_Page = PageCount
             If now_Total_Page = 0 Then now_Total_Page = 1
         End If
 
 		' A page of 1 or less, or past the last page, falls back to page 1 with offset 0; page 3
 		' gives LIMIT 14,7.
 		If (Int(page) > 1 And page <= now_Total_Page) Then
-			L5 = Int(page)
-			L6 = (L5 - 1) * L9
+			CurPage = Int(page)
+			RecStart = (CurPage - 1) * PageRec
 		Else
-			L5 = 1
-			L6 = 0
+			CurPage = 1
+			RecStart = 0
 		End If
-		now_Page = L5
-		Label_page.Text = _LANGDATA("PAGE1") & ": " & L5 & " / " & now_Total_Page
+		now_Page = CurPage
+		Label_page.Text = _LANGDATA("PAGE1") & ": " & CurPage & " / " & now_Total_Page
 
-		My_Sql = "SELECT a.*,b.ur_name FROM " & now_tab & L3 & " ORDER BY upd_time DESC " & " LIMIT " & L6 & "," & L9
+		My_Sql = "SELECT a.*,b.ur_name FROM " & now_tab & FromWhere & " ORDER BY upd_time DESC " & " LIMIT " & RecStart & "," & PageRec
 		Call Tdebug_show(My_Sql)
         now_Adapter = objMysql.query_mysql(My_Sql, "Adapter", MsgBoxResult.No)
 		now_Adapter.Fill(My_Data, now_tab)

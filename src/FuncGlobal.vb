@@ -48,12 +48,12 @@ Public Class TshopCar
         End If
 
         ' Removes the focused row, or the first row if none has focus.
-        Dim tar_panel = TarPanelObj.FocusedItem
-        If tar_panel Is Nothing Then
-            tar_panel = TarPanelObj.Items(0)
+        Dim item = TarPanelObj.FocusedItem
+        If item Is Nothing Then
+            item = TarPanelObj.Items(0)
         End If
 
-        tar_panel.Remove()
+        item.Remove()
 
         If 0 < TarPanelObj.Items.Count Then
             TarPanelObj.Items(0).Selected = True
@@ -68,13 +68,13 @@ Public Class TshopCar
             ' A nonzero count is treated as True.
             If TarPanelObj.SelectedIndices.Count Then
 
-                Dim objPanel = TarPanelObj.FocusedItem
+                Dim item = TarPanelObj.FocusedItem
                 ' This flips the sign of column 3 and writes its product with column 2 into column
                 ' 5. For example, 50 and 2 become -50 and -100. Calling it again flips the sign
                 ' back.
-                Dim tmpint = Val(objPanel.SubItems.Item(3).Text) * -1
-                objPanel.SubItems.Item(3).Text = tmpint
-                objPanel.SubItems.Item(5).Text = tmpint * Val(objPanel.SubItems.Item(2).Text)
+                Dim price = Val(item.SubItems.Item(3).Text) * -1
+                item.SubItems.Item(3).Text = price
+                item.SubItems.Item(5).Text = price * Val(item.SubItems.Item(2).Text)
 
             Else
                 MsgBox(msg)
@@ -137,14 +137,13 @@ Public Class InvCPU
         ' Takes the eight digits after the two-letter prefix and adds one. For example, TE00000009
         ' becomes TE00000010.
         Dim tmpint As Object = Trim(Mid(InvNo, 3, 8))
-        Dim foo As Object = Replace(InvNo, CStr(tmpint), "")
+        Dim prefix As Object = Replace(InvNo, CStr(tmpint), "")
         tmpint = Val(tmpint)
-        NewSn = foo & Format(tmpint + 1, "00000000")
+        NewSn = prefix & Format(tmpint + 1, "00000000")
         Return NewSn
     End Function
 
     Function UpdateInv(ByVal _OM_SN)
-        Dim foo
         Dim SqlStr
         Dim NewInv
         Dim omsn = Trim(_OM_SN)
@@ -158,14 +157,14 @@ Public Class InvCPU
         SqlStr = "UPDATE " & _OM_TAB & " SET "
         SqlStr &= " om_invoice_sn=" & objMysql.check_text(_INV_NO)
         SqlStr &= " WHERE om_no=" & omsn
-        foo = objMysql.query_mysql(SqlStr, "", MsgBoxResult.Yes)
+        objMysql.query_mysql(SqlStr, "", MsgBoxResult.Yes)
 
         SqlStr = "insert INTO " & _INV_TAB & " SET "
         SqlStr &= " om_no=" & _OM_SN
         SqlStr &= ",om_invoice_sn=" & objMysql.check_text(_INV_NO)
         SqlStr &= ",om_datetime = now()"
         SqlStr &= ",ur_no=" & objMysql.check_text(_MEMBER_INFO("SN").ToString)
-        foo = objMysql.query_mysql(SqlStr, "", MsgBoxResult.No)
+        objMysql.query_mysql(SqlStr, "", MsgBoxResult.No)
         ' The number advances only after both statements have used the current one.
         NewInv = GetNewSn()
         WriteInv(NewInv)

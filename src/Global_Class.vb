@@ -45,13 +45,13 @@ Public Class _PelratecConfig
         Dim keystr = PelratecUtil.SetLang("get")
         Me.TmpTo_config("LANG", keystr)
 
-        Dim page As String = ""
+        Dim mac As String = ""
         ' Takes the first interface with a non-empty address; MAC stays empty if none has one.
         For Each netInterface In System.Net.NetworkInformation.NetworkInterface.GetAllNetworkInterfaces
-            page = netInterface.GetPhysicalAddress.ToString
-            If page <> "" Then Exit For
+            mac = netInterface.GetPhysicalAddress.ToString
+            If mac <> "" Then Exit For
         Next
-        Me.TmpTo_config("MAC", page)
+        Me.TmpTo_config("MAC", mac)
     End Sub
     ''' <summary>
     ''' A missing key or column yields Nothing because lookup errors are swallowed.

@@ -137,8 +137,8 @@ Module Module1
         ' "init" reloads GcmData from goods_cat_main and returns without filling the combo box. A
         ' duplicate ca_sn would make Dictionary.Add throw.
         If mode = "init" Then
-            Dim SELECT_FOR_SHOP_SQL_SELECT_Z1 As String = "SELECT * FROM goods_cat_main ORDER BY ca_idx "
-            Dim GetGcmData = objMysql.query_mysql(SELECT_FOR_SHOP_SQL_SELECT_Z1, "all", MsgBoxResult.No)
+            Dim sql As String = "SELECT * FROM goods_cat_main ORDER BY ca_idx "
+            Dim GetGcmData = objMysql.query_mysql(sql, "all", MsgBoxResult.No)
             'Clear the Data container
             GcmData.Clear()
             Dim i
@@ -187,10 +187,10 @@ Module Module1
             For Each i In GcmData
                 Dim key = i.key
                 ' c2_sn>0 leaves out rows whose sub-category number is zero or negative.
-                Dim SELECT_FOR_SHOP_SQL_SELECT_Z1 As String = "SELECT * FROM goods_cat_2 WHERE ca_sn=" & objMysql.check_text(key) & " and c2_sn>0 ORDER BY c2_idx "
-                Dim GetGcmData = objMysql.query_mysql(SELECT_FOR_SHOP_SQL_SELECT_Z1, "all", MsgBoxResult.No)
+                Dim sql As String = "SELECT * FROM goods_cat_2 WHERE ca_sn=" & objMysql.check_text(key) & " and c2_sn>0 ORDER BY c2_idx "
+                Dim GetGcsData = objMysql.query_mysql(sql, "all", MsgBoxResult.No)
                 Dim DataBox As New Dictionary(Of String, String)
-                For Each j In GetGcmData
+                For Each j In GetGcsData
                     Dim tmp = j.value
                     DataBox.Add(tmp("c2_sn"), tmp("c2_name"))
                 Next
@@ -330,8 +330,6 @@ Module Module1
                     End If
                 End If
         End Select
-        If mode = 1 Then
-        End If
 
     End Function
 
@@ -341,17 +339,17 @@ Module Module1
     ''' repeated key, or loading the file twice, makes Add throw.
     ''' </summary>
     Public Function GetLangInfo(ByVal langFile)
-        Dim tmperind
-        Dim tmperotv
-        Dim tmperotv2
-        Dim tmp0 = My.Computer.FileSystem.ReadAllText(langFile)
-        Dim tmp0c = Split(tmp0, vbCrLf)
-        Dim tmp0c_l = tmp0c.Length()
-        For tmperind = 0 To (tmp0c_l - 1)
-            tmperotv = tmp0c(tmperind)
-            tmperotv2 = Split(tmperotv, ":=")
-            If tmperotv2.length > 1 Then
-                _LANGDATA.Add(tmperotv2(0), Replace(tmperotv2(1), "\n", vbCrLf))
+        Dim i
+        Dim line
+        Dim pair
+        Dim text = My.Computer.FileSystem.ReadAllText(langFile)
+        Dim lines = Split(text, vbCrLf)
+        Dim LineCount = lines.Length()
+        For i = 0 To (LineCount - 1)
+            line = lines(i)
+            pair = Split(line, ":=")
+            If pair.length > 1 Then
+                _LANGDATA.Add(pair(0), Replace(pair(1), "\n", vbCrLf))
             End If
         Next
         Return ""
@@ -364,7 +362,6 @@ Module Module1
     Public Function Tdebug_show(ParamArray list() As [Object])
         Dim list_sh = ""
         Dim sysout()
-        Dim sysout_obj As New Dictionary(Of String, Object)
         ReDim sysout(UBound(list) + 1)
         For i As Integer = 0 To list.Length - 1
             sysout(i) = list(i)
@@ -449,19 +446,19 @@ Module Module1
         Public conn As MySqlConnection
 
         Public Function conn_mysql(ByVal showmsg)
-            Dim MSQL_Changed As New MySqlConnectionStringBuilder()
+            Dim ConnBuilder As New MySqlConnectionStringBuilder()
             Try
                 ' An error while building the settings, such as a non-numeric port, is reported
                 ' without a message box, and its result is returned.
-                MSQL_Changed.Server = HostIP
-                MSQL_Changed.Port = HostPort
-                MSQL_Changed.UserID = PelratecUtil.my_cod64V3(oIniInfo.GetIniValue("VER", "UI"), "decode")
-                MSQL_Changed.Password = PelratecUtil.my_cod64V3(oIniInfo.GetIniValue("VER", "UP"), "decode")
-                MSQL_Changed.Database = MainDB
+                ConnBuilder.Server = HostIP
+                ConnBuilder.Port = HostPort
+                ConnBuilder.UserID = PelratecUtil.my_cod64V3(oIniInfo.GetIniValue("VER", "UI"), "decode")
+                ConnBuilder.Password = PelratecUtil.my_cod64V3(oIniInfo.GetIniValue("VER", "UP"), "decode")
+                ConnBuilder.Database = MainDB
             Catch ex As Exception
                 Return SQLHandling(ex, MsgBoxResult.No)
             End Try
-            Dim connStr As String = MSQL_Changed.ConnectionString
+            Dim connStr As String = ConnBuilder.ConnectionString
             conn = New MySqlConnection(connStr)
             Try
                 conn.Open()
@@ -633,8 +630,8 @@ Module Module1
         ''' ever holds the latest error.
         ''' </summary>
         Public Function SQLHandling(ByVal e, ByVal EchoYn)
-            Dim clasStatic As Boolean = False '這表示繼續
-            Static SQLAlign As Integer = 0
+            Dim Result As Boolean = False '這表示繼續
+            Static ErrCount As Integer = 0
             Dim ErrMsg = e.Message.trim
             Using sw As System.IO.StreamWriter = System.IO.File.CreateText("./debug.txt")
                 sw.WriteLine(Now)
@@ -642,10 +639,10 @@ Module Module1
                 sw.Close()
             End Using
 
-            SQLAlign += 1
+            ErrCount += 1
             ' A failed reconnect inside conn_mysql shows its error there and returns.
             If conn.State <> ConnectionState.Open OrElse ErrMsg = "Server shutdown in progress" OrElse ErrMsg = "Connection unexpectedly terminated." Then
-                If SQLAlign < 3 Then
+                If ErrCount < 3 Then
                     conn_mysql(0)
                 End If
             Else
@@ -654,11 +651,11 @@ Module Module1
                 End If
             End If
 
-            If SQLAlign >= 3 Then
+            If ErrCount >= 3 Then
                 MsgBox("SQL 錯誤次數太多,強制結束程式執行")
                 End
             End If
-            Return clasStatic
+            Return Result
         End Function
 
     End Class

@@ -80,13 +80,12 @@ Public Class _PelratecUtil
 
     Function MyCloseDataGridViewSort(ByVal DGVobj As DataGridView, ByVal SetInfo As Object)
         DGVobj.AlternatingRowsDefaultCellStyle.BackColor = System.Drawing.Color.AliceBlue
-        Dim i, i_rowcount
-        i_rowcount = DGVobj.Columns.Count
-        Dim _sortMode As Object = DataGridViewColumnSortMode.NotSortable
+        Dim i, ColCount
+        ColCount = DGVobj.Columns.Count
         DGVobj.MultiSelect = False
         ' Only columns present now are made unsortable.
-        For i = 0 To i_rowcount - 1
-            DGVobj.Columns.Item(i).SortMode = _sortMode
+        For i = 0 To ColCount - 1
+            DGVobj.Columns.Item(i).SortMode = DataGridViewColumnSortMode.NotSortable
         Next
         ' Mono drops a grid's generated columns, with how they were set up, whenever a page binds a
         ' new table; each column's setup is kept and given to the column that replaces it.
@@ -262,13 +261,11 @@ Public Class _PelratecUtil
     Public Function MyDraw(ByVal obj As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
 
         Dim _bounds
-        Dim pnl1 As New System.Windows.Forms.Panel
+        Dim pnl1 As System.Windows.Forms.Panel
         Dim bmp As Bitmap
-        Dim grL1 As New System.Windows.Forms.GroupBox
+        Dim grL1 As System.Windows.Forms.GroupBox
         Dim grbmp As Bitmap
 
-        Dim rect As New RectangleF(obj.Location.X, obj.Location.Y, obj.Width, obj.Height)
-        _bounds = rect
         _bounds = obj.Bounds
 
         If TypeOf obj Is System.Windows.Forms.Panel Then
@@ -283,7 +280,6 @@ Public Class _PelratecUtil
             DrawControlTree(obj, grbmp, 0, 0)
             e.Graphics.DrawImage(grbmp, _bounds.left, _bounds.top)
         Else
-            Dim textdrawFormat As New StringFormat(StringFormatFlags.LineLimit)
             ' Other controls print only their text, wrapped and clipped to their bounds.
             e.Graphics.DrawString(obj.Text, obj.Font, New SolidBrush(obj.ForeColor), _bounds)
         End If

@@ -10,7 +10,7 @@ Public Class main_win
 
     Sub main_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
 
-        Dim inittmp = 0
+        Dim OpenConfig = 0
         ' 位置設左上角
         Me.Left = 0
         Me.Top = 0
@@ -19,7 +19,7 @@ Public Class main_win
         ' 設定最大化
         Me.WindowState = FormWindowState.Maximized
 
-        Dim xx = System.Environment.GetCommandLineArgs()
+        Dim args = System.Environment.GetCommandLineArgs()
 
 
         PelratecUtil.SetLang("init")
@@ -27,19 +27,19 @@ Public Class main_win
         ' A failed database connection forces the settings dialog so the connection can be fixed
         ' before login.
         If objMysql.conn_mysql(0) = False Then
-            inittmp = 1
+            OpenConfig = 1
         End If
 
         ' 檢查命令行參數 有就降開啟設定檔
-        If inittmp = 0 AndAlso UBound(xx) > 0 Then
+        If OpenConfig = 0 AndAlso UBound(args) > 0 Then
             ' Only an exact, case-sensitive "/config" as the first argument opens settings.
-            If xx(1) = "/config" Then
-                inittmp = 1
+            If args(1) = "/config" Then
+                OpenConfig = 1
 
             End If
         End If
 
-        If inittmp = 1 Then
+        If OpenConfig = 1 Then
 
             ' Disables every menu before the modal settings dialog, so no module can be opened
             ' from here.
@@ -296,14 +296,11 @@ Public Class main_win
     End Function
 
 
-    Private Sub Button1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button_test.Click
+    Private Sub Button_test_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button_test.Click
 
-        Dim FM_xlsimp
-        FM_xlsimp = Form_stock
+        Dim stock As New Form_stock()
 
-        FM_xlsimp = New Form_stock()
-
-        FM_xlsimp.ShowDialog()
+        stock.ShowDialog()
 
     End Sub
 End Class
