@@ -134,7 +134,7 @@ Public Class Form_DEPREORT
         Dim L4 = InfoObj("L4") '紀錄金額 用
         Dim StartX = InfoObj("StartX") '起始X 用
 
-        Dim sql, tmp, data_set, SomX, Lwidth, LabelW
+        Dim sql, tmp, data_set, CellY, CellX, LabelW
 
         Dim SWhere = If(Me.MySubWhere = "", Me.now_Where, Me.now_Where & Me.MySubWhere)
 
@@ -145,28 +145,28 @@ Public Class Form_DEPREORT
         data_set = objMysql.query_mysql(sql, "all", MsgBoxResult.No)
         tmp = data_set(0)
 
-        SomX = 3
-        Lwidth = StartX ' L1 文字開始
+        CellY = 3
+        CellX = StartX ' L1 文字開始
         LabelW = 60
-        L1.Location = New System.Drawing.Point(Lwidth, SomX)
+        L1.Location = New System.Drawing.Point(CellX, CellY)
         L1.Width = LabelW
         L1.Text = Val(tmp("Som_money"))
         L1.AutoEllipsis = True
 
-        Lwidth = Lwidth + (LabelW + 1) ' L2 文字開始
-        L2.Location = New System.Drawing.Point(Lwidth, SomX)
+        CellX = CellX + (LabelW + 1) ' L2 文字開始
+        L2.Location = New System.Drawing.Point(CellX, CellY)
         L2.Width = LabelW
         L2.Text = Val(tmp("Som_Odiscount"))
         L2.AutoEllipsis = True
 
-        Lwidth = Lwidth + (LabelW + 1) ' L3 文字開始
-        L3.Location = New System.Drawing.Point(Lwidth, SomX)
+        CellX = CellX + (LabelW + 1) ' L3 文字開始
+        L3.Location = New System.Drawing.Point(CellX, CellY)
         L3.Width = LabelW
         L3.Text = Val(tmp("Som_Sdiscount"))
         L3.AutoEllipsis = True
 
-        Lwidth = Lwidth + (LabelW + 1) ' L4 文字開始
-        L4.Location = New System.Drawing.Point(Lwidth, SomX)
+        CellX = CellX + (LabelW + 1) ' L4 文字開始
+        L4.Location = New System.Drawing.Point(CellX, CellY)
         L4.Width = LabelW
         L4.Text = Val(tmp("Som_Smoney"))
         L4.AutoEllipsis = True

@@ -41,8 +41,6 @@ Public Class Form_PosKeySet
         tbl.RowStyles.Clear()
         tbl.ColumnStyles.Clear()
 
-        Dim per As Object = Int(hgt / 3) ' 動態尺寸
-        Dim pos As Object = New Point(1, per * 2)
         Dim i, j, b
         Dim p = 0
         Dim btnT = ""
@@ -69,13 +67,13 @@ Public Class Form_PosKeySet
 
                 ''上面是初始化完成，下面是為了配置未定義位置 
                 Dim cmbName = "CMBX_" & p
-                Dim btn As ComboBox
-                btn = New ComboBox
+                Dim cmb As ComboBox
+                cmb = New ComboBox
                 ' Save reads the slot number back out of this name, so the "CMBX_" prefix and its
                 ' underscore must stay.
-                btn.Name = cmbName
-                SetComboBox2(btn, rs_Info, btnT, "set_spc")
-                tbl.Controls.Add(btn, j, i)
+                cmb.Name = cmbName
+                SetComboBox2(cmb, rs_Info, btnT, "set_spc")
+                tbl.Controls.Add(cmb, j, i)
             Next
         Next
         tbl.Width = tblWidth
@@ -83,23 +81,23 @@ Public Class Form_PosKeySet
     End Sub
 
     Private Sub Button_s_Click(sender As System.Object, e As System.EventArgs) Handles Button_s.Click
-        Dim A, B, C, sql
-        Dim this As ComboBox
+        Dim rank, func, NameParts, sql
+        Dim cmb As ComboBox
         For Each x As Control In Me.tbl.Controls
             If TypeName(x) = "ComboBox" Then
-                this = Me.tbl.Controls(x.Name)
+                cmb = Me.tbl.Controls(x.Name)
                 ' "CMBX_21" splits to give "21", which becomes ki_rank 21.
-                C = Split(x.Name, "_")
-                A = Val(C(1))
-                Dim item2 As MyChkbItem = TryCast(this.Items(this.SelectedIndex), MyChkbItem)
+                NameParts = Split(x.Name, "_")
+                rank = Val(NameParts(1))
+                Dim item2 As MyChkbItem = TryCast(cmb.Items(cmb.SelectedIndex), MyChkbItem)
                 If item2 IsNot Nothing Then
-                    B = item2.value
+                    func = item2.value
                 Else
-                    B = ""
+                    func = ""
                 End If
                 ' An empty selection stores an empty ki_str, which the load query skips, so the
                 ' slot clears.
-                sql = " REPLACE INTO pos_key_info SET ki_class='MAIN' , ki_rank=" & A & ",ki_str=trim('" & MySqlHelper.EscapeString(Convert.ToString(B)) & "') "
+                sql = " REPLACE INTO pos_key_info SET ki_class='MAIN' , ki_rank=" & rank & ",ki_str=trim('" & MySqlHelper.EscapeString(Convert.ToString(func)) & "') "
                 objMysql.query_mysql(sql, "", MsgBoxResult.No)
             End If
         Next

@@ -62,49 +62,48 @@ Public Class Form_PrintINV
         Label_tax_pa.Text = ""
         Label_tax_money.Text = ""
 
-        Dim I, J, O
+        Dim I, item
 
         ListObj.Clear()
-        Dim K = 0
+        Dim amt = 0
         Dim Sub_Y = 1
-        Dim Ppg = 0
+        Dim AmtSum = 0
         Dim Ptot_money = 0
-        Dim OO = 0
+        Dim RowNo = 0
         ' An item with AMT 1 takes one row. Any other AMT, including 0, takes two rows: quantity
         ' times price, then name and amount.
         For I = 0 To _POS_SHOP_LIST.Count - 1
-            J = I
-            O = _POS_SHOP_LIST(J)
-            K = O("AMT")
+            item = _POS_SHOP_LIST(I)
+            amt = item("AMT")
 
-            Ptot_money += O("MONEY")
-            Ppg += K
+            Ptot_money += item("MONEY")
+            AmtSum += amt
             '-----
             Dim tmp_list As New Dictionary(Of String, Object)
-            If K = 1 Then
+            If amt = 1 Then
                 Sub_Y = 1
-                tmp_list("NAME") = O("NAME")
+                tmp_list("NAME") = item("NAME")
                 tmp_list("Align") = "L"
             Else
                 Sub_Y = 2
                 tmp_list("Align") = "R"
-                tmp_list("NAME") = _LANGDATA.Item("AMT") & "  " & K & "   X"
+                tmp_list("NAME") = _LANGDATA.Item("AMT") & "  " & amt & "   X"
             End If
-            If K = 1 Then
-                tmp_list("MONEY") = O("MONEY") & " TX"
+            If amt = 1 Then
+                tmp_list("MONEY") = item("MONEY") & " TX"
             Else
-                tmp_list("MONEY") = O("PRICE") & _LANGDATA.Item("PRICE1")
+                tmp_list("MONEY") = item("PRICE") & _LANGDATA.Item("PRICE1")
             End If
-            ListObj(OO) = tmp_list
-            OO += 1
+            ListObj(RowNo) = tmp_list
+            RowNo += 1
 
             If Sub_Y = 2 Then
                 tmp_list = New Dictionary(Of String, Object)
                 tmp_list("Align") = "L"
-                tmp_list("NAME") = O("NAME")
-                tmp_list("MONEY") = O("MONEY") & " TX"
-                ListObj(OO) = tmp_list
-                OO += 1
+                tmp_list("NAME") = item("NAME")
+                tmp_list("MONEY") = item("MONEY") & " TX"
+                ListObj(RowNo) = tmp_list
+                RowNo += 1
             End If
         Next
         '   税金和总计   '//銷售額+營業稅.5%: the total holds the tax, so the tax is total - total / 1.05
@@ -112,21 +111,21 @@ Public Class Form_PrintINV
         Dim sdem = "      "
         Dim tmp_list1 As New Dictionary(Of String, Object)
         tmp_list1("Align") = "R"
-        tmp_list1("NAME") = _LANGDATA.Item("AMT_SUM") & "   " & Ppg & "        " & _LANGDATA.Item("AMOUNT1") & ":"
+        tmp_list1("NAME") = _LANGDATA.Item("AMT_SUM") & "   " & AmtSum & "        " & _LANGDATA.Item("AMOUNT1") & ":"
         tmp_list1("MONEY") = Ptot_money - tax & sdem
-        ListObj(OO) = tmp_list1
-        OO += 1
+        ListObj(RowNo) = tmp_list1
+        RowNo += 1
         tmp_list1 = New Dictionary(Of String, Object)
         tmp_list1("Align") = "R"
         tmp_list1("NAME") = "5%  " & _LANGDATA.Item("TAX") & ":"
         tmp_list1("MONEY") = tax & sdem
-        ListObj(OO) = tmp_list1
-        OO += 1
+        ListObj(RowNo) = tmp_list1
+        RowNo += 1
         tmp_list1 = New Dictionary(Of String, Object)
         tmp_list1("Align") = "R"
         tmp_list1("NAME") = _LANGDATA.Item("COLLECTIONSS") & ":" '收款'
         tmp_list1("MONEY") = Ptot_money & sdem
-        ListObj(OO) = tmp_list1
+        ListObj(RowNo) = tmp_list1
 
         Call update_list(1)
 
@@ -149,13 +148,13 @@ Public Class Form_PrintINV
     Private Function update_list(ByVal page)
         Dim J
         '設定 該頁產生欄位的起始位置
-        Dim xx = Label_CompAdd.Location.X
-        Dim xy = Ly
+        Dim x = Label_CompAdd.Location.X
+        Dim y = Ly
         Dim ItemMax = list_PageRec - 1
         Dim RightCut = 142 '左側會扣掉多少
         ' The name column is 142 wide. The amount column gets the rest, so 230 - 142 = 88.
         Dim tt_with = Panel_list.Width - RightCut 'MONEY 區塊的長度
-        Dim MoneyX = xx + RightCut + 1 '金額的開始位置 
+        Dim MoneyX = x + RightCut + 1 '金額的開始位置 
         now_Total_Rec = ListObj.Count
         ' There are always at least the three total rows, so this is at least 1. For example, 13
         ' rows at 12 per page give 2 pages.
@@ -185,7 +184,7 @@ Public Class Form_PrintINV
             label_XX.Width = RightCut
             label_XX.Name = "Label_GN" & J
             label_XX.Height = LH
-            label_XX.Location = New Point(xx, xy)
+            label_XX.Location = New Point(x, y)
             If K < ListObj.Count Then
                 If ListObj(K)("Align") = "R" Then
                     label_XX.TextAlign = ContentAlignment.TopRight
@@ -210,10 +209,10 @@ Public Class Form_PrintINV
             Else
                 label_XX.Text = " "
             End If
-            label_XX.Location = New Point(MoneyX, xy)
+            label_XX.Location = New Point(MoneyX, y)
             Panel_list.Controls.Add(label_XX)
 
-            xy += LH + LSpc
+            y += LH + LSpc
         Next
 
         If page <> now_Total_Page Then
@@ -327,9 +326,8 @@ Public Class Form_PrintINV
         ' is recorded.
         If Chk_ok = 1 Then
             Dim OM As New InvCPU
-            Dim tmp_om_no = om_no
-            OM.UpdateInv(tmp_om_no)
-            Dim GetRank = OM.GetRank
+            OM.UpdateInv(om_no)
+            OM.GetRank()
         End If
         Return ""
     End Function

@@ -180,9 +180,9 @@ Public Class Form_SELLREPORT
     End Function
     Function update_list(ByVal page)
         Dim PageRec = list_PageRec
-        Dim DbCount, Ds, curreage
+        Dim sql, Ds, PageCount
         Ds = New DataSet
-        DbCount = ""
+        sql = ""
         Set_SEACH(1)
         Dim SetL
         If MySubWhere = "" Then
@@ -190,15 +190,15 @@ Public Class Form_SELLREPORT
         Else
             SetL = now_Where & MySubWhere
         End If
-        DbCount = "SELECT count(*) FROM " & now_tab & " as a LEFT JOIN  cust as b ON a.ct_sn=b.ct_sn " & SetL
-        now_Total_Rec = objMysql.query_mysql(DbCount, "one", MsgBoxResult.No)
+        sql = "SELECT count(*) FROM " & now_tab & " as a LEFT JOIN  cust as b ON a.ct_sn=b.ct_sn " & SetL
+        now_Total_Rec = objMysql.query_mysql(sql, "one", MsgBoxResult.No)
         ' This is a ceiling division with a minimum of one page. For example, 45 records give
         ' 2.25, so 3 pages; 40 records give 2 pages; 0 records give 1 page.
-        curreage = now_Total_Rec / PageRec
-        If Int(curreage) < curreage Then
-            now_Total_Page = Int(curreage) + 1
+        PageCount = now_Total_Rec / PageRec
+        If Int(PageCount) < PageCount Then
+            now_Total_Page = Int(PageCount) + 1
         Else
-            now_Total_Page = curreage
+            now_Total_Page = PageCount
             If now_Total_Page = 0 Then
                 now_Total_Page = 1
             End If
@@ -220,10 +220,10 @@ Public Class Form_SELLREPORT
 
         ' The offset is (page - 1) * PageRec, so page 3 starts at row 40 and shows rows 41 to 60.
         ' Ordering by om_no keeps the pages from overlapping.
-        DbCount = "SELECT a.*,b.ct_name FROM " & now_tab & " as a LEFT JOIN  cust as b ON a.ct_sn=b.ct_sn " & SetL & " ORDER BY om_no " & " LIMIT " & nRec2 & "," & PageRec
-        Tdebug_show(DbCount)
+        sql = "SELECT a.*,b.ct_name FROM " & now_tab & " as a LEFT JOIN  cust as b ON a.ct_sn=b.ct_sn " & SetL & " ORDER BY om_no " & " LIMIT " & nRec2 & "," & PageRec
+        Tdebug_show(sql)
 
-        now_Adapter = objMysql.query_mysql(DbCount, "Adapter", MsgBoxResult.No)
+        now_Adapter = objMysql.query_mysql(sql, "Adapter", MsgBoxResult.No)
         now_Adapter.Fill(Ds, now_tab)
         DataGridView_list.DataSource = Ds.Tables(now_tab)
 

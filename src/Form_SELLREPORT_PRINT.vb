@@ -102,8 +102,7 @@ Public Class Form_SELLREPORT_PRINT
 
         DataGridView_list.Columns.Item("ct_name").HeaderText = DGVHeaderInfo("ct_name")
 
-        Dim Dic As New Dictionary(Of String, Object)
-        PelratecUtil.MyCloseDataGridViewSort(Me.DataGridView_list, Dic)
+        PelratecUtil.MyCloseDataGridViewSort(Me.DataGridView_list, "")
         DataGridView_list.EnableHeadersVisualStyles = False
         DataGridView_list.ReadOnly = True
         DataGridView_list.ColumnHeadersDefaultCellStyle.BackColor = Color.White

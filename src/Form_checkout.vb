@@ -34,7 +34,7 @@ Public Class Form_checkout
         Me.Close()
     End Sub
 
-    Private Sub Form_pos_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub Form_checkout_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 
     End Sub
 End Class

@@ -5,7 +5,7 @@ Public Class Form_cust_mdi
 
         Dim ct_bdate
         '----set from position
-        Dim X, Y, Z
+        Dim X, Y, rowIdx
         X = Form_cust.GroupBox_cust.Location.X + (Form_cust.GroupBox_cust.Width - Me.Size.Width) / 2
         Y = Form_cust.GroupBox_cust.Location.Y + (Form_cust.GroupBox_cust.Height - Me.Size.Height) / 2 + 85
         Me.Location = New Point(X, Y)
@@ -24,27 +24,27 @@ Public Class Form_cust_mdi
         DateTimePicker_bdate.CustomFormat = _MyConfig.get_config("DataFromat", "")
         DateTimePicker_bdate.Format = DateTimePickerFormat.Custom
         If Form_cust.mdi_mode = "mdi" Then
-            Z = Form_cust.DataGridView_cust.CurrentRow.Index
-            Dim dd_tmp = Form_cust.DataGridView_cust.DataSource.Rows(Z)
-            ct_sn = dd_tmp("ct_sn")
+            rowIdx = Form_cust.DataGridView_cust.CurrentRow.Index
+            Dim row = Form_cust.DataGridView_cust.DataSource.Rows(rowIdx)
+            ct_sn = row("ct_sn")
             If ct_sn < 0 Then
                 MsgBox(_LANGDATA("DEFAULTDATA0MSG"))
                 Me.Close()
                 Exit Sub
             End If
-            If IsDBNull(dd_tmp("ct_bdate")) Then
+            If IsDBNull(row("ct_bdate")) Then
                 ct_bdate = ""
             Else
-                ct_bdate = dd_tmp("ct_bdate")
+                ct_bdate = row("ct_bdate")
             End If
-            TextBox_ct_no.Text = dd_tmp("ct_no")
-            TextBox_ct_name.Text = dd_tmp("ct_name")
-            TextBox_ct_tel.Text = dd_tmp("ct_tel")
-            TextBox_ct_add_str.Text = dd_tmp("ct_add_str")
+            TextBox_ct_no.Text = row("ct_no")
+            TextBox_ct_name.Text = row("ct_name")
+            TextBox_ct_tel.Text = row("ct_tel")
+            TextBox_ct_add_str.Text = row("ct_add_str")
             ' Value, not Text: Mono parses Text only in the picker's own format, and not at all when empty.
             If TypeOf ct_bdate Is Date Then DateTimePicker_bdate.Value = ct_bdate
-            SetPostA1(ComboBox_a1, dd_tmp("ct_add_a1"))
-            ComboBox_a2.Text = dd_tmp("ct_add_a2")
+            SetPostA1(ComboBox_a1, row("ct_add_a1"))
+            ComboBox_a2.Text = row("ct_add_a2")
         Else
             Button_del.Visible = False
             ct_sn = 0
@@ -65,11 +65,11 @@ Public Class Form_cust_mdi
 
     Private Sub Button1_save_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1_save.Click
         Dim ct_no0, ct_name0, ct_tel0, ct_add_str0
-        Dim ans
+        Dim result
         Dim data_sql As String
         Dim exesql As String
-        Dim data_c As Integer
-        Dim ct_sn0
+        Dim page As Integer
+        Dim SqlErr
         If Trim(TextBox_ct_no.Text) = "" Then
             MsgBox(_LANGDATA("PLEASEINPUT") & _LANGDATA("ID"))
             TextBox_ct_no.Focus()
@@ -93,17 +93,17 @@ Public Class Form_cust_mdi
         If ct_sn = 0 Then
             exesql = "INSERT INTO " & now_tab & " SET "
             exesql = exesql & data_sql
-            data_c = 1
+            page = 1
         Else
             exesql = "UPDATE " & now_tab & " SET "
             exesql = exesql & data_sql
             exesql = exesql & " WHERE ct_sn=trim('" & ct_sn & "')"
-            data_c = Form_cust.now_Page
+            page = Form_cust.now_Page
         End If
-        ans = objMysql.query_mysql(exesql, "", MsgBoxResult.Yes)
-        ct_sn0 = my_SQLHandling(ans, SQL_DUPLICATE, _LANGDATA("ID") & _LANGDATA("HASEXISTED"))
-        If ct_sn0 = 0 Then
-            Form_cust.update_list(data_c)
+        result = objMysql.query_mysql(exesql, "", MsgBoxResult.Yes)
+        SqlErr = my_SQLHandling(result, SQL_DUPLICATE, _LANGDATA("ID") & _LANGDATA("HASEXISTED"))
+        If SqlErr = 0 Then
+            Form_cust.update_list(page)
             Me.Close()
         End If
     End Sub
@@ -112,7 +112,7 @@ Public Class Form_cust_mdi
     Private Sub Button_del_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_del.Click
         Dim exesql As String
         Dim msg_c
-        Dim data_c
+        Dim sales
         Dim mydia As seltavel.Dialog2
         Dim Dialog1 As seltavel.Dialog1
 
@@ -121,9 +121,9 @@ Public Class Form_cust_mdi
         msg_c = msg_c & _LANGDATA("DELSURE")
 
         exesql = "SELECT COUNT(*) FROM goods_out_main WHERE ct_sn =trim('" & ct_sn & "')"
-        data_c = objMysql.query_mysql(exesql, "one", MsgBoxResult.No)
+        sales = objMysql.query_mysql(exesql, "one", MsgBoxResult.No)
 
-        If data_c > 0 Then
+        If sales > 0 Then
             Dialog1 = New seltavel.Dialog1(_LANGDATA("DELMSG1"), 1, 0, 0)
             Dialog1.ShowDialog()
             Exit Sub

@@ -19,8 +19,8 @@ Public Class Form_gcm_mdi
 
     Private Sub Form_gcm_mdi_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim txt_x, txt_y
-        Dim tmp_str, tmp_str2
-        Dim querynow_point, row_data, tmp_obj, tmp_obj2, tmp_obj3
+        Dim sql
+        Dim rowIdx, row_data, maxIdx
 
         ' Centres the dialog under the main form's group box. For example, X 10, width 309 and
         ' dialog width 289 give 10 + 10 = 20.
@@ -29,8 +29,8 @@ Public Class Form_gcm_mdi
         Me.Location = New Point(txt_x, txt_y)
 
         If Form_goods_cat_main.mdi_mode = "mdi" Then
-            querynow_point = Form_goods_cat_main.DataGridView_gcm.CurrentRow.Index()
-            row_data = Form_goods_cat_main.DataGridView_gcm.DataSource.Rows(querynow_point)
+            rowIdx = Form_goods_cat_main.DataGridView_gcm.CurrentRow.Index()
+            row_data = Form_goods_cat_main.DataGridView_gcm.DataSource.Rows(rowIdx)
 
             ca_sn = row_data("ca_sn")
             TextBox_ca_idx.Text = row_data("ca_idx")
@@ -38,9 +38,9 @@ Public Class Form_gcm_mdi
             TextBox_ca_id.Text = row_data("ca_id")
         Else
             ' New rows get the next display order. For example, a highest ca_idx of 7 gives 8.
-            tmp_str2 = "SELECT ca_idx FROM " & now_tab & " ORDER BY ca_idx DESC LIMIT 0 ,1 "
-            tmp_obj3 = objMysql.query_mysql(tmp_str2, "one", MsgBoxResult.No)
-            TextBox_ca_idx.Text = Val(tmp_obj3) + 1
+            sql = "SELECT ca_idx FROM " & now_tab & " ORDER BY ca_idx DESC LIMIT 0 ,1 "
+            maxIdx = objMysql.query_mysql(sql, "one", MsgBoxResult.No)
+            TextBox_ca_idx.Text = Val(maxIdx) + 1
             Button_del.Visible = False
             ca_sn = 0
         End If
@@ -65,9 +65,9 @@ Public Class Form_gcm_mdi
     End Sub
 
     Private Sub Button1_save_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1_save.Click
-        Dim tmp_str
-        Dim record_str, sn, insert_str, tmp_obj, tmp_obj1, res_qu, i_now, tmp_obj2, tmp_obj3
-        Dim checknum, tmpobj_idx, tmpobj_name, tmpobj_id
+        Dim sql
+        Dim record_str, result, SqlErr, dep_rows, dep_c2_sn, dep_gs_sn
+        Dim page, tmpobj_idx, tmpobj_name, tmpobj_id
 
         If Trim(TextBox_ca_idx.Text) = "" Then
             Dim dgm As New Dialog1(_LANGDATA("PLEASEINPUT") & _LANGDATA("RANK0"), 1, 0, 0)
@@ -90,8 +90,8 @@ Public Class Form_gcm_mdi
 
         ' Excludes the row's own ca_sn, so saving an unchanged code is not reported as a
         ' duplicate.
-        tmp_str = "SELECT count(*) FROM " & now_tab & " WHERE ca_sn !=trim('" & ca_sn & "')" & " and ca_id=" & tmpobj_id
-        record_str = objMysql.query_mysql(tmp_str, "one", MsgBoxResult.No)
+        sql = "SELECT count(*) FROM " & now_tab & " WHERE ca_sn !=trim('" & ca_sn & "')" & " and ca_id=" & tmpobj_id
+        record_str = objMysql.query_mysql(sql, "one", MsgBoxResult.No)
         If Val(record_str) > 0 Then
             Dim dgm As New Dialog1("(" & _LANGDATA("CLASSID") & ")" & _LANGDATA("HASEXISTED"), 1, 0, 0)
             dgm.ShowDialog()
@@ -105,48 +105,48 @@ Public Class Form_gcm_mdi
         If ca_sn = 0 Then
             ' A new key is one above the current maximum. For example, a MAX(ca_sn) of 12 gives
             ' 13.
-            tmp_str = "SELECT MAX(ca_sn) FROM " & now_tab & " "
-            ca_sn = Val(objMysql.query_mysql(tmp_str, "one", MsgBoxResult.No)) + 1
-            tmp_str = "INSERT INTO " & now_tab & " SET "
-            tmp_str = tmp_str & record_str
-            tmp_str = tmp_str & ",ca_sn=" & ca_sn
-            checknum = 1
+            sql = "SELECT MAX(ca_sn) FROM " & now_tab & " "
+            ca_sn = Val(objMysql.query_mysql(sql, "one", MsgBoxResult.No)) + 1
+            sql = "INSERT INTO " & now_tab & " SET "
+            sql = sql & record_str
+            sql = sql & ",ca_sn=" & ca_sn
+            page = 1
         Else
-            tmp_str = "UPDATE " & now_tab & " SET "
-            tmp_str = tmp_str & record_str
-            tmp_str = tmp_str & " WHERE ca_sn=trim('" & ca_sn & "')"
+            sql = "UPDATE " & now_tab & " SET "
+            sql = sql & record_str
+            sql = sql & " WHERE ca_sn=trim('" & ca_sn & "')"
             ' A new row refreshes the list from page 1, while an edit stays on the current page.
-            checknum = Form_goods_cat_main.now_Page
+            page = Form_goods_cat_main.now_Page
 
         End If
 
-        tmp_obj = objMysql.query_mysql(tmp_str, "", MsgBoxResult.Yes)
+        result = objMysql.query_mysql(sql, "", MsgBoxResult.Yes)
 
         ' A duplicate key is reported here. The follow-up steps run only when the result is 0.
-        tmp_obj1 = my_SQLHandling(tmp_obj, SQL_DUPLICATE, "(" & name_str & ")" & _LANGDATA("HASEXISTED"))
+        SqlErr = my_SQLHandling(result, SQL_DUPLICATE, "(" & name_str & ")" & _LANGDATA("HASEXISTED"))
         ' A refused new row stays new, so the next save inserts it again.
-        If tmp_obj1 <> 0 And Form_goods_cat_main.mdi_mode <> "mdi" Then ca_sn = 0
-        If tmp_obj1 = 0 Then
+        If SqlErr <> 0 And Form_goods_cat_main.mdi_mode <> "mdi" Then ca_sn = 0
+        If SqlErr = 0 Then
 
             ' The placeholder subcategory is the one with a negative c2_sn. It is created only
             ' when none exists yet, so repeated saves add no second one.
-            tmp_str = "SELECT * FROM goods_cat_2 WHERE ca_sn =trim('" & ca_sn & "')" & " and c2_sn < 0 "
-            res_qu = objMysql.query_mysql(tmp_str, "all", MsgBoxResult.No)
+            sql = "SELECT * FROM goods_cat_2 WHERE ca_sn =trim('" & ca_sn & "')" & " and c2_sn < 0 "
+            dep_rows = objMysql.query_mysql(sql, "all", MsgBoxResult.No)
 
             record_str = ""
-            tmp_obj2 = 0
-            If res_qu.count = 0 Then
+            dep_c2_sn = 0
+            If dep_rows.count = 0 Then
                 ' Placeholder keys grow downward from the lowest c2_sn. A lowest value above 0
                 ' starts at -1, and a lowest of -4 gives -5.
-                tmp_str = "SELECT c2_sn FROM goods_cat_2 ORDER BY c2_sn LIMIT 0,1 "
-                tmp_obj2 = Val(objMysql.query_mysql(tmp_str, "one", MsgBoxResult.No))
-                If tmp_obj2 > 0 Then
-                    tmp_obj2 = -1
+                sql = "SELECT c2_sn FROM goods_cat_2 ORDER BY c2_sn LIMIT 0,1 "
+                dep_c2_sn = Val(objMysql.query_mysql(sql, "one", MsgBoxResult.No))
+                If dep_c2_sn > 0 Then
+                    dep_c2_sn = -1
                 Else
-                    tmp_obj2 = tmp_obj2 - 1
+                    dep_c2_sn = dep_c2_sn - 1
                 End If
                 record_str = record_str & "INSERT INTO goods_cat_2 SET "
-                record_str = record_str & "c2_sn=" & tmp_obj2 & ""
+                record_str = record_str & "c2_sn=" & dep_c2_sn & ""
                 record_str = record_str & ",ca_sn=" & ca_sn & ""
                 record_str = record_str & ",c2_idx=0"
                 record_str = record_str & ",c2_name='DEP'"
@@ -156,33 +156,33 @@ Public Class Form_gcm_mdi
 
                 ' Same downward numbering for goods. The item code uses the absolute value, so
                 ' gs_sn -3 gives DEP_3.
-                tmp_str = "SELECT gs_sn FROM goods ORDER BY gs_sn LIMIT 0,1 "
-                tmp_obj1 = Val(objMysql.query_mysql(tmp_str, "one", MsgBoxResult.No))
-                If tmp_obj1 > 0 Then
-                    tmp_obj1 = -1
+                sql = "SELECT gs_sn FROM goods ORDER BY gs_sn LIMIT 0,1 "
+                dep_gs_sn = Val(objMysql.query_mysql(sql, "one", MsgBoxResult.No))
+                If dep_gs_sn > 0 Then
+                    dep_gs_sn = -1
                 Else
-                    tmp_obj1 = tmp_obj1 - 1
+                    dep_gs_sn = dep_gs_sn - 1
                 End If
                 record_str = "INSERT INTO goods SET "
-                record_str = record_str & "gs_sn=" & tmp_obj1 & ""
+                record_str = record_str & "gs_sn=" & dep_gs_sn & ""
                 record_str = record_str & ",ca_sn=" & ca_sn & ""
-                record_str = record_str & ",c2_sn=" & tmp_obj2 & ""
-                record_str = record_str & ",gs_id='DEP_" & Abs(tmp_obj1) & "'"
+                record_str = record_str & ",c2_sn=" & dep_c2_sn & ""
+                record_str = record_str & ",gs_id='DEP_" & Abs(dep_gs_sn) & "'"
                 record_str = record_str & ",gs_name='MONEYTODEP'"
                 record_str = record_str & ",gs_show=0"
                 objMysql.query_mysql(record_str, "", MsgBoxResult.No)
             End If
 
-            Form_goods_cat_main.update_list(checknum)
+            Form_goods_cat_main.update_list(page)
             SetGcmSel("", "", "init")
             Me.Close()
         End If
     End Sub
 
     Private Sub Button_del_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_del.Click
-        Dim tmp_str As String
+        Dim sql As String
         Dim restore_msg
-        Dim msg_str, i_now, tmp_obj
+        Dim subCount
 
         restore_msg = _LANGDATA("DELNOTRESTORE") & "," & vbCrLf & vbCrLf
         restore_msg = restore_msg & _LANGDATA("CAT_MAIN") & _LANGDATA("DELMSG0") & vbCrLf & vbCrLf
@@ -190,9 +190,9 @@ Public Class Form_gcm_mdi
 
         ' Only positive c2_sn rows, the real subcategories, block deletion. The placeholder does
         ' not.
-        tmp_str = "SELECT COUNT(*) FROM goods_cat_2 WHERE ca_sn=trim('" & ca_sn & "') and c2_sn>0"
-        i_now = objMysql.query_mysql(tmp_str, "one", MsgBoxResult.No)
-        If i_now > 0 Then
+        sql = "SELECT COUNT(*) FROM goods_cat_2 WHERE ca_sn=trim('" & ca_sn & "') and c2_sn>0"
+        subCount = objMysql.query_mysql(sql, "one", MsgBoxResult.No)
+        If subCount > 0 Then
             Dim dgm As New Dialog1(_LANGDATA("DELMSG1"), 1, 0, 0)
             dgm.ShowDialog()
             Exit Sub
@@ -201,15 +201,15 @@ Public Class Form_gcm_mdi
         Dim dgm2 As New Dialog2(restore_msg, 1, 0, 0)
 
         If dgm2.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            tmp_str = "DELETE FROM " & now_tab & " WHERE ca_sn=trim('" & ca_sn & "')"
-            objMysql.query_mysql(tmp_str, "", MsgBoxResult.No)
+            sql = "DELETE FROM " & now_tab & " WHERE ca_sn=trim('" & ca_sn & "')"
+            objMysql.query_mysql(sql, "", MsgBoxResult.No)
 
             ' Removes the placeholder subcategory and deposit item created on insert, one row
             ' each.
-            tmp_str = "DELETE FROM goods_cat_2 WHERE ca_sn=trim('" & ca_sn & "') and c2_sn<0 LIMIT 1"
-            objMysql.query_mysql(tmp_str, "", MsgBoxResult.No)
-            tmp_str = "DELETE FROM goods WHERE ca_sn=trim('" & ca_sn & "') and c2_sn<0 LIMIT 1"
-            objMysql.query_mysql(tmp_str, "", MsgBoxResult.No)
+            sql = "DELETE FROM goods_cat_2 WHERE ca_sn=trim('" & ca_sn & "') and c2_sn<0 LIMIT 1"
+            objMysql.query_mysql(sql, "", MsgBoxResult.No)
+            sql = "DELETE FROM goods WHERE ca_sn=trim('" & ca_sn & "') and c2_sn<0 LIMIT 1"
+            objMysql.query_mysql(sql, "", MsgBoxResult.No)
 
             SetGcmSel("", "", "init")
             Form_goods_cat_main.update_list(Form_goods_cat_main.now_Page)

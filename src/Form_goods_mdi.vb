@@ -169,9 +169,9 @@ Public Class Form_goods_mdi
         sql_data = objMysql.query_mysql(strSQL, "", MsgBoxResult.Yes)
         ' A duplicate key is reported here as an existing ID. A result of 0
         ' means the save succeeded; any other result leaves the dialog open for correction.
-        check_id = my_SQLHandling(sql_data, SQL_DUPLICATE, lang_id & _LANGDATA("HASEXISTED"))
+        Dim SqlErr = my_SQLHandling(sql_data, SQL_DUPLICATE, lang_id & _LANGDATA("HASEXISTED"))
 
-        If check_id = 0 Then
+        If SqlErr = 0 Then
             Form_goods.update_list(pageSN, Form_goods.MySubWhere)
             Me.Close()
         End If
@@ -186,14 +186,14 @@ Public Class Form_goods_mdi
         Dim sql_data = objMysql.query_mysql(strSQL, "one", MsgBoxResult.No)
         ' A product used in goods_out_detail cannot be deleted.
         If sql_data > 0 Then
-            Dim cnt As Dialog1 = New Dialog1(_LANGDATA("DELMSG1"), 1, 0, 0)
-            cnt.ShowDialog()
+            Dim dlg_show As Dialog1 = New Dialog1(_LANGDATA("DELMSG1"), 1, 0, 0)
+            dlg_show.ShowDialog()
             Exit Sub
         End If
 
 
-        Dim cnt1 As Dialog2 = New Dialog2(strMSG, 1, 0, 0)
-        If cnt1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then
+        Dim dlg_del As Dialog2 = New Dialog2(strMSG, 1, 0, 0)
+        If dlg_del.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then
             Exit Sub
         End If
 

@@ -69,11 +69,11 @@ Public Class Form_member_mdi
         Dim cnt
         Dim strSql As String
         Dim str_menu_power
-        Dim sr
-        Dim sn As Integer
+        Dim result
+        Dim page As Integer
         Dim ur_quit
         Dim Pw
-        Dim lvDateTest
+        Dim SqlErr
         '檢查欄位
         If Trim(Me.TextBox_ur_id.Text) = "" Then
             MsgBox(_LANGDATA("PLEASEINPUT") & _LANGDATA("ACCOUNTID"))
@@ -119,18 +119,18 @@ Public Class Form_member_mdi
         If ur_sn = 0 Then
             strSql = "INSERT INTO " & now_tab & " SET "
             strSql = strSql & sql_str
-            sn = 1 'mdi新增
+            page = 1 'mdi新增
         Else
             strSql = "UPDATE " & now_tab & " SET "
             strSql = strSql & sql_str
             strSql = strSql & " WHERE ur_sn=trim('" & ur_sn & "')"
-            sn = Form_member.now_Page
+            page = Form_member.now_Page
         End If
-        sr = objMysql.query_mysql(strSql, "", MsgBoxResult.Yes)
-        lvDateTest = my_SQLHandling(sr, SQL_DUPLICATE, _LANGDATA("ACCOUNTID") & _LANGDATA("HASEXISTED"))
+        result = objMysql.query_mysql(strSql, "", MsgBoxResult.Yes)
+        SqlErr = my_SQLHandling(result, SQL_DUPLICATE, _LANGDATA("ACCOUNTID") & _LANGDATA("HASEXISTED"))
         '檢查有沒有sql重複key的狀態
-        If lvDateTest = 0 Then
-            Form_member.update_list(sn)
+        If SqlErr = 0 Then
+            Form_member.update_list(page)
             '無錯誤,離開對話窗
             Me.Close()
         End If
@@ -142,7 +142,7 @@ Public Class Form_member_mdi
         Dim Item
         Dim strCheckTable As New Dictionary(Of String, String)    'List所有關聯檔的資料表
         Dim myDialog As Dialog2
-        Dim myTestDia As Dialog1
+        Dim msgDialog As Dialog1
         confirm = _LANGDATA("DELNOTRESTORE") & "," & vbNewLine & vbNewLine
         confirm = confirm & _LANGDATA("ACCOUNTID") & _LANGDATA("DELMSG0") & vbNewLine & vbNewLine
         confirm = confirm & _LANGDATA("DELSURE")
@@ -154,8 +154,8 @@ Public Class Form_member_mdi
             sSql = String.Format("SELECT COUNT(*) FROM {0} WHERE {1}=trim('{2}')", Item.key, Item.value, ur_sn)
             chk_cnt = objMysql.query_mysql(sSql, "one", MsgBoxResult.No)
             If chk_cnt > 0 Then
-                myTestDia = New Dialog1(_LANGDATA("DELMSG1"), 1, 0, 0)  '設定
-                myTestDia.ShowDialog()
+                msgDialog = New Dialog1(_LANGDATA("DELMSG1"), 1, 0, 0)  '設定
+                msgDialog.ShowDialog()
                 Exit Sub
             End If
         Next

@@ -7,13 +7,13 @@ Public Class ToExcel
     Public now_tab = Form_SELLREPORT.now_tab
 
     Private Sub ToExcel_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim NPO As New SaveFileDialog()
+        Dim dialog As New SaveFileDialog()
         Dim updatelist
-        NPO.FileName = ""
-        NPO.Filter = "Excel 活頁簿 |*.xls"
-        If NPO.ShowDialog = Windows.Forms.DialogResult.OK Then
+        dialog.FileName = ""
+        dialog.Filter = "Excel 活頁簿 |*.xls"
+        If dialog.ShowDialog = Windows.Forms.DialogResult.OK Then
             updatelist = update_list(1)
-            Call CreateExecl(NPO, updatelist)
+            Call CreateExecl(dialog, updatelist)
             GC.Collect()
         End If
         Me.Close()
@@ -45,8 +45,7 @@ Public Class ToExcel
         vXlsCnt = UBound(DataArray, 2)
         Dim a2 As Microsoft.Office.Interop.Excel.Range = sheet1.Range(vXls.Cells(1, 1), vXls.Cells(vXlsCnt, vRowCnt))
         a2.Value = vXls.Transpose(DataArray)
-        Dim obj As Object = infoObj.FileName
-        book1.SaveAs(obj, 56) ' 56: an Excel 97-2003 workbook, what an .xls file holds
+        book1.SaveAs(infoObj.FileName, 56) ' 56: an Excel 97-2003 workbook, what an .xls file holds
 
         book1.Close()
         If vRet <> 1 Then
@@ -90,12 +89,12 @@ Public Class ToExcel
         Next
         j = 1
 
-        Dim vtime
+        Dim row
         For Each ii In rs
-            vtime = ii.value
+            row = ii.value
             i = 0
             For Each jj In DGV_headerinfo
-                totalArr(i, j) = vtime(jj.key)
+                totalArr(i, j) = row(jj.key)
                 i += 1
             Next
             j += 1
