@@ -50,7 +50,7 @@ Public Class _PelratecUtil
     End Function
     Function SetPostArea()
         Dim pA1, pA2
-        Dim _sql, i_rs, k_rs, p1, p2, p1_row
+        Dim _sql, i_rs, k_rs, p1, p2, p1_row, districts
         pA1 = 0
         pA2 = 0
         _sql = "SELECT * FROM post_a1 ORDER BY p1_sn "
@@ -64,16 +64,15 @@ Public Class _PelratecUtil
             pA2 = 0
             _sql = "SELECT * FROM post_a2 WHERE p1_sn=" & p1_row("p1_sn") & " ORDER BY p1_sn "
             k_rs = objMysql.query_mysql(_sql, "all", vbNo)
-            ' The row variable is reused as this region's district map. Integer keys become "1",
-            ' "2" and onward.
-            p1_row = New Dictionary(Of String, String)
+            ' This region's districts. Integer keys become "1", "2" and onward.
+            districts = New Dictionary(Of String, String)
 
             For Each p2 In k_rs
                 pA2 = pA2 + 1
-                p1_row.add(pA2, p2.value("p2_name"))
+                districts.add(pA2, p2.value("p2_name"))
             Next
             ' Keyed by region name, so a repeated p1_name makes Add throw.
-            PostA2.Add(PostA1(pA1), p1_row)
+            PostA2.Add(PostA1(pA1), districts)
         Next
         SetPostArea = ""
     End Function
