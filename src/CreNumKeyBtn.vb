@@ -35,13 +35,11 @@ Public Class CreNumKeyBtn
     Private Function init()
         Dim NumFont, BtnWidth, BtnHeight As Object
         Dim NewBtn As Button
-        Dim i As Object
         Dim NM_cols As Object = 3
         Dim NM_rows As Object = 4
         Dim TempX As Object
         Dim Temp_y As Object
         Dim SpaceX As Object = 2
-        Dim TempBtnWidth As Object
         Dim RowStart As Object
         Dim BtnNo As Object
         Dim RowEnd As Object

@@ -228,7 +228,6 @@ Public Class Form_PrintINV
         ' the last page so the next job starts at page 1.
         Static pagenumber = 1 '宣告分頁數
 
-        Dim Y, X As Integer '設定列印起始位置
         Dim Ph, Pw As Integer '設定列印面積(紙張大小-邊界)
         Dim Pt, Pl As Integer '設定紙張邊界
 

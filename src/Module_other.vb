@@ -17,7 +17,7 @@ Module Module_other
     End Function
     '查尋資料函數
     Public Function SchGoods(ByVal GoodsSn, ByVal mode)
-        Dim reObj : reObj = "" : Dim Key, Sqlstr, Where, rs, Kfval : Kfval = ""
+        Dim reObj : reObj = "" : Dim Sqlstr, Where, rs
         Dim KeyStr : KeyStr = objMysql.check_text(GoodsSn)
         Dim DKey, DVal
         If mode = "SN" Then
