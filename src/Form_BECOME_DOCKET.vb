@@ -18,7 +18,7 @@ Public Class Form_BECOME_DOCKET
         DataGridView_list.Columns("om_bill_sn").Width = 140
         DataGridView_list.Columns("om_date").HeaderText = _LANGDATA("TRADETIME")
         DataGridView_list.Columns("om_date").Width = 180
-        DataGridView_list.Columns("om_date").DefaultCellStyle.Format = _MyConfig.get_config("DataFromat", "") & " HH:mm:ss"
+        DataGridView_list.Columns("om_date").DefaultCellStyle.Format = _MyConfig.get_config("DateFormat", "") & " HH:mm:ss"
         DataGridView_list.Columns("om_Smoney").HeaderText = _LANGDATA("COLLECTIONSS")
         DataGridView_list.Columns("om_Smoney").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
     End Sub

@@ -48,9 +48,9 @@ Public Class Form_DEPREORT
         Me.WindowState = FormWindowState.Maximized
         Dim cell_align = DataGridViewContentAlignment.MiddleRight
 
-        Me.DateTimePicker_S.CustomFormat = _MyConfig.get_config("DataFromat", "")
+        Me.DateTimePicker_S.CustomFormat = _MyConfig.get_config("DateFormat", "")
         Me.DateTimePicker_S.Format = DateTimePickerFormat.Custom
-        Me.DateTimePicker_E.CustomFormat = _MyConfig.get_config("DataFromat", "")
+        Me.DateTimePicker_E.CustomFormat = _MyConfig.get_config("DateFormat", "")
         Me.DateTimePicker_E.Format = DateTimePickerFormat.Custom
         MySubWhere = "" '清空供子視窗用到的where條件 以統計
         ' Height fits one page plus two spare row heights, e.g. 24 * (20 + 2) + 5 = 533.

@@ -53,9 +53,9 @@ Public Class Form_DETAIL_REORT
         Me.MdiParent = main_win
         Me.WindowState = FormWindowState.Maximized
         Dim right_align = DataGridViewContentAlignment.MiddleRight
-        DateTimePicker_S.CustomFormat = _MyConfig.get_config("DataFromat", "")
+        DateTimePicker_S.CustomFormat = _MyConfig.get_config("DateFormat", "")
         DateTimePicker_S.Format = DateTimePickerFormat.Custom
-        DateTimePicker_E.CustomFormat = _MyConfig.get_config("DataFromat", "")
+        DateTimePicker_E.CustomFormat = _MyConfig.get_config("DateFormat", "")
         DateTimePicker_E.Format = DateTimePickerFormat.Custom
         MySubWhere = ""
         ' The grid is sized to fit a full page plus header space: 24 * (20 + 2) + 5 = 533 pixels.

@@ -22,9 +22,9 @@ Public Class Form_SELLREPORT
         Me.MdiParent = main_win
         Me.WindowState = FormWindowState.Maximized
         Dim dtAlign = DataGridViewContentAlignment.MiddleRight
-        DateTimePicker_S.CustomFormat = _MyConfig.get_config("DataFromat", "")
+        DateTimePicker_S.CustomFormat = _MyConfig.get_config("DateFormat", "")
         DateTimePicker_S.Format = DateTimePickerFormat.Custom
-        DateTimePicker_E.CustomFormat = _MyConfig.get_config("DataFromat", "")
+        DateTimePicker_E.CustomFormat = _MyConfig.get_config("DateFormat", "")
         DateTimePicker_E.Format = DateTimePickerFormat.Custom
         ' MySubWhere starts with a space and WHERE, so joining it to this blank keeps the SQL well
         ' formed.
@@ -64,7 +64,7 @@ Public Class Form_SELLREPORT
         Me.DataGridView_list.Columns("om_date").Width = 142
         Me.DataGridView_list.Columns("om_date").HeaderText = _LANGDATA("TRADETIME")
         DGVHeaderInfo("om_date") = DataGridView_list.Columns("om_date").HeaderText
-        Me.DataGridView_list.Columns("om_date").DefaultCellStyle.Format = (_MyConfig.get_config("DataFromat", "") & " HH:mm:ss")
+        Me.DataGridView_list.Columns("om_date").DefaultCellStyle.Format = (_MyConfig.get_config("DateFormat", "") & " HH:mm:ss")
 
         Me.DataGridView_list.Columns("om_bill_sn").DisplayIndex = 2
         Me.DataGridView_list.Columns("om_bill_sn").Width = 114

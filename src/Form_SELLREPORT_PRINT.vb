@@ -64,7 +64,7 @@ Public Class Form_SELLREPORT_PRINT
         DataGridView_list.Columns.Item("om_date").Width = 108
         DataGridView_list.Columns.Item("om_date").HeaderText = DGVHeaderInfo("om_date")
         ' The configured date format, followed by the time of day.
-        DataGridView_list.Columns.Item("om_date").DefaultCellStyle.Format = _MyConfig.get_config("DataFromat", "") & " HH:mm:ss"
+        DataGridView_list.Columns.Item("om_date").DefaultCellStyle.Format = _MyConfig.get_config("DateFormat", "") & " HH:mm:ss"
         DataGridView_list.Columns.Item("om_bill_sn").DisplayIndex = 2
         DataGridView_list.Columns.Item("om_bill_sn").Width = 92
         DataGridView_list.Columns.Item("om_bill_sn").HeaderText = DGVHeaderInfo("om_bill_sn")

@@ -61,7 +61,7 @@ Public Class Form_cust
         DataGridView_cust.Columns("ct_name").HeaderText = _LANGDATA("NAME0")
         DataGridView_cust.Columns("ct_tel").HeaderText = _LANGDATA("TEL0")
         DataGridView_cust.Columns("ct_bdate").HeaderText = _LANGDATA("BDATE")
-        DataGridView_cust.Columns("ct_bdate").DefaultCellStyle.Format = _MyConfig.get_config("DataFromat", "")
+        DataGridView_cust.Columns("ct_bdate").DefaultCellStyle.Format = _MyConfig.get_config("DateFormat", "")
         DataGridView_cust.Columns("ct_no").Width = 90
         DataGridView_cust.Columns("ct_name").Width = 120
         DataGridView_cust.Columns("ct_tel").Width = 126

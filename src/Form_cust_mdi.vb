@@ -21,7 +21,7 @@ Public Class Form_cust_mdi
         Button1_save.Text = _LANGDATA("SAVE")
         Button_del.Text = _LANGDATA("DEL")
         Button1.Text = _LANGDATA("CANCEL")
-        DateTimePicker_bdate.CustomFormat = _MyConfig.get_config("DataFromat", "")
+        DateTimePicker_bdate.CustomFormat = _MyConfig.get_config("DateFormat", "")
         DateTimePicker_bdate.Format = DateTimePickerFormat.Custom
         If Form_cust.mdi_mode = "mdi" Then
             rowIdx = Form_cust.DataGridView_cust.CurrentRow.Index

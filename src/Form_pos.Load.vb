@@ -16,7 +16,7 @@ Partial Public Class Form_pos
         KeyPreview = True
         SetPosPrintRank("get")
         MainInputVar = TextBox_input
-        TextBox_Date.Text = Format(Now, _MyConfig.get_config("DataFromat", ""))
+        TextBox_Date.Text = Format(Now, _MyConfig.get_config("DateFormat", ""))
         TextBox_time.Text = Format(Now, "HH:mm:ss")
         TextBox_ur_name.Text = _MEMBER_INFO.Item("NAME")
         SetCust(Nothing)

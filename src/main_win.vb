@@ -61,7 +61,7 @@ Public Class main_win
         _MyConfig.TmpTo_config("LogMode", 0)
         _MyConfig.TmpTo_config("Form_EnKb", 0)
 
-        _MyConfig.TmpTo_config("DataFromat", "yyyy/MM/dd")
+        _MyConfig.TmpTo_config("DateFormat", "yyyy/MM/dd")
 
 
         ' 設定預設客戶
