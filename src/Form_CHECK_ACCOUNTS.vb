@@ -16,7 +16,7 @@ Public Class Form_CHECK_ACCOUNTS
         Dim Form_ChkPwd As New Form_ChkPwd
         If Form_ChkPwd.ShowDialog() = DialogResult.Cancel Then
             Form_ChkPwd.Dispose()
-            Me.Close()
+            Me.DialogResult = DialogResult.Cancel
             Exit Sub
         End If
         Form_ChkPwd.Dispose()

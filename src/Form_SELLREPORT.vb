@@ -258,6 +258,7 @@ Public Class Form_SELLREPORT
         mdi_mode = "detail"
         Dim myChildForm As New Form_SELLREPORT_mdi
         myChildForm.ShowDialog()
+        myChildForm.Dispose()
     End Sub
 
     Private Sub DataGridView_list_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles DataGridView_list.CellFormatting
@@ -302,8 +303,6 @@ Public Class Form_SELLREPORT
     Private Sub Button_print_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_print.Click
         Dim myChildForm As New Form_SELLREPORT_PRINT
         myChildForm.ShowDialog()
-        ' Disposed here, not by Mono's finalizer: there its Dispose lets go of the dialogs it owns
-        ' and lays them out with fonts already finalized, which ends the program.
         myChildForm.Dispose()
     End Sub
 

@@ -198,6 +198,7 @@ Public Class Form_goods
         mdi_mode = "add"
         Dim mdi As New Form_goods_mdi
         mdi.ShowDialog()
+        mdi.Dispose()
     End Sub
 
     Private Sub Button_mdi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_mdi.Click
@@ -265,6 +266,7 @@ Public Class Form_goods
     Private Sub Button_pnt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_pnt.Click
         Dim labels As New Form_print_select
         labels.ShowDialog()
+        labels.Dispose()
     End Sub
 
     Private Sub Button_STOCK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_STOCK.Click

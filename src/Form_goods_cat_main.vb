@@ -159,6 +159,7 @@ Public Class Form_goods_cat_main
         mdi_mode = "add"
         Dim form1 As New Form_gcm_mdi()
         form1.ShowDialog()
+        form1.Dispose()
     End Sub
 
     Private Sub Button_mdi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_mdi.Click
@@ -196,6 +197,7 @@ Public Class Form_goods_cat_main
         mdi_mode = "add"
         Dim form1 As New Form_gcs_mdi()
         form1.ShowDialog()
+        form1.Dispose()
     End Sub
 
     Private Sub Button_mdi2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_mdi2.Click

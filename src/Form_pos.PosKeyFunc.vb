@@ -64,10 +64,12 @@ Partial Public Class Form_pos
 
                 If FormObj.Tag = 1 Then
                 End If
+                FormObj.Dispose()
 
             Case "CHECK_ACCOUNTS"
                 Dim FormObj = New Form_CHECK_ACCOUNTS
                 FormObj.ShowDialog()
+                FormObj.Dispose()
 
             Case "DAYCHECKOUT"
                 Dim FormObj = New Form_DAYCHECKOUT
@@ -75,6 +77,7 @@ Partial Public Class Form_pos
                 If FormObj.Tag = 1 Then
                     DAYCHECKOUT()
                 End If
+                FormObj.Dispose()
 
             Case "CHG_OM_RANK"
                 ' LogMode is set before the login dialog opens.
@@ -86,10 +89,12 @@ Partial Public Class Form_pos
                 If FormObj.Tag = 1 Then
                     DAYCHECKOUT()
                 End If
+                FormObj.Dispose()
 
             Case "BECOME_DOCKET"
                 Dim FormObj = New Form_BECOME_DOCKET
                 FormObj.ShowDialog()
+                FormObj.Dispose()
 
             Case "ALL_DISCOUNT"
                 '全場打折

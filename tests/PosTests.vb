@@ -279,6 +279,14 @@ Public Class PosTests
                                                                f.Button1.PerformClick()
                                                            End Sub)
                              Press(pos, "CHECK_PRICE")
+                             ' A cancelled password closes CHECK_ACCOUNTS unshown, also once the window manager has given
+                             ' the POS the focus back; a window left open is closed by Ui as unexpected.
+                             Ui.OnDialog(Of Form_ChkPwd)(Sub(f)
+                                                             f.Button_c.PerformClick()
+                                                             Focus(pos)
+                                                         End Sub)
+                             Press(pos, "CHECK_ACCOUNTS")
+                             Assert.Empty(Ui.Unexpected)
                              Ui.OnDialog(Of Form_ChkPwd)(Sub(f)
                                                              f.TextBox1.Text = "wrong"
                                                              f.Button_s.PerformClick()
@@ -344,14 +352,30 @@ Public Class PosTests
     End Sub
 
     ''' <summary>
-    ''' The POS left with EXITPOS and the sales report's print window left after a preview, then
-    ''' collected: on Mono a window finalized while it owns dialogs ends the process, and the run.
+    ''' The POS left with EXITPOS after CHECK_PRICE with an unknown code, and the sales report's print
+    ''' window left after a preview, then collected: on Mono a window finalized while it owns dialogs
+    ''' (the price window its message box) ends the process, and the run.
     ''' </summary>
     <Fact>
     Public Sub ClosedPosAndReportPrintWindowsAreCollectedWithTheProgramAlive()
         Ui.Run(Sub()
                    Shop()
-                   Ui.OnDialog(Of Form_pos)(Sub(pos) Press(pos, "EXITPOS"))
+                   Ui.OnDialog(Of Form_pos)(Sub(pos)
+                                                ' The finalizer takes each price window and its message box in either order; ten pairs make
+                                                ' the fatal order all but certain.
+                                                For i = 1 To 10
+                                                    Dim shown = i
+                                                    Ui.OnDialog(Of Form_QryPrice)(Sub(f)
+                                                                                      f.TextBox_inp.Text = "8888"
+                                                                                      keybd_event(13, 0, 0, 0)
+                                                                                      keybd_event(13, 0, KEYEVENTF_KEYUP, 0)
+                                                                                      Ui.WaitFor(Function() Ui.Messages.Count = shown)
+                                                                                      f.Button1.PerformClick()
+                                                                                  End Sub)
+                                                    Press(pos, "CHECK_PRICE")
+                                                Next
+                                                Press(pos, "EXITPOS")
+                                            End Sub)
                    App.main_win.ToolStripMenuItem_POS.PerformClick()
                    App.main_win.ToolStripMenuItem_SELLREPORT.PerformClick()
                    Dim previewed = False
@@ -365,6 +389,7 @@ Public Class PosTests
                                                          End Sub)
                    Ui.Click(App.Form_SELLREPORT.Button_print)
                    Assert.True(previewed)
+                   Assert.Equal(Enumerable.Repeat(_LANGDATA("NOTFOUND"), 10), Ui.Messages.Take(10))
                    Ui.Forget()
                End Sub)
         GC.Collect()
