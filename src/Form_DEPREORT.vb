@@ -55,9 +55,9 @@ Public Class Form_DEPREORT
         MySubWhere = "" '清空供子視窗用到的where條件 以統計
         ' Height fits one page plus two spare row heights, e.g. 24 * (20 + 2) + 5 = 533.
         Me.DataGridView_list.Height = Me.DataGridView_list.RowTemplate.Height * (Me.list_PageRec + 2) + 5
-        ' Example: 533 + 29 + 5 + 60 = 627 for the grid, the totals panel and the space above the
-        ' grid.
-        Me.GroupBox_goods.Height = Me.DataGridView_list.Height + Me.Panel_count.Height + 5 + 60
+        ' Example: 533 + 29 + 5 + 87 = 654 for the grid, the totals panel and the space above the
+        ' grid, so the panel below sits under the grid.
+        Me.GroupBox_goods.Height = Me.DataGridView_list.Height + Me.Panel_count.Height + 5 + Me.DataGridView_list.Top
         Me.GroupBox_goods.Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right
         Me.GroupBox_goods.Location = New Point((Me.Size.Width - Me.GroupBox_goods.Width) / 2, (Me.Size.Height - Me.GroupBox_goods.Height) / 2)
         Me.DataGridView_list.Width = Me.GroupBox_goods.Width - 10

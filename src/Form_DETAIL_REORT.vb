@@ -61,9 +61,9 @@ Public Class Form_DETAIL_REORT
         ' The grid is sized to fit a full page plus header space: 24 * (20 + 2) + 5 = 533 pixels.
         DataGridView_list.Height = DataGridView_list.RowTemplate.Height * (list_PageRec + 2) + 5
 
-        ' With the designer's 29-pixel count panel this is 533 + 29 + 5 + 60 = 627. The extra 60
-        ' leaves room for the paging buttons above the grid.
-        GroupBox_goods.Height = DataGridView_list.Height + Panel_count.Height + 5 + 60
+        ' With the designer's 29-pixel count panel this is 533 + 29 + 5 + 87 = 654. The grid's top,
+        ' 87, leaves room for the paging buttons above it.
+        GroupBox_goods.Height = DataGridView_list.Height + Panel_count.Height + 5 + DataGridView_list.Top
         GroupBox_goods.Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right
         GroupBox_goods.Location = New Point(((Me.Size.Width - GroupBox_goods.Width) / 2), ((Me.Size.Height - GroupBox_goods.Height) / 2))
         DataGridView_list.Width = GroupBox_goods.Width - 10

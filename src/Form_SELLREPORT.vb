@@ -33,7 +33,7 @@ Public Class Form_SELLREPORT
         ' The grid is sized for list_PageRec rows plus two extra row heights and 5 px: 24 * (20 +
         ' 2) + 5 = 533.
         DataGridView_list.Height = (DataGridView_list.RowTemplate.Height * (list_PageRec + 2)) + 5
-        GroupBox_goods.Height = DataGridView_list.Height + Panel_count.Height + 5 + 60
+        GroupBox_goods.Height = DataGridView_list.Height + Panel_count.Height + 5 + DataGridView_list.Top
 
         GroupBox_goods.Anchor = AnchorStyles.Bottom Or AnchorStyles.Top Or AnchorStyles.Left Or AnchorStyles.Right
         GroupBox_goods.Location = New Point(((Me.Size.Width - GroupBox_goods.Width) / 2), ((Me.Size.Height - GroupBox_goods.Height) / 2))

@@ -11,7 +11,9 @@ Public Class Form_SELLREPORT_PRINT
     ''' </summary>
     Public now_Where As String = Form_SELLREPORT.now_Where
     Public mdi_mode As String = ""
-    Public list_PageRec = 40
+    ' As many 24-px rows as the 967-px grid shows under its header, so each printed page holds
+    ' them all.
+    Public list_PageRec = 39
     Public NOW_ca_name = ""
     Public CaSn
     Public C2Sn
@@ -129,8 +131,8 @@ Public Class Form_SELLREPORT_PRINT
         Sql = "SELECT count(*) FROM " & now_tab & " as a LEFT JOIN  cust as b ON a.ct_sn=b.ct_sn " & My_all_where
         '最大頁數
         now_Total_Rec = objMysql.query_mysql(Sql, "one", MsgBoxResult.No)
-        ' Page count is rounded up, with at least one page. With 40 rows per page, 85 rows give 3
-        ' pages, 80 give 2, and 0 give 1.
+        ' Page count is rounded up, with at least one page. With 39 rows per page, 85 rows give 3
+        ' pages, 78 give 2, and 0 give 1.
         Dim maxpage = now_Total_Rec / my_page_Records
         If Int(maxpage) < maxpage Then
             now_Total_Page = Int(maxpage) + 1
@@ -144,8 +146,8 @@ Public Class Form_SELLREPORT_PRINT
         ' A page below 2 or past the last page falls back to page 1.
         If Int(page) > 1 And page <= now_Total_Page Then
             L_start = Int(page)
-            ' Row offset for LIMIT. Page 3 gives (3 - 1) * 40 = 80, so the query reads LIMIT
-            ' 80,40.
+            ' Row offset for LIMIT. Page 3 gives (3 - 1) * 39 = 78, so the query reads LIMIT
+            ' 78,39.
             L_end = (L_start - 1) * my_page_Records
         Else
             L_start = 1

@@ -142,11 +142,11 @@ Public Class PrintTests
     Public Sub ThePrintedSalesReportCarriesItsRows()
         Ui.Run(Sub()
                    Ui.Begin()
-                   ' Two pages of 40.
+                   ' Two pages: 39 rows, then 2.
                    Ui.Exec("INSERT INTO goods_out_main (om_no, om_bill_sn, om_date, ct_sn, om_money, om_Smoney, om_ur_no) SELECT seq, concat('P', seq), now(), -1, 100, 100, 1 FROM seq_1_to_41")
                    Ui.Login("admin", "admin")
                    App.main_win.ToolStripMenuItem_SELLREPORT.PerformClick()
-                   Dim dark = 0
+                   Dim dark = 0, firstRow = 0, lastRow = 0
                    Ui.OnDialog(Of Form_SELLREPORT_PRINT)(Sub(f)
                                                              Dim panel = f.Panel_center
                                                              Using page As New Bitmap(panel.Right + 10, panel.Bottom + 10)
@@ -154,13 +154,21 @@ Public Class PrintTests
                                                                      g.Clear(Color.White)
                                                                      PelratecUtil.MyDraw(panel, New Printing.PrintPageEventArgs(g, Rectangle.Empty, Rectangle.Empty, New Printing.PageSettings()))
                                                                  End Using
-                                                                 ' The grid's rows, where the page shows the docket.
+                                                                 ' Dark pixels of count rows from row first, as far as the page shows them inside the grid.
                                                                  Dim grid = f.DataGridView_list
-                                                                 For x = panel.Left + grid.Left To panel.Left + grid.Right - 1
-                                                                     For y = panel.Top + grid.Top To panel.Top + grid.Top + 3 * grid.RowTemplate.Height
-                                                                         If page.GetPixel(x, y).GetBrightness() < 0.3 Then dark += 1
-                                                                     Next
-                                                                 Next
+                                                                 Dim ink = Function(first As Integer, count As Integer) As Integer
+                                                                               Dim n = 0
+                                                                               Dim top = panel.Top + grid.Top + 1 + grid.ColumnHeadersHeight + first * grid.RowTemplate.Height
+                                                                               For x = panel.Left + grid.Left To panel.Left + grid.Right - 1
+                                                                                   For y = top To Math.Min(top + count * grid.RowTemplate.Height, panel.Top + grid.Bottom - 1) - 1
+                                                                                       If page.GetPixel(x, y).GetBrightness() < 0.3 Then n += 1
+                                                                                   Next
+                                                                               Next
+                                                                               Return n
+                                                                           End Function
+                                                                 dark = ink(0, 3)
+                                                                 firstRow = ink(0, 1)
+                                                                 lastRow = ink(grid.Rows.Count - 1, 1)
                                                              End Using
                                                              ' PRINT after a preview, OK in the print dialog.
                                                              Ui.OnDialog(Of PrintPreviewDialog)(Sub(p)
@@ -177,6 +185,7 @@ Public Class PrintTests
                    Dim before = Pdfs()
                    App.Form_SELLREPORT.Button_print.PerformClick()
                    Assert.True(dark > 100, "the grid is not on the page")
+                   Assert.True(lastRow * 2 > firstRow, "the page's last row is cut off")
                    Ui.WaitFor(Function() Pdfs() > before, 30)
                    Assert.True(Pdfs() > before, "no report PDF")
                End Sub)

@@ -28,6 +28,9 @@ Public Class ReportTests
                    Assert.Equal("P1,P2", Cells(report.DataGridView_list, "om_bill_sn"))
                    Assert.Equal({"135", "5", "130"}, {report.Label_om_money.Text, report.Label_om_Sdiscount.Text, report.Label_om_Smoney.Text})
                    Assert.Equal(_LANGDATA("DEFAULTCUST"), report.DataGridView_list.Rows(0).Cells("ct_name").Value)
+                   ' A full page's last row ends above the totals panel.
+                   Dim grid = report.DataGridView_list
+                   Assert.True(grid.Top + 1 + grid.ColumnHeadersHeight + report.list_PageRec * grid.RowTemplate.Height <= report.Panel_count.Top, "the totals cover the last row")
                    report.DateTimePicker_S.Value = Date.Today.AddDays(-1)
                    Assert.Equal("P1,P2,P0", Cells(report.DataGridView_list, "om_bill_sn"))
                    Assert.Equal("160", report.Label_om_money.Text)
