@@ -340,7 +340,8 @@ Public Class Form_SELLREPORT
             End If
             ' om_date is unqualified, so the filter works here without the alias and join used by
             ' the list queries. This removes every order in the date range on every page, not just
-            ' the visible rows.
+            ' the visible rows, and first their goods lines, chosen by the same range.
+            objMysql.query_mysql("DELETE FROM goods_out_detail WHERE om_no IN (SELECT om_no FROM " & now_tab & SetL & ")", "", MsgBoxResult.No)
             SetLtmp = "DELETE FROM " & now_tab & SetL
             objMysql.query_mysql(SetLtmp, "", MsgBoxResult.No)
 

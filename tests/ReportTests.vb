@@ -88,6 +88,7 @@ Public Class ReportTests
                    Ui.OnDialog(Of Dialog2)(Sub(d) d.OK_Button.PerformClick())
                    App.Form_SELLREPORT.Button_dela.PerformClick()
                    Assert.Equal("P0", Ui.Sql("SELECT GROUP_CONCAT(om_bill_sn) FROM goods_out_main"))
+                   Assert.Equal("3", Ui.Sql("SELECT GROUP_CONCAT(om_no) FROM goods_out_detail"))
                    Assert.Equal(0, App.Form_SELLREPORT.DataGridView_list.Rows.Count)
                    Assert.Equal({_LANGDATA("COMPLETE")}, Ui.Messages)
                End Sub)
