@@ -47,6 +47,11 @@ Partial Public Class Form_pos
         TextBox_time.Text = Format(Now, "HH:mm:ss")
 
     End Sub
+    ' Mono gives Escape no character in a run whose X input method failed to open (about one
+    ' start in sixteen here), so the key press itself clears the input, as Case 27 below does.
+    Private Sub Form_pos_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode = Keys.Escape Then MainInputVar.Text = ""
+    End Sub
     Friend Sub Form_pos_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles Me.KeyPress
         Dim ScanGunChar, InputObj, TextCount, Focus_Status As Object, NotOK, PointPos
         Dim KeyVal As Object
